@@ -1,0 +1,56 @@
+Partial Class frmMain
+    Inherits ThemedForm
+
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DownloadInvoicesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OnlineHelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents grdOutput As System.Windows.Forms.DataGridView
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileImport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileDownload As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFileExport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileSage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFileExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToolsOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpFeatures As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInvoice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInvoiceSelect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInvoiceUnSelect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuImportSelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInvoiceUnSelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInvoiceEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpContact As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tbtnDownloadInvoices As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbtnSendToSage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents dtInvoiceDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tbtnAbout As System.Windows.Forms.ToolStripButton
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tpbProgress As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents slblVersion As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents SelectToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelectAllToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnSelectToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnSelectAllToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents EditInvoiceToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+End Class

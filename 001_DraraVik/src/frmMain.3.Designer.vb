@@ -1,0 +1,55 @@
+Partial Class frmMain
+    Inherits ThemedForm
+
+    Friend WithEvents mnuToolsSync As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents slblRegistered As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents slblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents mnuHelpUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbtnOptions As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuHelpHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbtnHelp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuToolsMarkInvoiced As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDebug As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SageInvoiceTemplateToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbtnDowloadPOs As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents AutotaskTablesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SdfToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InvoicesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TicketsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BillingItemsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LoadPOtableToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents lblSelectedCaption As Label
+    Friend WithEvents lblSelected As Label
+    Friend WithEvents pnlValues As Panel
+    Friend WithEvents lblTurnover As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents lblInvoices As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents slblExpires As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents DownloadPurchaseOrdersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblItems As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblTotalProfit As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblTotalCost As System.Windows.Forms.Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents RemoteSupportToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents btnHelp As Button
+    Friend WithEvents BackupSettingsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RestoreSettingsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As ToolStripSeparator
+    Friend WithEvents RegForm2ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ExportToXeroToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FirewallTestToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents btnCreateAPIUser As Button
+    Friend WithEvents tipCreateAPIUser As ToolTip
+    Friend WithEvents Button1 As Button
+    Friend WithEvents tbtnSendToXero As ToolStripButton
+    Friend WithEvents mnuSageCompanies As ToolStripMenuItem
+    Friend WithEvents NotifyIcon1 As NotifyIcon
+    Friend WithEvents tbtnAutoSync As ToolStripButton
+    Friend WithEvents tmrAutoSync As System.Windows.Forms.Timer
+End Class
