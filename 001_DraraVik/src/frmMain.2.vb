@@ -668,7 +668,7 @@ Partial Public Class frmMain
     Private Sub CheckIsOkToRun()
         Dim objStream As Stream, objReader As StreamReader = Nothing ' Read the block list from the web server
         Try
-            Dim request As WebRequest = CreateWebRequest("https://www.vendor.example/software/draravik/block.txt")
+            Dim request As WebRequest = CreateWebRequest(SmartRegister.clsRegistration2.ServerUrl("https://www.vendor.example/software/draravik/block.txt"))
             Dim response As WebResponse = request.GetResponse()
             objStream = response.GetResponseStream()
             objReader = New StreamReader(objStream)

@@ -26,7 +26,7 @@ Partial Public Class frmMain
 
         slblExpires.Text = "License Expires: " & FormatDateTime(dtExpiryDate, DateFormat.ShortDate)
 
-        If dtExpiryDate < Now.Date Then
+        If dtExpiryDate < Now.Date AndAlso rt <> SmartRegister.clsRegistration2.RegistrationType.CouldNotAccessRegisterServer Then
             rt = SmartRegister.clsRegistration2.RegistrationType.YearExpired
         End If
         Select Case rt
@@ -73,7 +73,7 @@ Partial Public Class frmMain
         ' the request itself succeeds.  Any network or parse failure returns
         ' False so the app runs normally during a genuine outage.
         Try
-            Dim req As WebRequest = CreateWebRequest("https://registration.vendor.example/down.php")
+            Dim req As WebRequest = CreateWebRequest(SmartRegister.clsRegistration2.ServerUrl("https://registration.vendor.example/down.php"))
             Using response As WebResponse = req.GetResponse()
                 Using sr As New StreamReader(response.GetResponseStream())
                     Dim result As String = sr.ReadToEnd().Trim()
@@ -181,7 +181,7 @@ Partial Public Class frmMain
         frmSplashScreen.SetStatus("Checking the internet connection...")
         For i As Integer = 1 To UPDATE_CHECK_HOURS
             Try
-                Dim connectTestRequest As WebRequest = CreateWebRequest("https://registration.vendor.example/firewall-test.php")
+                Dim connectTestRequest As WebRequest = CreateWebRequest(SmartRegister.clsRegistration2.ServerUrl("https://registration.vendor.example/firewall-test.php"))
                 Using connectTestResponse As WebResponse = connectTestRequest.GetResponse()
                 End Using
                 Exit For
@@ -199,7 +199,7 @@ Partial Public Class frmMain
             End Try
         Next
 
-        Dim connectTestRequest2 As WebRequest = CreateWebRequest("https://registration.vendor.example/firewall-test.php")
+        Dim connectTestRequest2 As WebRequest = CreateWebRequest(SmartRegister.clsRegistration2.ServerUrl("https://registration.vendor.example/firewall-test.php"))
 
         Try
             Using connectTestResponse2 As WebResponse = connectTestRequest2.GetResponse()

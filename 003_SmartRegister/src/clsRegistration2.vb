@@ -22,7 +22,19 @@ Public Class clsRegistration2
         RegistrationExpired
         Trial
         TrialExpired
+        Cancelled
+        CouldNotAccessRegisterServer
+        YearExpired
+        LicenseExpired
     End Enum
+
+    'Base URL of the registration server (appSettings "RegistrationServerURL"); blank keeps the URLs as written
+    Public Shared Property ServerBaseURL As String = System.Configuration.ConfigurationManager.AppSettings("RegistrationServerURL")
+
+    Public Shared Function ServerUrl(strUrl As String) As String
+        If String.IsNullOrWhiteSpace(ServerBaseURL) Then Return strUrl
+        Return ServerBaseURL.TrimEnd("/"c) & New Uri(strUrl).PathAndQuery
+    End Function
 
     Private mKey As String = ""
     Private mApplicationName As String = "" ' Application name as referenced on the registration server
@@ -190,7 +202,7 @@ Public Class clsRegistration2
         Else
             If ValidateConnection() = False Then
                 MsgBox("There was an error connecting to the registration server", MsgBoxStyle.Critical)
-                intReturnValue = RegistrationType.Failed
+                intReturnValue = RegistrationType.CouldNotAccessRegisterServer
             Else
                 If String.IsNullOrWhiteSpace(UserID) = True Then
                     frm.ShowDialog()
@@ -244,6 +256,8 @@ Public Class clsRegistration2
                 result = RegistrationType.Failed
             End If
 
+        Catch ex As WebException
+            result = RegistrationType.CouldNotAccessRegisterServer
         Catch ex As Exception
             result = RegistrationType.Failed
         End Try
@@ -449,7 +463,7 @@ Public Class clsRegistration2
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
         ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
 
-        request = WebRequest.Create(uri)
+        request = WebRequest.Create(ServerUrl(uri))
         request.UserAgent = UserAgent()
         request.ContentType = "application/json"
         request.Method = method
