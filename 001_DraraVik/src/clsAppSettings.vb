@@ -29,7 +29,7 @@ Public Class clsAppSettings
             Case Config.SharedFile
                 sb.Append(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData))
         End Select
-        sb.Append("\")
+        sb.Append(Path.DirectorySeparatorChar)
         sb.Append(Application.ProductName)
 
         ' The folder is created here even when only a path is wanted, so later file creation never
@@ -39,7 +39,7 @@ Public Class clsAppSettings
         End If
 
 
-        sb.Append("\")
+        sb.Append(Path.DirectorySeparatorChar)
 
         ' With a product name of X, the result ends in \X\X.config; without the file name it ends
         ' in \X\ with a trailing separator.

@@ -73,7 +73,7 @@ Public Class clsSage50
     ''' already has it open for writing.
     ''' </summary>
     Public Function FindSageVersion(strDataPath As String) As Integer
-        Dim strSetupFile As String = "setup.dta"
+        Dim strSetupFile As String = "SETUP.DTA"
         Dim strPath As String
         Dim intSetupSize As Integer
         strPath = Path.Combine(strDataPath, strSetupFile)

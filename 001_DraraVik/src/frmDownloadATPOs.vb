@@ -54,15 +54,15 @@ Public Class frmDownloadATPOs
             ' Matches the exact combo text. "All", or any text not listed here, falls to
             ' StatusAll.
             Case "New"
-                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.StatusNew
+                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.NewStatus
             Case "Submitted"
-                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.StatusSubmitted
+                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.SubmittedStatus
             Case "Received Partial"
-                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.StatusReceivedPartial
+                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.ReceivedPartialStatus
             Case "Received Full"
-                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.StatusReceivedFull
+                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.ReceivedFullStats
             Case Else
-                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.StatusAll
+                _status = clsAutotaskDownloadTables.PurchaseOrderStatus.AllStatus
         End Select
 
         ' Get selected dates so we can use them in a background worker
@@ -73,7 +73,7 @@ Public Class frmDownloadATPOs
 
         ' With "Submitted" this reads "Downloading submitted purchase orders raised between …".
         ' With All, the status word and its space are left out.
-        lblStatus.Text = "Downloading " & If(_status = clsAutotaskDownloadTables.PurchaseOrderStatus.StatusAll, "", cboStatus.Text.ToLower & " ") &
+        lblStatus.Text = "Downloading " & If(_status = clsAutotaskDownloadTables.PurchaseOrderStatus.AllStatus, "", cboStatus.Text.ToLower & " ") &
                          "purchase orders raised between " & _dateFrom.ToString(DateDisplayFormat) &
                          " and " & _dateTo.ToString(DateDisplayFormat) & " from Autotask."
 

@@ -191,15 +191,15 @@ Partial Public Class frmOptions
 		' cases leaves Settings.SyncPOStatus at its previous value.
 		Select Case cboAutoSyncPOStatus.Text
 			Case "All"
-				Settings.SyncPOStatus = clsItemSyncer.PurchaseOrderStatuses.All
+				Settings.SyncPOStatus = clsAutotaskDownloadTables.PurchaseOrderStatus.AllStatus
 			Case "New"
-				Settings.SyncPOStatus = clsItemSyncer.PurchaseOrderStatuses.[New]
+				Settings.SyncPOStatus = clsAutotaskDownloadTables.PurchaseOrderStatus.NewStatus
 			Case "Submitted"
-				Settings.SyncPOStatus = clsItemSyncer.PurchaseOrderStatuses.Submitted
+				Settings.SyncPOStatus = clsAutotaskDownloadTables.PurchaseOrderStatus.SubmittedStatus
 			Case "Received Partial"
-				Settings.SyncPOStatus = clsItemSyncer.PurchaseOrderStatuses.ReceivedPartial
+				Settings.SyncPOStatus = clsAutotaskDownloadTables.PurchaseOrderStatus.ReceivedPartialStatus
 			Case "Received Full"
-				Settings.SyncPOStatus = clsItemSyncer.PurchaseOrderStatuses.ReceivedFull
+				Settings.SyncPOStatus = clsAutotaskDownloadTables.PurchaseOrderStatus.ReceivedFullStats
 		End Select
 
 		' Nothing set above is persisted until this call.
@@ -407,15 +407,15 @@ Partial Public Class frmOptions
 		' The reverse of the caption mapping in btnOK_Click; a stored value outside these five
 		' cases leaves the combo's text unchanged.
 		Select Case Settings.SyncPOStatus
-			Case clsItemSyncer.PurchaseOrderStatuses.All
+			Case clsAutotaskDownloadTables.PurchaseOrderStatus.AllStatus
 				cboAutoSyncPOStatus.Text = "All"
-			Case clsItemSyncer.PurchaseOrderStatuses.[New]
+			Case clsAutotaskDownloadTables.PurchaseOrderStatus.NewStatus
 				cboAutoSyncPOStatus.Text = "New"
-			Case clsItemSyncer.PurchaseOrderStatuses.Submitted
+			Case clsAutotaskDownloadTables.PurchaseOrderStatus.SubmittedStatus
 				cboAutoSyncPOStatus.Text = "Submitted"
-			Case clsItemSyncer.PurchaseOrderStatuses.ReceivedPartial
+			Case clsAutotaskDownloadTables.PurchaseOrderStatus.ReceivedPartialStatus
 				cboAutoSyncPOStatus.Text = "Received Partial"
-			Case clsItemSyncer.PurchaseOrderStatuses.ReceivedFull
+			Case clsAutotaskDownloadTables.PurchaseOrderStatus.ReceivedFullStats
 				cboAutoSyncPOStatus.Text = "Received Full"
 		End Select
 

@@ -190,7 +190,7 @@ Namespace atws16
     Public Class ATWSResponse
         Public Property ReturnCode As Integer
         Public Property EntityResults As Entity()
-        Public Property Errors As ATWSError() = New ATWSError() {}
+        Public Property Errors As New List(Of ATWSError)
     End Class
 
     <System.SerializableAttribute(),  _
@@ -217,6 +217,8 @@ Namespace atws16
         Public Property ReferenceEntityType As String
         Public Property IsPickList As Boolean
         Public Property PicklistValues As PickListValue()
+        Public Property DefaultValue As String
+        Public Property PicklistParentValueField As String
     End Class
 
     <System.Xml.Serialization.XmlRootAttribute([Namespace]:="http://autotask.net/ATWS/v1_6/", IsNullable:=False),  _
