@@ -1,9 +1,12 @@
 Imports DraraVik
 
+' The program keeps its settings and grids in shared globals, so tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' Runs clsSage50 on a copy of the Sage stand-in's sample data folder.
 Public Class SageTests
 
-    Private Shared Function Connected() As clsSage50
+    Friend Shared Function Connected() As clsSage50
         Dim strData As String = IO.Path.Combine(IO.Path.GetTempPath, "sage-" & Guid.NewGuid.ToString("N"))
         IO.Directory.CreateDirectory(strData)
         For Each strFile In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "Sage50", "SampleData"))
@@ -33,6 +36,34 @@ Public Class SageTests
         Assert.Equal("ACME011", sage.SuggestNewAccountCode("Acme01 Trading"))
         Assert.Equal("ACME01", sage.SuggestNewAccountCode("Acme01 Trading", True))
         sage.Disconnect()
+    End Sub
+
+End Class
+
+Public Class SagePostTests
+
+    <Fact>
+    Public Sub SendsSelectedInvoicesToSage()
+        Dim sage As clsSage50 = SageTests.Connected()
+        SageInvoices = New clsSageInv
+        Assert.True(SageInvoices.Connect(False, True))
+        dtOutput = New DataTable
+        For Each strColumn In {"id", "SageInvoiceNumber", "InvoiceDate", "ToInclude", "AccountCode", "AccountID", "CompanyName", "ContactName", "Address1", "Address2", "Town", "County", "PostCode", "CountryCode", "Telephone", "Fax", "Email", "OrderID", "OrderNo", "OrderDate", "ProductCode", "Description", "Details", "Comment1", "Comment2", "Quantity", "Cost", "Price", "TaxCode", "NominalCode", "ItemType", "DepartmentCode", "PaymentDueInDays", "ForeignCurrencySymbol", "ForeignCurrencyName", "ForeignCurrencyAmount", "ExchangeRate", "Analysis1"}
+            dtOutput.Columns.Add(strColumn)
+        Next
+        dtOutput.Columns("ToInclude").DataType = GetType(Boolean)
+        For Each line In {({"101", "LAPTOP", "Laptop 14 inch", "2", "899.00"}), ({"101", "S1", "Setup", "1", "50.00"}), ({"102", "S1", "Support", "3", "40.00"})}
+            dtOutput.Rows.Add(line(0), "", Now.Date.ToShortDateString, True, "ACME01", "1", "Acme Trading Ltd", "", "1 High Street", "", "Leeds", "", "LS1 1AA", "GB", "", "", "", "", "", "", line(1), line(2), line(2), "", "", line(3), "0", line(4), "1", "4000", "0", "", "30", "", "", "", "", "")
+        Next
+        Dim bar As New ToolStripProgressBar
+        Assert.True(SageInvoices.SendToSage(dtOutput, bar, Now.Date, New ToolStripStatusLabel, True))
+        ' Two invoices, numbered on from the data, with their three lines at the control record's tax rate.
+        Dim invoices As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "INVOICES.TXT"))
+        Assert.Equal(3, invoices.Length)
+        Assert.Contains(vbTab & "ACME01" & vbTab, invoices(2))
+        Dim items As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "INVOICES_ITEMS.TXT"))
+        Assert.Equal(4, items.Length)
+        Assert.All(items.Skip(1), Sub(l) Assert.Contains(vbTab & "20.00" & vbTab, l))
     End Sub
 
 End Class

@@ -208,7 +208,7 @@ Namespace SageDataObject260
         Friend ReadOnly Columns As New List(Of String)
         Friend ReadOnly Rows As New List(Of Dictionary(Of String, Object))
 
-        Friend Sub New(strFile As String)
+        Friend Sub New(strFile As String, Optional blnNumbers As Boolean = True)
             FileName = strFile
             If Not File.Exists(strFile) Then Return
             Dim lines As String() = File.ReadAllLines(strFile)
@@ -218,7 +218,14 @@ Namespace SageDataObject260
                 Dim parts As String() = strLine.Split(ControlChars.Tab)
                 Dim row As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
                 For n As Integer = 0 To Columns.Count - 1
-                    row(Columns(n)) = If(n < parts.Length, parts(n), "")
+                    Dim strValue As String = If(n < parts.Length, parts(n), "")
+                    ' Rates, prices, the currency number and the item type are read as numbers, as in Sage;
+                    ' posted lines keep the text that the program wrote.
+                    If blnNumbers AndAlso IsNumeric(strValue) AndAlso (Columns(n).EndsWith("_RATE") OrElse Columns(n).EndsWith("_PRICE") OrElse Columns(n) = "CURRENCY" OrElse Columns(n) = "ITEM_TYPE") Then
+                        row(Columns(n)) = Double.Parse(strValue, Globalization.CultureInfo.InvariantCulture)
+                    Else
+                        row(Columns(n)) = strValue
+                    End If
                 Next
                 Rows.Add(row)
             Next
@@ -411,7 +418,7 @@ Namespace SageDataObject260
                 Return ws.Engine.Fail(103, "Account reference '" & strAccount & "' not found")
             End If
             If objItems.List.Count = 0 Then Return ws.Engine.Fail(104, "The document has no items")
-            Dim table As New Table(Path.Combine(ws.DataPath, strFile))
+            Dim table As New Table(Path.Combine(ws.DataPath, strFile), False)
             Dim strNumber As String = objHeader.Item(strNumberField).Value.ToString.Trim
             If Val(strNumber) = 0 Then
                 strNumber = (table.Rows.Select(Function(r) Val(r(strNumberField))).DefaultIfEmpty(0).Max + 1).ToString
@@ -422,7 +429,7 @@ Namespace SageDataObject260
             If strFile = "INVOICES.TXT" Then objHeader.Item("INVOICE_TYPE").Value = Type.ToString
             table.Rows.Add(New Dictionary(Of String, Object)(objHeader.Values, StringComparer.OrdinalIgnoreCase))
             table.Save()
-            Dim items As New Table(Path.Combine(ws.DataPath, strFile.Replace(".TXT", "_ITEMS.TXT")))
+            Dim items As New Table(Path.Combine(ws.DataPath, strFile.Replace(".TXT", "_ITEMS.TXT")), False)
             For Each item As PostItem In objItems.List
                 Dim row As New Dictionary(Of String, Object)(item.Fields.Values, StringComparer.OrdinalIgnoreCase)
                 row(strNumberField) = strNumber
