@@ -1781,7 +1781,6 @@ Module modImportData
         If dtInvoices.Columns.Count > 1 Then
             For Each row As DataRow In dtInvoices.Rows
                 Dim strTicketCode As String
-                Dim adapt As New OleDbCommandBuilder(daOutput)
                 Dim newRow As DataRow
                 newRow = dtOutput.NewRow
                 strTicketCode = ""
@@ -2011,7 +2010,7 @@ Module modImportData
 
                 ' Column 80, when present, supplies the invoice date; the order date stays
                 ' datInvoiceDate.
-                If row(80).ToString <> "" Then
+                If dtInvoices.Columns.Count > 80 AndAlso row(80).ToString <> "" Then
                     newRow("InvoiceDate") = row(80)
                 Else
                     newRow("InvoiceDate") = ""
@@ -2308,10 +2307,8 @@ Module modImportData
     End Sub
 
     ''' <summary>
-    ''' Reads a whole delimited text file into a DataTable through the Jet text OLE DB provider,
-    ''' treating the folder as the database and the file name as the table. HDR says whether the
-    ''' first line holds column names, and IMEX=1 asks the provider to return mixed-content columns
-    ''' as text. The adapter is kept in daOutput, and a missing file or any read error is logged and
+    ''' Reads a whole comma-separated text file into a DataTable of text columns. bHasHeader says
+    ''' whether the first line holds column names. A missing file or any read error is logged and
     ''' rethrown.
     ''' </summary>
     Public Function LoadCSVFile(ByVal strFilename As String, ByVal bHasHeader As Boolean) As DataTable
@@ -2323,36 +2320,20 @@ Module modImportData
             If System.IO.File.Exists(strFilename) = False Then
                 Throw New System.Exception("ERROR: File does not exist (or not enough rights) on the given location!")
             End If
-            Dim strFolder As String = Path.GetDirectoryName(strFilename)
-            Dim strFile As String = Path.GetFileName(strFilename)
-            Dim strConnection As String = ""
-
-            If bHasHeader = True Then
-                ' The file name is bracketed in the SELECT so names containing spaces or dots are
-                ' accepted as a table name.
-                strConnection = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strFolder & ";Extended Properties=""text;HDR=Yes;IMEX=1;FMT=Delimited"""
-            Else
-                strConnection = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strFolder & ";Extended Properties=""text;HDR=No;IMEX=1;FMT=Delimited"""
-            End If
             Dim dsReturn As New DataTable
-
-            Using adoConn As New OleDbConnection(strConnection)
-                Using adoCmd As New OleDbCommand("select * from [" & strFile & "]", adoConn)
-                    daOutput = New OleDbDataAdapter(adoCmd)
-                    Try
-                        adoConn.Open()
-                        daOutput.Fill(dsReturn)
-                        adoConn.Close()
-                        adoCmd.Dispose()
-                        adoConn.Dispose()
-                    Catch ex As Exception
-                        Throw ex
-                    Finally
-                        If adoConn.State = ConnectionState.Open Then
-                            adoConn.Close()
-                        End If
-                    End Try
-                End Using
+            ' Read as text; without a header row the columns are named F1, F2 and so on.
+            Using parser As New FileIO.TextFieldParser(strFilename)
+                parser.SetDelimiters(",")
+                Do Until parser.EndOfData
+                    Dim fields As String() = parser.ReadFields()
+                    If dsReturn.Columns.Count = 0 Then
+                        For n As Integer = 1 To fields.Length
+                            dsReturn.Columns.Add(If(bHasHeader, fields(n - 1), "F" & n))
+                        Next
+                        If bHasHeader Then Continue Do
+                    End If
+                    dsReturn.Rows.Add(fields)
+                Loop
             End Using
             LogInfo("LoadCSVFile Completed OK, lines imported=" & dsReturn.Rows.Count)
             Return dsReturn

@@ -1,0 +1,113 @@
+Imports DraraVik
+
+' frmMain's import, export and selection jobs, run the way ImportFile, ExportFile and the
+' Invoice menu join them, on files made here.
+Public Class ImportExportTests
+
+    ' One line of an Autotask invoice CSV (86 columns): charge type in 19, hours in 46, quantity
+    ' in 30, total in 47; the address holds a comma inside its quotes.
+    ' Autotask exports 80 or 86 columns; each test starts with 86.
+    Private intColumns As Integer = 86
+
+    Private Function AutotaskLine(strId As String, strType As String, strQuantity As String, strTotal As String) As String
+        Dim fields(intColumns - 1) As String
+        For n As Integer = 0 To intColumns - 1
+            fields(n) = ""
+        Next
+        fields(0) = strId : fields(2) = "1" : fields(3) = "ACME01" : fields(9) = "Acme Trading Ltd"
+        fields(11) = "Printer fault" : fields(19) = strType : fields(30) = strQuantity : fields(46) = strQuantity
+        fields(47) = strTotal : fields(49) = "Network cable" : fields(71) = "Acme Trading Ltd"
+        fields(72) = """Unit 2, 1 High Street""" : fields(74) = "Leeds" : fields(77) = "United Kingdom"
+        Return String.Join(",", fields)
+    End Function
+
+    Private Function ImportAutotaskCsv(ParamArray lines As String()) As DataTable
+        Dim strFile As String = IO.Path.GetTempFileName
+        IO.File.WriteAllLines(strFile, {String.Join(",", Enumerable.Range(0, intColumns).Select(Function(n) "Column" & n))}.Concat(lines))
+        Settings = New clsSettings With {.DefaultNominalCode = "4000"}
+        dtInvoices = LoadCSVFile(strFile, True)
+        Assert.Equal(intColumns, dtInvoices.Columns.Count)
+        datInvoiceDate = #3/1/2026#
+        GroupContractItems()
+        ConvertCSVDataset()
+        Return dtOutput
+    End Function
+
+    <Fact>
+    Public Sub ImportsAutotaskCsvAsInvoiceLines()
+        Dim dt As DataTable = ImportAutotaskCsv(AutotaskLine("T200", "Labor", "2", "120"), AutotaskLine("T100", "Ticket Cost", "3", "30"), AutotaskLine("T100", "Labor", "-1", "45"))
+        Assert.Equal({"T100", "T100", "T200"}, dt.DefaultView.Cast(Of DataRowView).Select(Function(r) r("id").ToString))
+        Dim labour As DataRow = dt.Select("id='T200'")(0)
+        Assert.Equal({"LAB", "2", "60", "Unit 2, 1 High Street", "GB", "4000", "01-03-2026"},
+                     {labour("ProductCode"), labour("Quantity"), labour("Price"), labour("Address1"), labour("CountryCode"), labour("NominalCode"), labour("OrderDate")})
+        Assert.Equal({"HARDWARE", "10"}, {dt.Select("id='T100' AND ItemType='1'")(0)("ProductCode"), dt.Select("id='T100' AND ItemType='1'")(0)("Price")})
+        ' A credit of one hour totalling 45 keeps a positive price against the negative quantity.
+        Assert.Equal("45", dt.Select("id='T100' AND ItemType='2'")(0)("Price"))
+    End Sub
+
+    <Fact>
+    Public Sub ImportsEightyColumnCsvWithoutInvoiceDate()
+        intColumns = 80
+        Dim dt As DataTable = ImportAutotaskCsv(AutotaskLine("T400", "Labor", "1", "50"))
+        Assert.Equal({"T400", ""}, {dt.Rows(0)("id"), dt.Rows(0)("InvoiceDate")})
+    End Sub
+
+    <Fact>
+    Public Sub MalformedAmountStopsTheImport()
+        Assert.Throws(Of InvalidCastException)(Sub() ImportAutotaskCsv(AutotaskLine("T1", "Labor", "two", "120")))
+    End Sub
+
+    <Fact>
+    Public Sub ExportsCsvThatReadsBack()
+        Dim dt As DataTable = ImportAutotaskCsv(AutotaskLine("T300", "Ticket Cost", "2", "30"))
+        Dim strFile As String = IO.Path.GetTempFileName
+        ExportDatasetToCsv(True, strFile, dt)
+        Dim back As DataTable = LoadCSVFile(strFile, True)
+        Assert.Equal(dt.Columns.Count, back.Columns.Count)
+        ' Commas inside values are written as periods.
+        Assert.Equal({"T300", "Unit 2. 1 High Street", "15"}, {back.Rows(0)("id"), back.Rows(0)("Address1"), back.Rows(0)("Price")})
+    End Sub
+
+    <Fact>
+    Public Sub ExportsXeroCsv()
+        Dim xero As New clsXero
+        Dim row As DataRow = xero.dt.NewRow
+        row("ContactName") = "Acme ""North"" Ltd"
+        row("InvoiceNumber") = "T300"
+        row("UnitAmount") = 15
+        xero.dt.Rows.Add(row)
+        Dim strFile As String = IO.Path.GetTempFileName
+        Assert.True(xero.SaveCSV(strFile))
+        Dim lines As String() = IO.File.ReadAllLines(strFile)
+        Assert.Equal(2, lines.Length)
+        Assert.StartsWith("""ContactName"",""EmailAddress"",", lines(0))
+        Assert.StartsWith("""Acme """"North"""" Ltd"",", lines(1))
+        Assert.Contains(",""T300"",", lines(1))
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceMenuSelectsAndUnselectsRows()
+        ImportAutotaskCsv(AutotaskLine("T1", "Labor", "1", "50"), AutotaskLine("T2", "Labor", "1", "70"))
+        Autotask = New clsAutotaskDownloadTables
+        ' A cached icon list keeps the grid from connecting to Autotask for the account icons.
+        Dim icons As New DataTable
+        icons.Columns.Add("id")
+        icons.Rows.Add("1")
+        Autotask.SaveCachedTable("ClassificationIcon", icons)
+        Using form As New frmMain
+            Dim handle As IntPtr = form.Handle
+            Dim Run = Sub(strName As String) GetType(frmMain).GetMethod(strName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
+            GetType(frmMain).GetMethod("ShowOutputTableInvoices", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, Nothing)
+            Assert.Equal(2, form.grdOutput.Rows.Count)
+            Run("mnuInvoiceUnSelectAll_Click")
+            Assert.All(dtOutput.Rows.Cast(Of DataRow), Sub(r) Assert.False(CBool(r("ToInclude"))))
+            form.grdOutput.ClearSelection()
+            form.grdOutput.Rows(1).Selected = True
+            Run("mnuInvoiceSelect_Click")
+            Assert.Equal({False, True}, dtOutput.Rows.Cast(Of DataRow).Select(Function(r) CBool(r("ToInclude"))))
+            Run("mnuImportSelectAll_Click")
+            Assert.All(dtOutput.Rows.Cast(Of DataRow), Sub(r) Assert.True(CBool(r("ToInclude"))))
+        End Using
+    End Sub
+
+End Class
