@@ -135,6 +135,9 @@ Public Class clsInternetConnected
             Else
                 Return False
             End If
+        Catch ex As DllNotFoundException
+            ' Without wininet (Mono), a network interface that is up counts as connected.
+            Return System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable()
         Catch ex As Exception
             Throw ex
         Finally

@@ -263,8 +263,8 @@ Public Class clsAutotask
                 cred = New System.Net.NetworkCredential(Settings.AutotaskUsername, Settings.AutotaskPassword)
 
                 '2022/23 Update:
-                'Now hardcode the URL to the Zone URL - see API Documentation > PLEASE DO NOT USE THE API URL IN ANY OF YOUR SOFTWARE
-                myATWS.Url = "https://webservices.autotask.net/atservices/1.6/atws.asmx"
+                'Now set the URL to the Zone URL - see API Documentation > PLEASE DO NOT USE THE API URL IN ANY OF YOUR SOFTWARE
+                myATWS.Url = Settings.AutotaskZoneURL
                 Dim ZoneCC As New System.Net.CredentialCache()
                 ' CredentialCache entries are keyed by URI, so the Basic credentials are
                 ' registered for this exact lookup URL and would not apply to a different host.

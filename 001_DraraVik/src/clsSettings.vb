@@ -34,6 +34,8 @@ Public Class clsSettings
         End Set
     End Property
 
+    ' The zone-lookup URL that ConnectToAT asks first (settings key AutotaskZoneURL).
+    Property AutotaskZoneURL As String = "https://webservices.autotask.net/atservices/1.6/atws.asmx"
     Property DebugXML As Boolean = False
     Property AutotaskUsername As String
     Property AutotaskPassword As String
@@ -326,6 +328,7 @@ Public Class clsSettings
             ' a settings file from an older run still loads. Values are converted implicitly to
             ' each property's type.
             AutotaskAPI_URL = AppSettings.GetSetting("DraraVik_atws_ATWS", "https://webservices4.autotask.net/atservices/1.6/atws.asmx")
+            AutotaskZoneURL = AppSettings.GetSetting("AutotaskZoneURL", AutotaskZoneURL)
             ' Stored passwords are encrypted by SaveSettings; a missing key yields an empty string
             ' passed to decryptString.
             AutotaskPassword = clsE.decryptString(AppSettings.GetSetting("AutotaskPassword", ""))

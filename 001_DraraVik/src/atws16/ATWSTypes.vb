@@ -156,6 +156,10 @@ Namespace atws16
      System.Xml.Serialization.XmlIncludeAttribute(GetType(TicketChecklistItem)),  _
      System.Xml.Serialization.XmlIncludeAttribute(GetType(TicketChecklistLibrary)),  _
      System.Xml.Serialization.XmlIncludeAttribute(GetType(TicketCost)),  _
+     System.Xml.Serialization.XmlIncludeAttribute(GetType(Ticket)),  _
+     System.Xml.Serialization.XmlIncludeAttribute(GetType(AllocationCode)),  _
+     System.Xml.Serialization.XmlIncludeAttribute(GetType(Invoice)),  _
+     System.Xml.Serialization.XmlIncludeAttribute(GetType(Role)),  _
      System.Xml.Serialization.XmlIncludeAttribute(GetType(TicketHistory)),  _
      System.Xml.Serialization.XmlIncludeAttribute(GetType(TicketNote)),  _
      System.Xml.Serialization.XmlIncludeAttribute(GetType(TicketRmaCredit)),  _

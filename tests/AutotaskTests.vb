@@ -1,0 +1,105 @@
+Imports DraraVik
+
+' The Autotask jobs through clsAutotask and clsAutotaskDownloadTables against the SOAP stand-in.
+Public Class AutotaskTests
+    Implements IDisposable
+
+    Private ReadOnly listener As Net.HttpListener
+    Private ReadOnly smtp As Net.Sockets.TcpListener
+    Private ReadOnly strDataFile As String = IO.Path.GetTempFileName
+    Private ReadOnly strMailFolder As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N"))
+
+    ' Each test starts the stand-in on its own copy of the data and connects as the program does.
+    Public Sub New()
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "AutotaskServer", "AutotaskData.xml"), strDataFile, True)
+        listener = AutotaskServer.AutotaskServer.Start("http://localhost:18093/", strDataFile)
+        Settings = New clsSettings
+        Settings.LoadSettings()
+        Settings.AutotaskUsername = "api@acme.example" : Settings.AutotaskPassword = "Secret-1"
+        Settings.AutotaskZoneURL = "http://localhost:18093/atservices/1.6/atws.asmx"
+        ' Messages go by e-mail to the SMTP stand-in, where the tests read them.
+        smtp = SmtpServer.SmtpServer.Start(18025, strMailFolder)
+        Settings.SMTPServer = "localhost" : Settings.SMTPPort = "18025"
+        Settings.EmailFrom = "draravik@acme.example" : Settings.EmailTo = "accounts@acme.example"
+        MessagePrompt.SendEmail = True
+        Autotask = New clsAutotaskDownloadTables
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        listener.Stop()
+        smtp.Stop()
+        MessagePrompt.SendEmail = False
+    End Sub
+
+    Private Function Messages() As String
+        Return String.Join(vbCrLf, IO.Directory.GetFiles(strMailFolder).OrderBy(Function(f) f).Select(Function(f) IO.File.ReadAllText(f)))
+    End Function
+
+    <Fact>
+    Public Sub DownloadsInvoicesWithTheirLinesAndMarksThemPosted()
+        Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
+        ' The voided invoice and the one after the range stay out.
+        Assert.Equal({"3001", "3002"}, dtOutput.DefaultView.ToTable(True, "id").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Dim switchLine As DataRow = dtOutput.Select("id='3002' AND Quantity='2' AND Price='180'").Single()
+        Assert.Equal({"HARB01", "Harbour Logistics", "GB", "14"}, {switchLine("AccountCode"), switchLine("CompanyName"), switchLine("CountryCode"), switchLine("PaymentDueInDays")})
+
+        For Each row As DataRow In dtOutput.Rows
+            row("SageInvoiceNumber") = "S" & row("id").ToString
+        Next
+        Assert.True(Autotask.MarkInvoicesAsInvoiced(#3/31/2026#, New ToolStripProgressBar))
+        Dim invoice As XElement = XDocument.Load(strDataFile).Descendants("row").Single(Function(r) r.@id = "3002" AndAlso r.Parent.@name = "Invoice")
+        Assert.Equal({"S3002", "2026-03-31T00:00:00"}, {invoice.@InvoiceNumber, invoice.@WebServiceDate})
+
+        ' Posted invoices are not downloaded again.
+        Assert.False(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", False))
+        Assert.Contains("Could not find any invoices that have not been billed between these dates.", Messages())
+    End Sub
+
+    <Fact>
+    Public Sub DownloadsPurchaseOrdersAndSavesTheSagePONumber()
+        Assert.True(Autotask.DownloadFullPurchaseOrders(#3/1/2026#, #3/31/2026#, clsAutotaskDownloadTables.PurchaseOrderStatus.AllStatus))
+        POs.dtPurchaseOrders = New clsConvertDatatable().PurchaseOrdersDatatable(Autotask.dsAutotaskDownload)
+        ' The cancelled order stays out; each order line is a row.
+        Assert.Equal({"9001", "9001", "9002"}, POs.dtPurchaseOrders.Select("", "id").Select(Function(r) r("id").ToString))
+
+        For Each row As DataRow In POs.dtPurchaseOrders.Rows
+            row("SagePONumber") = "P" & row("id").ToString
+        Next
+        Assert.True(Autotask.SavePOsBackToAutotask(New ToolStripProgressBar))
+        Dim orders = XDocument.Load(strDataFile).Descendants("row").Where(Function(r) r.Parent.@name = "PurchaseOrder")
+        ' Only orders in New status take the number, after a warning about the others.
+        Assert.Equal({"P9001", Nothing}, {orders.Single(Function(r) r.@id = "9001").@ExternalPONumber, orders.Single(Function(r) r.@id = "9002").@ExternalPONumber})
+        Assert.Contains("We will skip updating all Purchase Orders not set as New.", Messages())
+    End Sub
+
+    <Fact>
+    Public Sub ReadsTablesFieldsAndQueries()
+        Assert.Contains("Invoice", Autotask.DownloadEntityTableNames())
+        Dim fields As DataTable = Autotask.DownloadEntityTable("PurchaseOrder")
+        Dim status As DataRow = fields.Select("name='Status'").Single()
+        Assert.Equal({"integer", "New: 1 . Submitted: 2 . Received Partial: 3 . Received Full: 4 . Cancel: 5 . "}, {status("type"), status("picklistvalues")})
+        Assert.Equal({"SageAccountCode"}, Autotask.GetUDFFields("Account").Rows.Cast(Of DataRow).Select(Function(r) r("name").ToString))
+        Assert.True(Autotask.CheckUserIsAPIUser("api@acme.example"))
+        Assert.False(Autotask.CheckUserIsAPIUser("jsmith@acme.example"))
+
+        ' The XML query of frmATFireXML: conditions with OR, user-defined fields as columns.
+        Dim accounts As DataTable = Autotask.ReturnXLMQuery("<condition><field>City<expression op=""beginswith"">hu</expression></field></condition><condition operator=""OR""><field>AccountType<expression op=""equals"">7</expression></field></condition>", "Account")
+        Assert.Equal({"175", "176"}, accounts.Rows.Cast(Of DataRow).Select(Function(r) r("id").ToString))
+        Assert.Equal("HARB01", accounts.Rows(0)("SageAccountCode"))
+    End Sub
+
+    <Fact>
+    Public Sub QueryErrorsAndWrongLogOnGiveTheirMessages()
+        Assert.Equal(0, Autotask.ReturnXLMQuery("<field>NoSuchField<expression op=""equals"">1</expression></field>", "Account").Rows.Count)
+        Assert.Contains("Problem downloading the Autotask Account table", Messages())
+
+        Settings.AutotaskPassword = "wrong"
+        Assert.False(Autotask.ConnectToAT())
+        Assert.Contains("please check your Autotask credentials", Messages())
+
+        Settings.AutotaskUsername = "nobody@acme.example"
+        Assert.False(Autotask.ConnectToAT())
+        Assert.Contains("There was an error identifying your Autotask Zone", Messages())
+    End Sub
+
+End Class
