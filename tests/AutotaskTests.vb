@@ -73,6 +73,22 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub SendsDownloadedPurchaseOrdersToSage()
+        Assert.True(Autotask.DownloadFullPurchaseOrders(#3/1/2026#, #3/31/2026#, clsAutotaskDownloadTables.PurchaseOrderStatus.NewStatus))
+        POs.dtPurchaseOrders = New clsConvertDatatable().PurchaseOrdersDatatable(Autotask.dsAutotaskDownload)
+        SageTests.Connected()
+        Dim pop As New clsSagePOP
+        Assert.True(pop.Connect(False, True))
+        Assert.True(pop.SendPOsToSage(POs.dtPurchaseOrders, New ToolStripProgressBar, #3/31/2026#, New ToolStripStatusLabel, True))
+        ' One order with its two lines, for the supplier that the Autotask vendor account names.
+        Dim orders As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "POP.TXT"))
+        Assert.Equal(2, orders.Length)
+        Assert.Contains(vbTab & "NORTH01" & vbTab, orders(1))
+        Assert.Equal(3, IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "POP_ITEMS.TXT")).Length)
+        Assert.NotEqual("", POs.dtPurchaseOrders.Rows(0)("SagePONumber").ToString)
+    End Sub
+
+    <Fact>
     Public Sub ReadsTablesFieldsAndQueries()
         Assert.Contains("Invoice", Autotask.DownloadEntityTableNames())
         Dim fields As DataTable = Autotask.DownloadEntityTable("PurchaseOrder")

@@ -244,7 +244,7 @@ Namespace SageDataObject260
             Next
             lines.Add(String.Join(ControlChars.Tab, Columns))
             For Each row In Rows
-                lines.Add(String.Join(ControlChars.Tab, Columns.Select(Function(c) If(row.ContainsKey(c), CStr(row(c)).Replace(ControlChars.Tab, " ").Replace(vbCr, " ").Replace(vbLf, " "), ""))))
+                lines.Add(String.Join(ControlChars.Tab, Columns.Select(Function(c) If(row.ContainsKey(c), Convert.ToString(row(c)).Replace(ControlChars.Tab, " ").Replace(vbCr, " ").Replace(vbLf, " "), ""))))
             Next
             File.WriteAllLines(FileName, lines)
         End Sub
