@@ -20,20 +20,21 @@ Public Class SettingsReportTests
         smtp.Stop()
     End Sub
 
-    ' Runs the job while a timer answers each message box that it opens, and counts them.
-    Private Shared Function MessageBoxesDuring(job As Action) As Integer
-        Dim intCount As Integer = 0
+    ' Runs the job while a timer closes each message box that it opens, and returns their texts
+    ' (Mono's message box keeps its text in msgbox_text).
+    Private Shared Function MessageBoxesDuring(job As Action) As List(Of String)
+        Dim texts As New List(Of String)
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick, Sub()
                                        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                                           intCount += 1
+                                           texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                                            f.Close()
                                        Next
                                    End Sub
             timer.Start()
             job()
         End Using
-        Return intCount
+        Return texts
     End Function
 
     <Fact>
@@ -51,10 +52,10 @@ Public Class SettingsReportTests
     Public Sub RestoresABackupAndRefusesAFileThatIsNotOne()
         Dim strBackup As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N") & ".bak")
         Settings.DefaultNominalCode = "4200"
-        Assert.Equal(1, MessageBoxesDuring(Sub() Settings.BackupSettings(strBackup)))
+        Assert.Equal({"Backup Created"}, MessageBoxesDuring(Sub() Settings.BackupSettings(strBackup)))
         Settings.DefaultNominalCode = "4300"
         Settings.SaveSettings()
-        Assert.Equal(1, MessageBoxesDuring(Sub() Settings.RestoreSettings(strBackup)))
+        Assert.Equal({"Backup Restored"}, MessageBoxesDuring(Sub() Settings.RestoreSettings(strBackup)))
         Assert.Equal("4200", Settings.DefaultNominalCode)
 
         IO.File.WriteAllText(strBackup, "not a backup")
@@ -75,8 +76,21 @@ Public Class SettingsReportTests
 
         ' A blank SMTP server sends nothing and says so.
         Settings.SMTPServer = ""
-        Assert.Equal(1, MessageBoxesDuring(Sub() report.EmailReportIfNeeded()))
+        Assert.StartsWith("There was an error sending the email", MessageBoxesDuring(Sub() report.EmailReportIfNeeded()).Single())
         Assert.Single(IO.Directory.GetFiles(strMailFolder))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckSaysThisCopyWasNotInstalledWithTheInstaller()
+        ' Velopack starts as the program starts it; the check at start then returns without a
+        ' window, and the Help menu's check answers once.
+        StartVelopack()
+        Assert.Empty(MessageBoxesDuring(Sub() Assert.False(ApplyUpdateAtStartup(Nothing))))
+        Using form As New frmMain
+            Dim handle As IntPtr = form.Handle
+            Assert.Equal({"This copy of DraraVik was not installed with the installer, so it cannot be updated automatically."},
+                         MessageBoxesDuring(Sub() GetType(frmMain).GetMethod("mnuHelpUpdate_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})))
+        End Using
     End Sub
 
 End Class
