@@ -89,6 +89,29 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub EditedInvoiceShowsInTheGrid()
+        Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
+        ImportExportTests.WithInvoicesShown(
+            Sub(form, Run)
+                form.grdOutput.ClearSelection()
+                form.grdOutput.Rows(1).Selected = True
+                ' The user renames the customer in frmInvoice and presses OK.
+                Using timer As New Timer With {.Interval = 100}
+                    AddHandler timer.Tick, Sub()
+                                               For Each dialog In Application.OpenForms.OfType(Of frmInvoice).ToList()
+                                                   dialog.txtAccountName.Text = "Acme North"
+                                                   dialog.btnOK.PerformClick()
+                                               Next
+                                           End Sub
+                    timer.Start()
+                    Run("EditInvoiceToolStripMenuItem1_Click")
+                End Using
+                Assert.All(dtOutput.Select("id='3002'"), Sub(r) Assert.Equal("Acme North", r("CompanyName")))
+                Assert.Contains("Acme North", form.grdOutput.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).Select(Function(c) Convert.ToString(c.Value)))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReadsTablesFieldsAndQueries()
         Assert.Contains("Invoice", Autotask.DownloadEntityTableNames())
         Dim fields As DataTable = Autotask.DownloadEntityTable("PurchaseOrder")

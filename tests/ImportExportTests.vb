@@ -85,10 +85,9 @@ Public Class ImportExportTests
         Assert.Contains(",""T300"",", lines(1))
     End Sub
 
-    <Fact>
-    Public Sub InvoiceMenuSelectsAndUnselectsRows()
-        ImportAutotaskCsv(AutotaskLine("T1", "Labor", "1", "50"), AutotaskLine("T2", "Labor", "1", "70"))
-        Autotask = New clsAutotaskDownloadTables
+    ' Shows the invoices of dtOutput in a new main window, as ImportFile and the download do, then
+    ' runs the job with a way to call the window's handlers.
+    Friend Shared Sub WithInvoicesShown(job As Action(Of frmMain, Action(Of String)))
         ' A cached icon list keeps the grid from connecting to Autotask for the account icons.
         Dim icons As New DataTable
         icons.Columns.Add("id")
@@ -96,18 +95,28 @@ Public Class ImportExportTests
         Autotask.SaveCachedTable("ClassificationIcon", icons)
         Using form As New frmMain
             Dim handle As IntPtr = form.Handle
-            Dim Run = Sub(strName As String) GetType(frmMain).GetMethod(strName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
-            GetType(frmMain).GetMethod("ShowOutputTableInvoices", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, Nothing)
+            Dim Run = Sub(strName As String) GetType(frmMain).GetMethod(strName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, If(strName.Contains("_"), {Nothing, EventArgs.Empty}, Nothing))
+            Run("ShowOutputTableInvoices")
             Assert.Equal(2, form.grdOutput.Rows.Count)
-            Run("mnuInvoiceUnSelectAll_Click")
-            Assert.All(dtOutput.Rows.Cast(Of DataRow), Sub(r) Assert.False(CBool(r("ToInclude"))))
-            form.grdOutput.ClearSelection()
-            form.grdOutput.Rows(1).Selected = True
-            Run("mnuInvoiceSelect_Click")
-            Assert.Equal({False, True}, dtOutput.Rows.Cast(Of DataRow).Select(Function(r) CBool(r("ToInclude"))))
-            Run("mnuImportSelectAll_Click")
-            Assert.All(dtOutput.Rows.Cast(Of DataRow), Sub(r) Assert.True(CBool(r("ToInclude"))))
+            job(form, Run)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceMenuSelectsAndUnselectsRows()
+        ImportAutotaskCsv(AutotaskLine("T1", "Labor", "1", "50"), AutotaskLine("T2", "Labor", "1", "70"))
+        Autotask = New clsAutotaskDownloadTables
+        WithInvoicesShown(
+            Sub(form, Run)
+                Run("mnuInvoiceUnSelectAll_Click")
+                Assert.All(dtOutput.Rows.Cast(Of DataRow), Sub(r) Assert.False(CBool(r("ToInclude"))))
+                form.grdOutput.ClearSelection()
+                form.grdOutput.Rows(1).Selected = True
+                Run("mnuInvoiceSelect_Click")
+                Assert.Equal({False, True}, dtOutput.Rows.Cast(Of DataRow).Select(Function(r) CBool(r("ToInclude"))))
+                Run("mnuImportSelectAll_Click")
+                Assert.All(dtOutput.Rows.Cast(Of DataRow), Sub(r) Assert.True(CBool(r("ToInclude"))))
+            End Sub)
     End Sub
 
 End Class

@@ -184,7 +184,8 @@ Public Class frmInvoice
                 End If
             Next
         End If
-        Me.Close()
+        ' OK tells StartEditInvoice and StartEditPO to rebuild the grid from the edited rows.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub DeleteToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DeleteToolStripMenuItem.Click

@@ -183,7 +183,8 @@ Public Class frmPurchaseOrder
                 End If
             Next
         End If
-        Me.Close()
+        ' OK tells StartEditInvoice and StartEditPO to rebuild the grid from the edited rows.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
 
