@@ -38,6 +38,31 @@ Public Class SageTests
         sage.Disconnect()
     End Sub
 
+    <Fact>
+    Public Sub AddSageCompanyChecksTheDataPathAndSavesTheCompany()
+        Connected().Disconnect()
+        Dim strData As String = Settings.SageDataPath
+        Settings.LoadSettings()
+        SageInvoices = New clsSageInv
+        Dim intCompanies As Integer = Settings.SageCompanies.Rows.Count
+        Using form As New frmAddSageCompany
+            form.Show()
+            form.txtCompany.Text = "Acme Trading" : form.txtSageUsername.Text = "MANAGER" : form.txtSageDataPath.Text = strData
+            Assert.Equal({"Test Connection Successful"}, SettingsReportTests.MessageBoxesDuring(Sub() form.btnTestConnection.PerformClick()))
+            form.txtSageDataPath.Text = IO.Path.GetTempPath
+            ' A folder without SETUP.DTA.
+            Assert.Equal({"Sage datapath Not valid, could not locate file SETUP.DTA please check datapath", "Connection Failed"},
+                         SettingsReportTests.MessageBoxesDuring(Sub() form.btnTestConnection.PerformClick()))
+
+            form.txtCompany.Text = ""
+            Assert.Equal({"Folder path, Company or username is not valid"}, SettingsReportTests.MessageBoxesDuring(Sub() form.btnSave.PerformClick()))
+            form.txtCompany.Text = "Acme Trading" : form.txtSageDataPath.Text = strData
+            form.btnSave.PerformClick()
+            Assert.Equal(intCompanies + 1, Settings.SageCompanies.Rows.Count)
+            Assert.Equal(strData, Settings.SageCompanies.Rows(intCompanies)("DataPath"))
+        End Using
+    End Sub
+
 End Class
 
 Public Class SagePostTests

@@ -22,7 +22,7 @@ Public Class SettingsReportTests
 
     ' Runs the job while a timer closes each message box that it opens, and returns their texts
     ' (Mono's message box keeps its text in msgbox_text).
-    Private Shared Function MessageBoxesDuring(job As Action) As List(Of String)
+    Friend Shared Function MessageBoxesDuring(job As Action) As List(Of String)
         Dim texts As New List(Of String)
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick, Sub()
