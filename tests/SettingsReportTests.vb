@@ -93,4 +93,20 @@ Public Class SettingsReportTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AutoSyncStopsAtTheLicenceCheck()
+        ' No registration server answers, so the licence cannot be checked and nothing is synced.
+        SmartRegister.clsRegistration2.ServerBaseURL = "http://localhost:18099/"
+        Autotask = New clsAutotaskDownloadTables
+        Try
+            Using form As New frmMain
+                Dim handle As IntPtr = form.Handle
+                GetType(frmMain).GetMethod("AutoSyncToolStripMenuItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
+                Assert.Matches("^Auto sync skipped at .+, the licence could not be checked$", form.slblStatus.Text)
+            End Using
+        Finally
+            SmartRegister.clsRegistration2.ServerBaseURL = Nothing
+        End Try
+    End Sub
+
 End Class
