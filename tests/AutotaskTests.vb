@@ -112,6 +112,24 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub DownloadsATableAndSavesItAsCsv()
+        Using form As New frmDownloadATTable
+            form.Show()
+            form.cboEntity.Text = "Account"
+            form.Button1.PerformClick()
+            ' Customer accounts only.
+            Assert.Equal({"174", "175"}, form.grdOutput.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("id").Value.ToString))
+            ' What Save does once its file dialog has a name.
+            Dim strFile As String = IO.Path.GetTempFileName
+            GetType(frmDownloadATTable).GetMethod("ExportDatatableToCsv", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {True, strFile})
+            Dim lines As String() = IO.File.ReadAllLines(strFile)
+            ' A header, a line an account, and the blank line that the last WriteLine adds.
+            Assert.Equal(4, lines.Length)
+            Assert.Contains("""Brightwell Dental""", lines(1))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadsTablesFieldsAndQueries()
         Assert.Contains("Invoice", Autotask.DownloadEntityTableNames())
         Dim fields As DataTable = Autotask.DownloadEntityTable("PurchaseOrder")
