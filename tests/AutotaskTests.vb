@@ -130,6 +130,19 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub OptionsTestTheAutotaskConnection()
+        Using form As New frmOptions
+            Dim Test = Function(strPassword As String)
+                           form.txtATUsername.Text = "api@acme.example" : form.txtATPassword.Text = strPassword
+                           Return SettingsReportTests.MessageBoxesDuring(Sub() GetType(frmOptions).GetMethod("btnTestAutotask_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty}))
+                       End Function
+            Assert.Equal({"Connection Successful"}, Test("Secret-1"))
+            Assert.True(Settings.AutotaskAPIUserCreated)
+            Assert.Equal({"Connection Failed"}, Test("wrong"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadsTablesFieldsAndQueries()
         Assert.Contains("Invoice", Autotask.DownloadEntityTableNames())
         Dim fields As DataTable = Autotask.DownloadEntityTable("PurchaseOrder")
