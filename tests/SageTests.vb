@@ -39,6 +39,21 @@ Public Class SageTests
     End Sub
 
     <Fact>
+    Public Sub PicksASageAccount()
+        Connected().Disconnect()
+        SageInvoices = New clsSageInv
+        Using form As New frmSelectSageAccount
+            form.Show()
+            Assert.Equal({"Please choose an account from the list."}, SettingsReportTests.MessageBoxesDuring(Sub() form.btnOK.PerformClick()))
+            ' The customers are listed by name; choosing one fills in its code.
+            form.cboSageAccounts.SelectedIndex = 1
+            Assert.Equal("BETA01", form.txtAccountNumber.Text)
+            form.btnOK.PerformClick()
+            Assert.Equal(DialogResult.OK, form.DialogResult)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AddSageCompanyChecksTheDataPathAndSavesTheCompany()
         Connected().Disconnect()
         Dim strData As String = Settings.SageDataPath
