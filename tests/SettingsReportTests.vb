@@ -81,6 +81,21 @@ Public Class SettingsReportTests
     End Sub
 
     <Fact>
+    Public Sub OptionsSendATestEmail()
+        Using form As New frmOptions
+            form.txtSMTPServer.Text = "localhost" : form.txtSMTPPort.Text = "18026"
+            form.txtEmailFrom.Text = "draravik@acme.example" : form.txtEmailTo.Text = "accounts@acme.example"
+            form.chkRequiresAuthentication.Checked = True : form.txtSMTPUsername.Text = "mailer" : form.txtSMTPPassword.Text = "pw"
+            Dim Send = Function() MessageBoxesDuring(Sub() GetType(frmOptions).GetMethod("btnSendTestEmail_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty}))
+            Assert.Equal({"Mail sent successfully"}, Send())
+            Assert.Contains("Subject: Test Mail", IO.File.ReadAllText(IO.Directory.GetFiles(strMailFolder).Single()))
+            ' A blank port is caught and shown.
+            form.txtSMTPPort.Text = ""
+            Assert.StartsWith("Error sending test email message", Send().Single())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UpdateCheckSaysThisCopyWasNotInstalledWithTheInstaller()
         ' Velopack starts as the program starts it; the check at start then returns without a
         ' window, and the Help menu's check answers once.
