@@ -54,6 +54,28 @@ Public Class SageTests
     End Sub
 
     <Fact>
+    Public Sub PicksAndDeletesSageCompanies()
+        Settings = New clsSettings
+        Settings.LoadSettings()
+        Settings.SageCompanies.Rows.Clear()
+        Settings.SageCompanies.Rows.Add("Acme Trading", "MANAGER", "", "/data/acme")
+        Settings.SageCompanies.Rows.Add("Beta Services", "CLERK", "pw", "/data/beta")
+        Using form As New frmSageCompanys
+            form.Show()
+            form.grdSageCompanies.ClearSelection()
+            form.grdSageCompanies.Rows(1).Selected = True
+            form.btnOK.PerformClick()
+            Assert.Equal({"/data/beta", "CLERK", "pw"}, {Settings.SageDataPath, Settings.SageUsername, Settings.SagePassword})
+            Assert.Equal(DialogResult.OK, form.DialogResult)
+
+            form.grdSageCompanies.ClearSelection()
+            form.grdSageCompanies.Rows(0).Selected = True
+            form.tbtnDeleteCompany.PerformClick()
+            Assert.DoesNotContain("Acme Trading", form.grdSageCompanies.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Company").Value.ToString))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AddSageCompanyChecksTheDataPathAndSavesTheCompany()
         Connected().Disconnect()
         Dim strData As String = Settings.SageDataPath

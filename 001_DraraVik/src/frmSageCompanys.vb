@@ -30,7 +30,7 @@ Public Class frmSageCompanys
                 ' selected path is removed, not just the selected row.
                 strPath = grdSageCompanies.SelectedRows.Item(0).Cells("DataPath").Value
 
-                For Each Row As DataGridViewRow In grdSageCompanies.Rows
+                For Each Row As DataGridViewRow In grdSageCompanies.Rows.Cast(Of DataGridViewRow).ToList()
                     If Row.Cells("DataPath").Value = strPath Then
                         grdSageCompanies.Rows.Remove(Row)
                     End If
