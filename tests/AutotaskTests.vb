@@ -143,6 +143,38 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub SyncsCustomersToSageMatchingUnknownAccounts()
+        Dim accounts As DataTable = Autotask.DownloadAccounts(clsAutotaskDownloadTables.AccountTypes.Customer)
+        Dim sage As clsSage50 = SageTests.Connected()
+        Settings.AutotaskUsername = "api@acme.example" : Settings.AutotaskPassword = "Secret-1"
+        Settings.AutotaskZoneURL = "http://localhost:18093/atservices/1.6/atws.asmx" : Settings.AutotaskAPI_URL = Settings.AutotaskZoneURL
+        dtSageAccounts = sage.ReturnSageAccounts2()
+        ' Neither account code is in Sage: the user matches Brightwell to ACME01 and creates
+        ' HARBOUR1 for Harbour, whose code then goes back to Autotask.
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each dialog In Application.OpenForms.OfType(Of frmMatchAccount).ToList()
+                                           If dialog.lblAccountName.Text = "Brightwell Dental" Then
+                                               dialog.optMatchAccount.Checked = True
+                                               dialog.cboSageAccounts.SelectedValue = "ACME01"
+                                           Else
+                                               dialog.optCreateAccount.Checked = True
+                                               dialog.txtAccountCode.Text = "HARBOUR1"
+                                               dialog.chkUpdateAutotask.Checked = True
+                                           End If
+                                           dialog.btnOK.PerformClick()
+                                       Next
+                                   End Sub
+            timer.Start()
+            Assert.True(sage.SyncCustomersToSage2(accounts))
+        End Using
+        Dim customers As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "SALES.TXT"))
+        Assert.Contains(customers, Function(l) l.StartsWith("ACME01" & vbTab & "Brightwell Dental" & vbTab))
+        Assert.Contains(customers, Function(l) l.StartsWith("HARBOUR1" & vbTab & "Harbour Logistics" & vbTab))
+        Assert.Equal("HARBOUR1", XDocument.Load(strDataFile).Descendants("row").Single(Function(r) r.@id = "175").@AccountNumber)
+    End Sub
+
+    <Fact>
     Public Sub ReadsTablesFieldsAndQueries()
         Assert.Contains("Invoice", Autotask.DownloadEntityTableNames())
         Dim fields As DataTable = Autotask.DownloadEntityTable("PurchaseOrder")
