@@ -175,6 +175,26 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub SetupWizardTestsBothConnectionsBeforeOK()
+        SageTests.Connected().Disconnect()
+        Dim strData As String = Settings.SageDataPath
+        Settings.AutotaskZoneURL = "http://localhost:18093/atservices/1.6/atws.asmx" : Settings.AutotaskAPI_URL = Settings.AutotaskZoneURL
+        SageInvoices = New clsSageInv
+        Using form As New frmSetupDraraVik
+            form.Show()
+            Dim Click = Function(button As Button) SettingsReportTests.MessageBoxesDuring(Sub() button.PerformClick())
+            form.txtAutotaskUsername.Text = "api@acme.example"
+            Assert.Equal({"Autotask Username and Password required to test Autotask connection."}, Click(form.btnTestAutotask))
+            form.txtAutotaskPassword.Text = "Secret-1"
+            Assert.Equal({"Connection Successful"}, Click(form.btnTestAutotask))
+            Assert.False(form.btnOK.Enabled)
+            form.txtSageDataPath.Text = strData : form.txtSageUsername.Text = "MANAGER"
+            Assert.Equal({"Test Connection Successful"}, Click(form.btnTestSage))
+            Assert.True(form.btnOK.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadsTablesFieldsAndQueries()
         Assert.Contains("Invoice", Autotask.DownloadEntityTableNames())
         Dim fields As DataTable = Autotask.DownloadEntityTable("PurchaseOrder")
