@@ -195,6 +195,30 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub EditsAnInvoiceLine()
+        Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
+        Using form As New frmInvoice With {.InvoiceNumber = "3002"}
+            form.Show()
+            Dim intLine As Integer = form.grdItems.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Qty").Value.ToString = "2" AndAlso CDbl(r.Cells("Price").Value) = 180).Index
+            form.grdItems.ClearSelection()
+            form.grdItems.Rows(intLine).Selected = True
+            ' The user lowers the switch's price in frmEditLineItem and presses OK.
+            Using timer As New Timer With {.Interval = 100}
+                AddHandler timer.Tick, Sub()
+                                           For Each dialog In Application.OpenForms.OfType(Of frmEditLineItem).ToList()
+                                               dialog.txtPrice.Text = "175"
+                                               dialog.btnOK.PerformClick()
+                                           Next
+                                       End Sub
+                timer.Start()
+                form.btnEditLine.PerformClick()
+            End Using
+            Assert.Equal(1, dtOutput.Select("id='3002' AND Price='175'").Length)
+            Assert.Contains(form.grdItems.Rows.Cast(Of DataGridViewRow), Function(r) CDbl(r.Cells("Total").Value) = 350)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadsTablesFieldsAndQueries()
         Assert.Contains("Invoice", Autotask.DownloadEntityTableNames())
         Dim fields As DataTable = Autotask.DownloadEntityTable("PurchaseOrder")
