@@ -219,6 +219,21 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub EditsAPurchaseOrder()
+        Assert.True(Autotask.DownloadFullPurchaseOrders(#3/1/2026#, #3/31/2026#, clsAutotaskDownloadTables.PurchaseOrderStatus.AllStatus))
+        POs.dtPurchaseOrders = New clsConvertDatatable().PurchaseOrdersDatatable(Autotask.dsAutotaskDownload)
+        Using form As New frmPurchaseOrder With {.PurchaseOrderID = "9001"}
+            form.Show()
+            form.txtAccountNumber.Text = ""
+            Assert.Equal({"Company Name and Account Number are required fields"}, SettingsReportTests.MessageBoxesDuring(Sub() form.btnOK.PerformClick()))
+            form.txtAccountNumber.Text = "north02"
+            form.btnOK.PerformClick()
+            Assert.Equal(DialogResult.OK, form.DialogResult)
+        End Using
+        Assert.All(POs.dtPurchaseOrders.Select("id='9001'"), Sub(r) Assert.Equal("NORTH02", r("SupplierCode")))
+    End Sub
+
+    <Fact>
     Public Sub ReadsTablesFieldsAndQueries()
         Assert.Contains("Invoice", Autotask.DownloadEntityTableNames())
         Dim fields As DataTable = Autotask.DownloadEntityTable("PurchaseOrder")
