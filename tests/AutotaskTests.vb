@@ -96,16 +96,10 @@ Public Class AutotaskTests
                 form.grdOutput.ClearSelection()
                 form.grdOutput.Rows(1).Selected = True
                 ' The user renames the customer in frmInvoice and presses OK.
-                Using timer As New Timer With {.Interval = 100}
-                    AddHandler timer.Tick, Sub()
-                                               For Each dialog In Application.OpenForms.OfType(Of frmInvoice).ToList()
-                                                   dialog.txtAccountName.Text = "Acme North"
-                                                   dialog.btnOK.PerformClick()
-                                               Next
-                                           End Sub
-                    timer.Start()
-                    Run("EditInvoiceToolStripMenuItem1_Click")
-                End Using
+                SettingsReportTests.AnswerDialogs(Of frmInvoice)(Sub(dialog)
+                                                                      dialog.txtAccountName.Text = "Acme North"
+                                                                      dialog.btnOK.PerformClick()
+                                                                  End Sub, Sub() Run("EditInvoiceToolStripMenuItem1_Click"))
                 Assert.All(dtOutput.Select("id='3002'"), Sub(r) Assert.Equal("Acme North", r("CompanyName")))
                 Assert.Contains("Acme North", form.grdOutput.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).Select(Function(c) Convert.ToString(c.Value)))
             End Sub)
@@ -151,23 +145,17 @@ Public Class AutotaskTests
         dtSageAccounts = sage.ReturnSageAccounts2()
         ' Neither account code is in Sage: the user matches Brightwell to ACME01 and creates
         ' HARBOUR1 for Harbour, whose code then goes back to Autotask.
-        Using timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       For Each dialog In Application.OpenForms.OfType(Of frmMatchAccount).ToList()
-                                           If dialog.lblAccountName.Text = "Brightwell Dental" Then
-                                               dialog.optMatchAccount.Checked = True
-                                               dialog.cboSageAccounts.SelectedValue = "ACME01"
-                                           Else
-                                               dialog.optCreateAccount.Checked = True
-                                               dialog.txtAccountCode.Text = "HARBOUR1"
-                                               dialog.chkUpdateAutotask.Checked = True
-                                           End If
-                                           dialog.btnOK.PerformClick()
-                                       Next
-                                   End Sub
-            timer.Start()
-            Assert.True(sage.SyncCustomersToSage2(accounts))
-        End Using
+        SettingsReportTests.AnswerDialogs(Of frmMatchAccount)(Sub(dialog)
+                                                                   If dialog.lblAccountName.Text = "Brightwell Dental" Then
+                                                                       dialog.optMatchAccount.Checked = True
+                                                                       dialog.cboSageAccounts.SelectedValue = "ACME01"
+                                                                   Else
+                                                                       dialog.optCreateAccount.Checked = True
+                                                                       dialog.txtAccountCode.Text = "HARBOUR1"
+                                                                       dialog.chkUpdateAutotask.Checked = True
+                                                                   End If
+                                                                   dialog.btnOK.PerformClick()
+                                                               End Sub, Sub() Assert.True(sage.SyncCustomersToSage2(accounts)))
         Dim customers As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "SALES.TXT"))
         Assert.Contains(customers, Function(l) l.StartsWith("ACME01" & vbTab & "Brightwell Dental" & vbTab))
         Assert.Contains(customers, Function(l) l.StartsWith("HARBOUR1" & vbTab & "Harbour Logistics" & vbTab))
@@ -203,16 +191,10 @@ Public Class AutotaskTests
             form.grdItems.ClearSelection()
             form.grdItems.Rows(intLine).Selected = True
             ' The user lowers the switch's price in frmEditLineItem and presses OK.
-            Using timer As New Timer With {.Interval = 100}
-                AddHandler timer.Tick, Sub()
-                                           For Each dialog In Application.OpenForms.OfType(Of frmEditLineItem).ToList()
-                                               dialog.txtPrice.Text = "175"
-                                               dialog.btnOK.PerformClick()
-                                           Next
-                                       End Sub
-                timer.Start()
-                form.btnEditLine.PerformClick()
-            End Using
+            SettingsReportTests.AnswerDialogs(Of frmEditLineItem)(Sub(dialog)
+                                                                       dialog.txtPrice.Text = "175"
+                                                                       dialog.btnOK.PerformClick()
+                                                                   End Sub, Sub() form.btnEditLine.PerformClick())
             Assert.Equal(1, dtOutput.Select("id='3002' AND Price='175'").Length)
             Assert.Contains(form.grdItems.Rows.Cast(Of DataGridViewRow), Function(r) CDbl(r.Cells("Total").Value) = 350)
         End Using

@@ -37,6 +37,19 @@ Public Class SettingsReportTests
         Return texts
     End Function
 
+    ' Runs the job while a timer answers each dialog of type T that it opens.
+    Friend Shared Sub AnswerDialogs(Of T As Form)(answer As Action(Of T), job As Action)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each dialog In Application.OpenForms.OfType(Of T).ToList()
+                                           answer(dialog)
+                                       Next
+                                   End Sub
+            timer.Start()
+            job()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SavesAndReloadsSettingsWithThePasswordEncrypted()
         Settings.AutotaskPassword = "Secret-1"
