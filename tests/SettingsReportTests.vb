@@ -62,6 +62,24 @@ Public Class SettingsReportTests
     End Sub
 
     <Fact>
+    Public Sub OptionsShowTheSettingsAndSaveTheChange()
+        Settings.AutotaskPassword = "Secret-1" : Settings.DefaultNominalCode = "4100" : Settings.intMinutes = 15
+        Settings.SaveSettings()
+        Using form As New frmOptions
+            form.Show()
+            Assert.Equal({"Secret-1", "4100", "15"}, {form.txtATPassword.Text, form.txtDefaultNominalCode.Text, form.cboAutoSyncMinutes.Text})
+            form.txtDefaultNominalCode.Text = "40A0"
+            Assert.Equal({"Default Invoice Nominal Code must be a number"}, MessageBoxesDuring(Sub() form.btnOK.PerformClick()))
+            Assert.Equal(DialogResult.None, form.DialogResult)
+            form.txtDefaultNominalCode.Text = "4200"
+            form.btnOK.PerformClick()
+        End Using
+        Settings = New clsSettings
+        Settings.LoadSettings()
+        Assert.Equal({"Secret-1", "4200", "15"}, {Settings.AutotaskPassword, Settings.DefaultNominalCode, CStr(Settings.intMinutes)})
+    End Sub
+
+    <Fact>
     Public Sub RestoresABackupAndRefusesAFileThatIsNotOne()
         Dim strBackup As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N") & ".bak")
         Settings.DefaultNominalCode = "4200"

@@ -212,7 +212,7 @@ Partial Public Class frmOptions
 	''' Fills every control from Settings. Dependent enabled states are set after their controlling
 	''' values are loaded, so the form opens matching the stored choices.
 	''' </summary>
-	Private Sub frmOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub frmOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 		chkGroupRecurring.Checked = Settings.GroupRecurringServices
 		chkCreateCustomers.Checked = Settings.CreateMissingCustomers
