@@ -155,4 +155,44 @@ Public Class SettingsReportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AutoSyncToggleArmsTheTimerAndHidesInTheTray()
+        SmartRegister.clsRegistration2.ServerBaseURL = "http://localhost:18099/"
+        Autotask = New clsAutotaskDownloadTables
+        Settings.AutotaskAPI_URL = "http://localhost:18093/atservices/1.6/atws.asmx" : Settings.AutotaskUsername = "api@acme.example" : Settings.intMinutes = 15
+        Try
+            Using form As New frmMain
+                Dim handle As IntPtr = form.Handle
+                Dim Run = Sub(strName As String) GetType(frmMain).GetMethod(strName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, Nothing})
+                ' The button checks itself on click, then its handler runs.
+                Settings.AutotaskPassword = ""
+                form.tbtnAutoSync.Checked = True
+                Assert.Equal({"Cannot continue without your Autotask username and password.  Please enter these in Options under the Tools menu."}, MessageBoxesDuring(Sub() Run("tbtnAutoSync_Click")))
+                Assert.False(form.tbtnAutoSync.Checked)
+
+                Settings.AutotaskPassword = "Secret-1"
+                form.tbtnAutoSync.Checked = True
+                Run("tbtnAutoSync_Click")
+                Assert.True(form.tmrAutoSync.Enabled)
+                Assert.Equal(900000, form.tmrAutoSync.Interval)
+                Assert.False(form.tbtnSendToSage.Enabled Or form.mnuFile.Enabled)
+                Assert.Equal(FormWindowState.Minimized, form.WindowState)
+                ' A window never shown gets no SizeChanged, so it is raised as a shown one's would be.
+                Run("frmMain_SizeChanged")
+                Assert.False(form.ShowInTaskbar)
+                ' A tick syncs (here it stops at the licence check) and re-arms the timer.
+                Run("tmrAutoSync_Tick")
+                Assert.StartsWith("Auto sync skipped at ", form.slblStatus.Text)
+                Assert.True(form.tmrAutoSync.Enabled)
+
+                form.tbtnAutoSync.Checked = False
+                Run("tbtnAutoSync_Click")
+                Assert.False(form.tmrAutoSync.Enabled)
+                Assert.True(form.tbtnSendToSage.Enabled And form.mnuFile.Enabled)
+            End Using
+        Finally
+            SmartRegister.clsRegistration2.ServerBaseURL = Nothing
+        End Try
+    End Sub
+
 End Class
