@@ -102,6 +102,84 @@ Public Class ImportExportTests
         End Using
     End Sub
 
+    ' Runs the job while a timer answers the main window's file dialog with the file name, as a
+    ' user types it and presses Open or Save (fields of Mono's own file dialog).
+    Private Shared Sub AnswerFileDialog(dialog As FileDialog, strFile As String, job As Action)
+        Dim Field = Function(strName As String) GetType(FileDialog).GetField(strName, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+        SettingsReportTests.WhileTicking(Sub()
+                                             Dim box As Form = Field("form")
+                                             If box IsNot Nothing AndAlso box.Visible Then
+                                                 CType(Field("fileNameComboBox"), ComboBox).Text = strFile
+                                                 CType(Field("openSaveButton"), Button).PerformClick()
+                                             End If
+                                         End Sub, job)
+    End Sub
+
+    <Fact>
+    Public Sub ImportsACsvFileAndEditsAnInvoiceFromIt()
+        ImportAutotaskCsv(AutotaskLine("T1", "Labor", "1", "50"), AutotaskLine("T2", "Labor", "1", "70"))
+        Autotask = New clsAutotaskDownloadTables
+        Settings.LoadSettings()
+        Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N") & ".csv")
+        IO.File.WriteAllLines(strFile, {String.Join(",", Enumerable.Range(0, 86).Select(Function(n) "Column" & n)),
+                                        AutotaskLine("T7", "Labor", "2", "100"), AutotaskLine("T7", "Ticket Cost", "1", "30"), AutotaskLine("T8", "Labor", "1", "40")})
+        ' Its users are in the UK: ImportFile dates the lines today as dd-MM-yyyy, which frmInvoice
+        ' reads back with CDate.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            WithInvoicesShown(
+                Sub(form, Run)
+                    form.OpenFileDialog1.FilterIndex = 1
+                    AnswerFileDialog(form.OpenFileDialog1, strFile, Sub() Run("mnuFileImport_Click"))
+                    Assert.Equal({"T7", "T7", "T8"}, dtOutput.DefaultView.Cast(Of DataRowView).Select(Function(r) r("id").ToString))
+                    Assert.Equal(2, form.grdOutput.Rows.Count)
+                    form.grdOutput.ClearSelection()
+                    form.grdOutput.Rows(1).Selected = True
+                    SettingsReportTests.AnswerDialogs(Of frmInvoice)(Sub(dialog)
+                                                                          dialog.txtAccountName.Text = "Acme South"
+                                                                          dialog.btnOK.PerformClick()
+                                                                      End Sub, Sub() Run("EditInvoiceToolStripMenuItem1_Click"))
+                    Assert.All(dtOutput.Select("id='T8'"), Sub(r) Assert.Equal("Acme South", r("CompanyName")))
+
+                    ' A CSV with a column count that no format has is refused and the grid kept.
+                    IO.File.WriteAllLines(strFile, {"a,b,c", "1,2,3"})
+                    Assert.Equal({"Sorry, I couldn't read that CSV file there may be a problem with it.  Please contact Fabrikam Helpdesk for help"},
+                                 SettingsReportTests.MessageBoxesDuring(Sub() AnswerFileDialog(form.OpenFileDialog1, strFile, Sub() Run("mnuFileImport_Click"))))
+                    Assert.Equal(3, dtOutput.Rows.Count)
+                End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExportsXmlAndImportsItBack()
+        ImportAutotaskCsv(AutotaskLine("T1", "Labor", "1", "50"), AutotaskLine("T2", "Labor", "1", "70"), AutotaskLine("T2", "Labor", "2", "60"))
+        Autotask = New clsAutotaskDownloadTables
+        Settings.LoadSettings()
+        Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N") & ".xml")
+        WithInvoicesShown(
+            Sub(form, Run)
+                form.SaveFileDialog1.FilterIndex = 2
+                AnswerFileDialog(form.SaveFileDialog1, strFile, Sub() Run("mnuFileExport_Click"))
+                Dim doc As XDocument = XDocument.Load(strFile)
+                Assert.Equal(3, doc.Root.Elements("Invoices").Count)
+                Assert.Single(doc.Root.Elements(XName.Get("schema", "http://www.w3.org/2001/XMLSchema")))
+
+                dtOutput = Nothing
+                form.OpenFileDialog1.FilterIndex = 2
+                AnswerFileDialog(form.OpenFileDialog1, strFile, Sub() Run("mnuFileImport_Click"))
+                Assert.Equal({"T1", "T2", "T2"}, dtOutput.DefaultView.Cast(Of DataRowView).Select(Function(r) r("id").ToString))
+                Assert.Equal(2, form.grdOutput.Rows.Count)
+
+                ' A file that is not XML is reported and leaves no invoices.
+                IO.File.WriteAllText(strFile, "not xml")
+                Assert.StartsWith("Error importing file", SettingsReportTests.MessageBoxesDuring(Sub() AnswerFileDialog(form.OpenFileDialog1, strFile, Sub() Run("mnuFileImport_Click"))).Single())
+                Assert.Equal(0, dtOutput.Rows.Count)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub InvoiceMenuSelectsAndUnselectsRows()
         ImportAutotaskCsv(AutotaskLine("T1", "Labor", "1", "50"), AutotaskLine("T2", "Labor", "1", "70"))

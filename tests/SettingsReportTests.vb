@@ -20,34 +20,35 @@ Public Class SettingsReportTests
         smtp.Stop()
     End Sub
 
-    ' Runs the job while a timer closes each message box that it opens, and returns their texts
-    ' (Mono's message box keeps its text in msgbox_text).
-    Friend Shared Function MessageBoxesDuring(job As Action) As List(Of String)
-        Dim texts As New List(Of String)
+    ' Runs the job while a timer calls tick, which answers the dialogs that the job opens.
+    Friend Shared Sub WhileTicking(tick As Action, job As Action)
         Using timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                                           texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                           f.Close()
-                                       Next
-                                   End Sub
+            AddHandler timer.Tick, Sub() tick()
             timer.Start()
             job()
         End Using
+    End Sub
+
+    ' Runs the job while each message box that it opens is closed, and returns their texts (Mono's
+    ' message box keeps its text in msgbox_text).
+    Friend Shared Function MessageBoxesDuring(job As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        WhileTicking(Sub()
+                         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                             texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                             f.Close()
+                         Next
+                     End Sub, job)
         Return texts
     End Function
 
-    ' Runs the job while a timer answers each dialog of type T that it opens.
+    ' Runs the job while each dialog of type T that it opens is answered.
     Friend Shared Sub AnswerDialogs(Of T As Form)(answer As Action(Of T), job As Action)
-        Using timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       For Each dialog In Application.OpenForms.OfType(Of T).ToList()
-                                           answer(dialog)
-                                       Next
-                                   End Sub
-            timer.Start()
-            job()
-        End Using
+        WhileTicking(Sub()
+                         For Each dialog In Application.OpenForms.OfType(Of T).ToList()
+                             answer(dialog)
+                         Next
+                     End Sub, job)
     End Sub
 
     <Fact>
@@ -189,6 +190,8 @@ Public Class SettingsReportTests
                 Run("tbtnAutoSync_Click")
                 Assert.False(form.tmrAutoSync.Enabled)
                 Assert.True(form.tbtnSendToSage.Enabled And form.mnuFile.Enabled)
+                ' The shown balloon must go while the window system is still there.
+                form.NotifyIcon1.Dispose()
             End Using
         Finally
             SmartRegister.clsRegistration2.ServerBaseURL = Nothing

@@ -176,7 +176,7 @@ Public Class frmInvoice
                     dtOutput.Rows(x)("PostCode") = Me.txtPostCode.Text
                     dtOutput.Rows(x)("CountryCode") = Me.txtCountryCode.Text
                     dtOutput.Rows(x)("OrderID") = Me.txtOrderID.Text
-                    dtOutput.Rows(x)("OrderNo") = Me.txtOrderNo.Text
+                    If dtOutput.Columns.Contains("OrderNo") Then dtOutput.Rows(x)("OrderNo") = Me.txtOrderNo.Text
                     dtOutput.Rows(x)("OrderDate") = Me.cboOrderDate.Value
                     dtOutput.Rows(x)("InvoiceDate") = Me.cboInvoiceDate.Value
                     ' Commits the changes after each matching row is updated.

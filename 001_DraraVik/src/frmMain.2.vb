@@ -603,9 +603,9 @@ Partial Public Class frmMain
                         ' DataTable.WriteXml needs a table name, and "Invoices" matches the name
                         ' ImportFile gives the table it reads back.
                         dtOutput.TableName = "Invoices"
-                        ' True writes the schema inline, which ImportFile's ReadXmlSchema depends
+                        ' The schema is written inline, which ImportFile's ReadXmlSchema depends
                         ' on.
-                        dtOutput.WriteXml(SaveFileDialog1.FileName, True)
+                        dtOutput.WriteXml(SaveFileDialog1.FileName, XmlWriteMode.WriteSchema)
                     ElseIf SaveFileDialog1.FilterIndex = 1 Then
                         ExportDatasetToCsv(True, SaveFileDialog1.FileName, dtOutput)
                     End If
@@ -622,7 +622,7 @@ Partial Public Class frmMain
                     SaveChecksToDatatable() 'saving the ticks to datatable
                     If SaveFileDialog1.FilterIndex = 2 Then
                         POs.dtPurchaseOrders.TableName = "PurchaseOrders"
-                        POs.dtPurchaseOrders.WriteXml(SaveFileDialog1.FileName, True)
+                        POs.dtPurchaseOrders.WriteXml(SaveFileDialog1.FileName, XmlWriteMode.WriteSchema)
                     ElseIf SaveFileDialog1.FilterIndex = 1 Then
                         ExportDatasetToCsv(True, SaveFileDialog1.FileName, POs.dtPurchaseOrders)
                     End If

@@ -1766,6 +1766,7 @@ Module modImportData
         dtOutput.Columns.Add("Comment2")
         dtOutput.Columns.Add("Quantity")
         dtOutput.Columns.Add("Price")
+        dtOutput.Columns.Add("Cost").DefaultValue = 0
         dtOutput.Columns.Add("TaxCode")
         dtOutput.Columns.Add("NominalCode")
         dtOutput.Columns.Add("ItemType")
