@@ -106,6 +106,23 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub ExportsDownloadedInvoicesForXero()
+        Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
+        Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N") & ".csv")
+        ImportExportTests.WithInvoicesShown(
+            Sub(form, Run)
+                Assert.Equal({"Invoices saved to Xero compatible invoice CSV, you can now import this file into Xero"},
+                             SettingsReportTests.MessageBoxesDuring(Sub() ImportExportTests.AnswerFileDialog(form.SaveFileDialog1, strFile, Sub() Run("ExportToXeroToolStripMenuItem_Click"))))
+            End Sub)
+        ' Read back as the program reads a CSV (descriptions hold line breaks inside quotes).
+        Dim xero As DataTable = LoadCSVFile(strFile, True)
+        Assert.Equal(dtOutput.Rows.Count, xero.Rows.Count)
+        ' The ledger code comes from each line's allocation code: 4000 for labour, 4010 for hardware.
+        Assert.Equal({"4000"}, xero.Select("InvoiceNumber='3001'").Select(Function(r) r("AccountCode").ToString).Distinct())
+        Assert.Contains("4010", xero.Select("InvoiceNumber='3002'").Select(Function(r) r("AccountCode").ToString))
+    End Sub
+
+    <Fact>
     Public Sub DownloadsATableAndSavesItAsCsv()
         Using form As New frmDownloadATTable
             form.Show()

@@ -104,7 +104,7 @@ Public Class ImportExportTests
 
     ' Runs the job while a timer answers the main window's file dialog with the file name, as a
     ' user types it and presses Open or Save (fields of Mono's own file dialog).
-    Private Shared Sub AnswerFileDialog(dialog As FileDialog, strFile As String, job As Action)
+    Friend Shared Sub AnswerFileDialog(dialog As FileDialog, strFile As String, job As Action)
         Dim Field = Function(strName As String) GetType(FileDialog).GetField(strName, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
         SettingsReportTests.WhileTicking(Sub()
                                              Dim box As Form = Field("form")
