@@ -73,11 +73,19 @@ Public Class SettingsReportTests
             Assert.Equal({"Default Invoice Nominal Code must be a number"}, MessageBoxesDuring(Sub() form.btnOK.PerformClick()))
             Assert.Equal(DialogResult.None, form.DialogResult)
             form.txtDefaultNominalCode.Text = "4200"
+            ' The labour line template (ctrlLineItem) is kept with the settings too.
+            form.lineLabour.Description = "Support on ticket"
+            form.lineLabour.SageItemType = clsSage50.StockItemType.ServiceItem
             form.btnOK.PerformClick()
         End Using
         Settings = New clsSettings
         Settings.LoadSettings()
         Assert.Equal({"Secret-1", "4200", "15"}, {Settings.AutotaskPassword, Settings.DefaultNominalCode, CStr(Settings.intMinutes)})
+        Using form As New frmOptions
+            form.Show()
+            Assert.Equal("Support on ticket", form.lineLabour.Description)
+            Assert.Equal(clsSage50.StockItemType.ServiceItem, form.lineLabour.SageItemType)
+        End Using
     End Sub
 
     <Fact>
