@@ -123,6 +123,32 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub SendsDownloadedInvoicesToSageFromTheFileMenu()
+        Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
+        ' The loaded settings, pointed at a copy of the Sage sample data.
+        Dim loaded As clsSettings = Settings
+        SageTests.Connected().Disconnect()
+        loaded.SageDataPath = Settings.SageDataPath : loaded.SageUsername = "MANAGER" : loaded.SagePassword = ""
+        Settings = loaded
+        SageInvoices = New clsSageInv
+        ImportExportTests.WithInvoicesShown(
+            Sub(form, Run)
+                ' Neither customer is in Sage: each is created under the code that the dialog suggests.
+                Dim texts As List(Of String) = SettingsReportTests.MessageBoxesDuring(
+                    Sub() SettingsReportTests.AnswerDialogs(Of frmMatchAccount)(Sub(dialog)
+                                                                                    dialog.optCreateAccount.Checked = True
+                                                                                    dialog.btnOK.PerformClick()
+                                                                                End Sub, Sub() Run("mnuFileSage_Click")))
+                Assert.StartsWith("Invoices have been sent to Sage.", texts(0))
+                ' Sent invoices leave the grid.
+                Assert.Equal(0, form.grdOutput.Rows.Count)
+            End Sub)
+        Dim invoices As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "INVOICES.TXT"))
+        Assert.Equal({"BRIGHT01", "HARB01"}, invoices.Skip(1).Select(Function(l) l.Split(vbTab)(7)))
+        Assert.Equal(4, IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "SALES.TXT")).Skip(1).Count)
+    End Sub
+
+    <Fact>
     Public Sub DownloadsATableAndSavesItAsCsv()
         Using form As New frmDownloadATTable
             form.Show()

@@ -100,6 +100,25 @@ Public Class SageTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MatchAccountAsksForAFreeCodeOrAnAccount()
+        dtSageAccounts = Connected().ReturnSageAccounts2()
+        Using form As New frmMatchAccount With {.AccountName = "Acme Trading", .AccountCode = "acme01"}
+            form.Show()
+            Dim OK = Function() SettingsReportTests.MessageBoxesDuring(Sub() form.btnOK.PerformClick())
+            form.optCreateAccount.Checked = True
+            Assert.Equal({"That AccountCode already exists in Sage, please use the drop down list below to select an existing account"}, OK())
+            form.txtAccountCode.Text = " "
+            Assert.Equal({"A valid AccountCode is required"}, OK())
+            form.optMatchAccount.Checked = True
+            form.cboSageAccounts.SelectedIndex = -1
+            Assert.Equal({"A valid Account is required"}, OK())
+            form.cboSageAccounts.SelectedValue = "ACME01"
+            Assert.Empty(OK())
+            Assert.Equal({"ACME01", "False"}, {form.AccountCode, CStr(form.CreateNew)})
+        End Using
+    End Sub
+
 End Class
 
 Public Class SagePostTests
