@@ -91,12 +91,17 @@ Public Class SettingsReportTests
     <Fact>
     Public Sub RestoresABackupAndRefusesAFileThatIsNotOne()
         Dim strBackup As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N") & ".bak")
-        Settings.DefaultNominalCode = "4200"
-        Assert.Equal({"Backup Created"}, MessageBoxesDuring(Sub() Settings.BackupSettings(strBackup)))
-        Settings.DefaultNominalCode = "4300"
-        Settings.SaveSettings()
-        Assert.Equal({"Backup Restored"}, MessageBoxesDuring(Sub() Settings.RestoreSettings(strBackup)))
-        Assert.Equal("4200", Settings.DefaultNominalCode)
+        ' Through the File menu and its file dialogs.
+        Using form As New frmMain
+            Dim handle As IntPtr = form.Handle
+            Dim Menu = Sub(dialog As FileDialog, strName As String) ImportExportTests.AnswerFileDialog(dialog, strBackup, Sub() GetType(frmMain).GetMethod(strName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty}))
+            Settings.DefaultNominalCode = "4200"
+            Assert.Equal({"Backup Created"}, MessageBoxesDuring(Sub() Menu(form.SaveFileDialog1, "BackupSettingsToolStripMenuItem_Click")))
+            Settings.DefaultNominalCode = "4300"
+            Settings.SaveSettings()
+            Assert.Equal({"Backup Restored"}, MessageBoxesDuring(Sub() Menu(form.OpenFileDialog1, "RestoreSettingsToolStripMenuItem_Click")))
+            Assert.Equal("4200", Settings.DefaultNominalCode)
+        End Using
 
         IO.File.WriteAllText(strBackup, "not a backup")
         Assert.ThrowsAny(Of Exception)(Sub() Settings.RestoreSettings(strBackup))
