@@ -84,4 +84,20 @@ Public Class SmallFormsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LogsWriteToTodaysFileAndTheUpdateLog()
+        Dim strStamp As String = Guid.NewGuid.ToString("N")
+        LogInfo("import " & strStamp)
+        Try
+            Throw New InvalidOperationException("failed " & strStamp)
+        Catch ex As Exception
+            LogInfo(ex)
+        End Try
+        Dim strLog As String = IO.File.ReadAllText(Application.UserAppDataPath & "\log " & Format(Now(), "dd-MM-yyyy") & ".log")
+        Assert.Contains("[info] import " & strStamp, strLog)
+        Assert.Contains("    Message: failed " & strStamp, strLog)
+        WriteAppLog("update " & strStamp)
+        Assert.Contains(" update " & strStamp, IO.File.ReadAllText(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "DraraVik-velopack.log")))
+    End Sub
+
 End Class
