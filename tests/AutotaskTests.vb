@@ -181,25 +181,36 @@ Public Class AutotaskTests
 
     <Fact>
     Public Sub SyncsCustomersToSageMatchingUnknownAccounts()
-        Dim accounts As DataTable = Autotask.DownloadAccounts(clsAutotaskDownloadTables.AccountTypes.Customer)
-        Dim sage As clsSage50 = SageTests.Connected()
-        Settings.AutotaskUsername = "api@acme.example" : Settings.AutotaskPassword = "Secret-1"
-        Settings.AutotaskZoneURL = "http://localhost:18093/atservices/1.6/atws.asmx" : Settings.AutotaskAPI_URL = Settings.AutotaskZoneURL
-        dtSageAccounts = sage.ReturnSageAccounts2()
-        ' Neither account code is in Sage: the user matches Brightwell to ACME01 and creates
-        ' HARBOUR1 for Harbour, whose code then goes back to Autotask.
-        SettingsReportTests.AnswerDialogs(Of frmMatchAccount)(Sub(dialog)
-                                                                   If dialog.lblAccountName.Text = "Brightwell Dental" Then
-                                                                       dialog.optMatchAccount.Checked = True
-                                                                       dialog.cboSageAccounts.SelectedValue = "ACME01"
-                                                                   Else
-                                                                       dialog.optCreateAccount.Checked = True
-                                                                       dialog.txtAccountCode.Text = "HARBOUR1"
-                                                                       dialog.chkUpdateAutotask.Checked = True
-                                                                   End If
-                                                                   dialog.btnOK.PerformClick()
-                                                               End Sub, Sub() Assert.True(sage.SyncCustomersToSage2(accounts)))
-        Dim customers As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "SALES.TXT"))
+        Dim loaded As clsSettings = Settings
+        SageTests.Connected().Disconnect()
+        loaded.SageDataPath = Settings.SageDataPath : loaded.SageUsername = "MANAGER" : loaded.SagePassword = ""
+        Settings = loaded
+        SageInvoices = New clsSageInv
+        Dim strData As String = Settings.SageDataPath
+        Using form As New frmMain
+            Dim handle As IntPtr = form.Handle
+            ' Tools > Sync, answered Yes.
+            Dim Sync = Function() SettingsReportTests.MessageBoxesDuring(Sub() GetType(frmMain).GetMethod("mnuToolsSync_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty}), "Yes")
+            ' Neither account code is in Sage: the user matches Brightwell to ACME01 and creates
+            ' HARBOUR1 for Harbour, whose code then goes back to Autotask.
+            Dim texts As List(Of String) = Nothing
+            SettingsReportTests.AnswerDialogs(Of frmMatchAccount)(Sub(dialog)
+                                                                       If dialog.lblAccountName.Text = "Brightwell Dental" Then
+                                                                           dialog.optMatchAccount.Checked = True
+                                                                           dialog.cboSageAccounts.SelectedValue = "ACME01"
+                                                                       Else
+                                                                           dialog.optCreateAccount.Checked = True
+                                                                           dialog.txtAccountCode.Text = "HARBOUR1"
+                                                                           dialog.chkUpdateAutotask.Checked = True
+                                                                       End If
+                                                                       dialog.btnOK.PerformClick()
+                                                                   End Sub, Sub() texts = Sync())
+            Assert.Equal("Accounts synchronized successfully", texts.Last())
+            ' Without a Sage data path nothing is synced.
+            Settings.SageDataPath = ""
+            Assert.Equal("Please enter your Sage Accounts data path, username and password in Options under the Tools menu", Sync().Last())
+        End Using
+        Dim customers As String() = IO.File.ReadAllLines(IO.Path.Combine(strData, "SALES.TXT"))
         Assert.Contains(customers, Function(l) l.StartsWith("ACME01" & vbTab & "Brightwell Dental" & vbTab))
         Assert.Contains(customers, Function(l) l.StartsWith("HARBOUR1" & vbTab & "Harbour Logistics" & vbTab))
         Assert.Equal("HARBOUR1", XDocument.Load(strDataFile).Descendants("row").Single(Function(r) r.@id = "175").@AccountNumber)

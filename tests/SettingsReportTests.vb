@@ -29,14 +29,16 @@ Public Class SettingsReportTests
         End Using
     End Sub
 
-    ' Runs the job while each message box that it opens is closed, and returns their texts (Mono's
-    ' message box keeps its text in msgbox_text).
-    Friend Shared Function MessageBoxesDuring(job As Action) As List(Of String)
+    ' Runs the job while each message box that it opens is closed, or answered with the button
+    ' named strButton where it has one, and returns their texts (Mono's message box keeps its text
+    ' in msgbox_text).
+    Friend Shared Function MessageBoxesDuring(job As Action, Optional strButton As String = Nothing) As List(Of String)
         Dim texts As New List(Of String)
         WhileTicking(Sub()
-                         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible).ToList()
                              texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                             f.Close()
+                             Dim answer As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = strButton)
+                             If answer Is Nothing Then f.Close() Else answer.PerformClick()
                          Next
                      End Sub, job)
         Return texts
