@@ -173,10 +173,10 @@ Public Class ImportExportTests
                 Assert.Equal({"T1", "T2", "T2"}, dtOutput.DefaultView.Cast(Of DataRowView).Select(Function(r) r("id").ToString))
                 Assert.Equal(2, form.grdOutput.Rows.Count)
 
-                ' A file that is not XML is reported and leaves no invoices.
+                ' A file that is not XML is reported and leaves an empty grid.
                 IO.File.WriteAllText(strFile, "not xml")
                 Assert.StartsWith("Error importing file", SettingsReportTests.MessageBoxesDuring(Sub() AnswerFileDialog(form.OpenFileDialog1, strFile, Sub() Run("mnuFileImport_Click"))).Single())
-                Assert.Equal(0, dtOutput.Rows.Count)
+                Assert.Equal(0, form.grdOutput.Rows.Count)
             End Sub)
     End Sub
 

@@ -480,6 +480,7 @@ Partial Public Class frmMain
             ElseIf OpenFileDialog1.FilterIndex = 2 Then ' must be an xml file (legacy exports)
                 ' A new table replaces dtOutput whether or not the read below succeeds.
                 dtOutput = New DataTable("Invoices") 'create a datatable
+                dvOutput = dtOutput.DefaultView
 
                 Try
                     ' ExportFile writes XML with its schema, so reading the schema back from the
