@@ -35,6 +35,17 @@ Public Class AutotaskTests
         Return String.Join(vbCrLf, IO.Directory.GetFiles(strMailFolder).OrderBy(Function(f) f).Select(Function(f) IO.File.ReadAllText(f)))
     End Function
 
+    ' Points the loaded settings at a copy of the Sage sample data, as the program's Sage jobs
+    ' find it, and returns that folder.
+    Private Shared Function UseSageSampleData() As String
+        Dim loaded As clsSettings = Settings
+        SageTests.Connected().Disconnect()
+        loaded.SageDataPath = Settings.SageDataPath : loaded.SageUsername = "MANAGER" : loaded.SagePassword = ""
+        Settings = loaded
+        SageInvoices = New clsSageInv
+        Return Settings.SageDataPath
+    End Function
+
     <Fact>
     Public Sub DownloadsInvoicesWithTheirLinesAndMarksThemPosted()
         Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
@@ -76,16 +87,30 @@ Public Class AutotaskTests
     Public Sub SendsDownloadedPurchaseOrdersToSage()
         Assert.True(Autotask.DownloadFullPurchaseOrders(#3/1/2026#, #3/31/2026#, clsAutotaskDownloadTables.PurchaseOrderStatus.NewStatus))
         POs.dtPurchaseOrders = New clsConvertDatatable().PurchaseOrdersDatatable(Autotask.dsAutotaskDownload)
-        SageTests.Connected()
-        Dim pop As New clsSagePOP
-        Assert.True(pop.Connect(False, True))
-        Assert.True(pop.SendPOsToSage(POs.dtPurchaseOrders, New ToolStripProgressBar, #3/31/2026#, New ToolStripStatusLabel, True))
-        ' One order with its two lines, for the supplier that the Autotask vendor account names.
-        Dim orders As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "POP.TXT"))
+        Dim strData As String = UseSageSampleData()
+        Settings.SavePONumbersToAutotask = True
+        ' The orders in the main window (clsPurchaseOrders draws into the program's own frmMain),
+        ' sent from the File menu.
+        blnPurchaseOrderMode = True
+        Try
+            Dim form As frmMain = DraraVik.My.MyProject.Forms.frmMain
+            Dim handle As IntPtr = form.Handle
+            POs.OutputDatatableToGrid()
+            Assert.Equal(1, form.grdOutput.Rows.Count)
+            GetType(frmMain).GetMethod("mnuFileSage_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
+            Assert.Contains("Purchase Orders have been sent to Sage Accounts", Messages())
+            Assert.Equal(0, form.grdOutput.Rows.Count)
+        Finally
+            blnPurchaseOrderMode = False
+            DraraVik.My.MyProject.Forms.frmMain = Nothing
+        End Try
+        ' One order with its two lines, for the supplier that the Autotask vendor account names,
+        ' and its Sage number saved back to Autotask.
+        Dim orders As String() = IO.File.ReadAllLines(IO.Path.Combine(strData, "POP.TXT"))
         Assert.Equal(2, orders.Length)
         Assert.Contains(vbTab & "NORTH01" & vbTab, orders(1))
-        Assert.Equal(3, IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "POP_ITEMS.TXT")).Length)
-        Assert.NotEqual("", POs.dtPurchaseOrders.Rows(0)("SagePONumber").ToString)
+        Assert.Equal(3, IO.File.ReadAllLines(IO.Path.Combine(strData, "POP_ITEMS.TXT")).Length)
+        Assert.NotNull(XDocument.Load(strDataFile).Descendants("row").Single(Function(r) r.Parent.@name = "PurchaseOrder" AndAlso r.@id = "9001").@ExternalPONumber)
     End Sub
 
     <Fact>
@@ -125,12 +150,7 @@ Public Class AutotaskTests
     <Fact>
     Public Sub SendsDownloadedInvoicesToSageFromTheFileMenu()
         Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
-        ' The loaded settings, pointed at a copy of the Sage sample data.
-        Dim loaded As clsSettings = Settings
-        SageTests.Connected().Disconnect()
-        loaded.SageDataPath = Settings.SageDataPath : loaded.SageUsername = "MANAGER" : loaded.SagePassword = ""
-        Settings = loaded
-        SageInvoices = New clsSageInv
+        UseSageSampleData()
         ImportExportTests.WithInvoicesShown(
             Sub(form, Run)
                 ' Neither customer is in Sage: each is created under the code that the dialog suggests.
@@ -181,12 +201,7 @@ Public Class AutotaskTests
 
     <Fact>
     Public Sub SyncsCustomersToSageMatchingUnknownAccounts()
-        Dim loaded As clsSettings = Settings
-        SageTests.Connected().Disconnect()
-        loaded.SageDataPath = Settings.SageDataPath : loaded.SageUsername = "MANAGER" : loaded.SagePassword = ""
-        Settings = loaded
-        SageInvoices = New clsSageInv
-        Dim strData As String = Settings.SageDataPath
+        Dim strData As String = UseSageSampleData()
         Using form As New frmMain
             Dim handle As IntPtr = form.Handle
             ' Tools > Sync, answered Yes.
