@@ -295,7 +295,17 @@ Public Class AutotaskTests
         Assert.False(Autotask.CheckUserIsAPIUser("jsmith@acme.example"))
 
         ' The XML query of frmATFireXML: conditions with OR, user-defined fields as columns.
-        Dim accounts As DataTable = Autotask.ReturnXLMQuery("<condition><field>City<expression op=""beginswith"">hu</expression></field></condition><condition operator=""OR""><field>AccountType<expression op=""equals"">7</expression></field></condition>", "Account")
+        ' With Debug XML on, frmDebugXML shows the query first; unticked there, it stays off.
+        Settings.DebugXML = True
+        Dim strShown As String = ""
+        Dim accounts As DataTable = Nothing
+        SettingsReportTests.AnswerDialogs(Of frmDebugXML)(Sub(dialog)
+                                                               strShown = dialog.txtXML.Text
+                                                               dialog.chkDebugXML.Checked = False
+                                                               dialog.Close()
+                                                           End Sub, Sub() accounts = Autotask.ReturnXLMQuery("<condition><field>City<expression op=""beginswith"">hu</expression></field></condition><condition operator=""OR""><field>AccountType<expression op=""equals"">7</expression></field></condition>", "Account"))
+        Assert.StartsWith("Table Name: Account" & vbNewLine & vbNewLine & "<condition>", strShown)
+        Assert.False(Settings.DebugXML)
         Assert.Equal({"175", "176"}, accounts.Rows.Cast(Of DataRow).Select(Function(r) r("id").ToString))
         Assert.Equal("HARB01", accounts.Rows(0)("SageAccountCode"))
     End Sub
