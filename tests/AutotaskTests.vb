@@ -97,7 +97,7 @@ Public Class AutotaskTests
             Dim handle As IntPtr = form.Handle
             POs.OutputDatatableToGrid()
             Assert.Equal(1, form.grdOutput.Rows.Count)
-            GetType(frmMain).GetMethod("mnuFileSage_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
+            SettingsReportTests.Click(form, "mnuFileSage_Click")
             Assert.Contains("Purchase Orders have been sent to Sage Accounts", Messages())
             Assert.Equal(0, form.grdOutput.Rows.Count)
         Finally
@@ -191,7 +191,7 @@ Public Class AutotaskTests
         Using form As New frmOptions
             Dim Test = Function(strPassword As String)
                            form.txtATUsername.Text = "api@acme.example" : form.txtATPassword.Text = strPassword
-                           Return SettingsReportTests.MessageBoxesDuring(Sub() GetType(frmOptions).GetMethod("btnTestAutotask_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty}))
+                           Return SettingsReportTests.MessageBoxesDuring(Sub() SettingsReportTests.Click(form, "btnTestAutotask_Click"))
                        End Function
             Assert.Equal({"Connection Successful"}, Test("Secret-1"))
             Assert.True(Settings.AutotaskAPIUserCreated)
@@ -205,7 +205,7 @@ Public Class AutotaskTests
         Using form As New frmMain
             Dim handle As IntPtr = form.Handle
             ' Tools > Sync, answered Yes.
-            Dim Sync = Function() SettingsReportTests.MessageBoxesDuring(Sub() GetType(frmMain).GetMethod("mnuToolsSync_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty}), "Yes")
+            Dim Sync = Function() SettingsReportTests.MessageBoxesDuring(Sub() SettingsReportTests.Click(form, "mnuToolsSync_Click"), "Yes")
             ' Neither account code is in Sage: the user matches Brightwell to ACME01 and creates
             ' HARBOUR1 for Harbour, whose code then goes back to Autotask.
             Dim texts As List(Of String) = Nothing

@@ -29,6 +29,11 @@ Public Class SettingsReportTests
         End Using
     End Sub
 
+    ' Calls a form's private event handler as its control does.
+    Friend Shared Sub Click(form As Form, strHandler As String)
+        form.GetType().GetMethod(strHandler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
+    End Sub
+
     ' Runs the job while each message box that it opens is closed, or answered with the button
     ' named strButton where it has one, and returns their texts (Mono's message box keeps its text
     ' in msgbox_text).
@@ -96,7 +101,7 @@ Public Class SettingsReportTests
         ' Through the File menu and its file dialogs.
         Using form As New frmMain
             Dim handle As IntPtr = form.Handle
-            Dim Menu = Sub(dialog As FileDialog, strName As String) ImportExportTests.AnswerFileDialog(dialog, strBackup, Sub() GetType(frmMain).GetMethod(strName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty}))
+            Dim Menu = Sub(dialog As FileDialog, strName As String) ImportExportTests.AnswerFileDialog(dialog, strBackup, Sub() Click(form, strName))
             Settings.DefaultNominalCode = "4200"
             Assert.Equal({"Backup Created"}, MessageBoxesDuring(Sub() Menu(form.SaveFileDialog1, "BackupSettingsToolStripMenuItem_Click")))
             Settings.DefaultNominalCode = "4300"
@@ -133,7 +138,7 @@ Public Class SettingsReportTests
             form.txtSMTPServer.Text = "localhost" : form.txtSMTPPort.Text = "18026"
             form.txtEmailFrom.Text = "draravik@acme.example" : form.txtEmailTo.Text = "accounts@acme.example"
             form.chkRequiresAuthentication.Checked = True : form.txtSMTPUsername.Text = "mailer" : form.txtSMTPPassword.Text = "pw"
-            Dim Send = Function() MessageBoxesDuring(Sub() GetType(frmOptions).GetMethod("btnSendTestEmail_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty}))
+            Dim Send = Function() MessageBoxesDuring(Sub() Click(form, "btnSendTestEmail_Click"))
             Assert.Equal({"Mail sent successfully"}, Send())
             Assert.Contains("Subject: Test Mail", IO.File.ReadAllText(IO.Directory.GetFiles(strMailFolder).Single()))
             ' A blank port is caught and shown.
@@ -151,7 +156,7 @@ Public Class SettingsReportTests
         Using form As New frmMain
             Dim handle As IntPtr = form.Handle
             Assert.Equal({"This copy of DraraVik was not installed with the installer, so it cannot be updated automatically."},
-                         MessageBoxesDuring(Sub() GetType(frmMain).GetMethod("mnuHelpUpdate_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})))
+                         MessageBoxesDuring(Sub() Click(form, "mnuHelpUpdate_Click")))
         End Using
     End Sub
 
@@ -163,7 +168,7 @@ Public Class SettingsReportTests
         Try
             Using form As New frmMain
                 Dim handle As IntPtr = form.Handle
-                GetType(frmMain).GetMethod("AutoSyncToolStripMenuItem_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, EventArgs.Empty})
+                Click(form, "AutoSyncToolStripMenuItem_Click")
                 Assert.Matches("^Auto sync skipped at .+, the licence could not be checked$", form.slblStatus.Text)
             End Using
         Finally
@@ -179,30 +184,29 @@ Public Class SettingsReportTests
         Try
             Using form As New frmMain
                 Dim handle As IntPtr = form.Handle
-                Dim Run = Sub(strName As String) GetType(frmMain).GetMethod(strName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, Nothing})
                 ' The button checks itself on click, then its handler runs.
                 Settings.AutotaskPassword = ""
                 form.tbtnAutoSync.Checked = True
-                Assert.Equal({"Cannot continue without your Autotask username and password.  Please enter these in Options under the Tools menu."}, MessageBoxesDuring(Sub() Run("tbtnAutoSync_Click")))
+                Assert.Equal({"Cannot continue without your Autotask username and password.  Please enter these in Options under the Tools menu."}, MessageBoxesDuring(Sub() Click(form, "tbtnAutoSync_Click")))
                 Assert.False(form.tbtnAutoSync.Checked)
 
                 Settings.AutotaskPassword = "Secret-1"
                 form.tbtnAutoSync.Checked = True
-                Run("tbtnAutoSync_Click")
+                Click(form, "tbtnAutoSync_Click")
                 Assert.True(form.tmrAutoSync.Enabled)
                 Assert.Equal(900000, form.tmrAutoSync.Interval)
                 Assert.False(form.tbtnSendToSage.Enabled Or form.mnuFile.Enabled)
                 Assert.Equal(FormWindowState.Minimized, form.WindowState)
                 ' A window never shown gets no SizeChanged, so it is raised as a shown one's would be.
-                Run("frmMain_SizeChanged")
+                Click(form, "frmMain_SizeChanged")
                 Assert.False(form.ShowInTaskbar)
                 ' A tick syncs (here it stops at the licence check) and re-arms the timer.
-                Run("tmrAutoSync_Tick")
+                Click(form, "tmrAutoSync_Tick")
                 Assert.StartsWith("Auto sync skipped at ", form.slblStatus.Text)
                 Assert.True(form.tmrAutoSync.Enabled)
 
                 form.tbtnAutoSync.Checked = False
-                Run("tbtnAutoSync_Click")
+                Click(form, "tbtnAutoSync_Click")
                 Assert.False(form.tmrAutoSync.Enabled)
                 Assert.True(form.tbtnSendToSage.Enabled And form.mnuFile.Enabled)
                 ' The shown balloon must go while the window system is still there.
