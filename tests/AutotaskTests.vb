@@ -200,6 +200,23 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub OptionsDownloadTheBillingCodesIntoTheirOwnerDrawnLists()
+        Using form As New frmOptions
+            form.Show()
+            ' Each list is drawn on its own tab after its download; a failed draw closes the window.
+            form.tabMain.SelectedTab = form.tabNominalCodes
+            For Each tab As TabPage In {form.TabPage1, form.TabPage2}
+                form.TabControl1.SelectedTab = tab
+                Application.DoEvents()
+                SettingsReportTests.Click(form, "btnDownloadAllocationCodeNames_Click")
+                Application.DoEvents()
+            Next
+            Assert.False(form.IsDisposed)
+            Assert.Equal(2, form.cboPOAllocationCodes.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SyncsCustomersToSageMatchingUnknownAccounts()
         Dim strData As String = UseSageSampleData()
         Using form As New frmMain

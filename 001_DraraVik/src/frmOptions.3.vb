@@ -205,7 +205,7 @@ Partial Public Class frmOptions
     ''' when the combo box's DrawMode is owner-draw.
     ''' </summary>
     Private Sub cboAllocationCodes_DrawItem(sender As Object, e As DrawItemEventArgs) Handles cboAllocationCodes.DrawItem
-        If cboAllocationCodes.Items.Count = 0 Then Exit Sub
+        If cboAllocationCodes.Items.Count = 0 OrElse e.Index < 0 Then Exit Sub
 
         ' The background is drawn before the text so that highlight and selection colours sit
         ' beneath it.
@@ -439,7 +439,7 @@ Partial Public Class frmOptions
     ''' present, gray otherwise.
     ''' </summary>
     Private Sub cboPOAllocationCodes_DrawItem(sender As Object, e As DrawItemEventArgs) Handles cboPOAllocationCodes.DrawItem
-        If cboPOAllocationCodes.Items.Count = 0 Then Exit Sub
+        If cboPOAllocationCodes.Items.Count = 0 OrElse e.Index < 0 Then Exit Sub
 
         e.DrawBackground()
         Dim dv As DataRowView = cboPOAllocationCodes.Items.Item(e.Index)
