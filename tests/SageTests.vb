@@ -60,6 +60,7 @@ Public Class SageTests
         Settings.SageCompanies.Rows.Clear()
         Settings.SageCompanies.Rows.Add("Acme Trading", "MANAGER", "", "/data/acme")
         Settings.SageCompanies.Rows.Add("Beta Services", "CLERK", "pw", "/data/beta")
+        Settings.SageCompanies.Rows.Add("Acme Archive", "MANAGER", "", "/data/acme")
         Using form As New frmSageCompanys
             form.Show()
             form.grdSageCompanies.ClearSelection()
@@ -73,6 +74,10 @@ Public Class SageTests
             form.tbtnDeleteCompany.PerformClick()
             Assert.DoesNotContain("Acme Trading", form.grdSageCompanies.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Company").Value.ToString))
         End Using
+        ' Every company on the deleted data path is gone from the saved list too.
+        Settings.SaveSettings()
+        Settings.LoadSettings()
+        Assert.Equal({"Beta Services"}, Settings.SageCompanies.Rows.Cast(Of DataRow).Select(Function(r) r("Company").ToString))
     End Sub
 
     <Fact>

@@ -32,7 +32,7 @@ Public Class frmSageCompanys
 
                 For Each Row As DataGridViewRow In grdSageCompanies.Rows.Cast(Of DataGridViewRow).ToList()
                     If Row.Cells("DataPath").Value = strPath Then
-                        grdSageCompanies.Rows.Remove(Row)
+                        Settings.SageCompanies.Rows.Remove(Row.DataBoundItem.Row)
                     End If
                 Next
             End If
