@@ -224,19 +224,26 @@ Public Class AutotaskTests
             ' Tools > Sync, answered Yes.
             Dim Sync = Function() SettingsReportTests.MessageBoxesDuring(Sub() SettingsReportTests.Click(form, "mnuToolsSync_Click"), "Yes")
             ' Neither account code is in Sage: the user matches Brightwell to ACME01 and creates
-            ' HARBOUR1 for Harbour, whose code then goes back to Autotask.
+            ' "harbour 1" (saved as HARBOUR1) for Harbour, whose code then goes back to Autotask.
             Dim texts As List(Of String) = Nothing
+            Dim asked As New List(Of String)
             SettingsReportTests.AnswerDialogs(Of frmMatchAccount)(Sub(dialog)
+                                                                       asked.Add(dialog.lblAccountName.Text)
                                                                        If dialog.lblAccountName.Text = "Brightwell Dental" Then
                                                                            dialog.optMatchAccount.Checked = True
                                                                            dialog.cboSageAccounts.SelectedValue = "ACME01"
                                                                        Else
                                                                            dialog.optCreateAccount.Checked = True
-                                                                           dialog.txtAccountCode.Text = "HARBOUR1"
+                                                                           dialog.txtAccountCode.Text = "harbour 1"
                                                                            dialog.chkUpdateAutotask.Checked = True
                                                                        End If
                                                                        dialog.btnOK.PerformClick()
-                                                                   End Sub, Sub() texts = Sync())
+                                                                   End Sub, Sub()
+                                                                                texts = Sync()
+                                                                                ' Both codes went back to Autotask, so a second sync asks for neither.
+                                                                                Sync()
+                                                                            End Sub)
+            Assert.Equal({"Brightwell Dental", "Harbour Logistics"}, asked)
             Assert.Equal("Accounts synchronized successfully", texts.Last())
             ' Without a Sage data path nothing is synced.
             Settings.SageDataPath = ""

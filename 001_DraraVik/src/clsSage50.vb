@@ -580,7 +580,7 @@ Public Class clsSage50
                             ' Runs whether or not a new record was created, and only for rows that
                             ' have an id.
                             If frmMatchAcct.chkUpdateAutotask.Checked And Not drAccount.Item("id").ToString = "" Then
-                                If Autotask.UpdateAutotaskAccountNumber(drAccount.Item("id"), frmMatchAcct.AccountCode) = False Then
+                                If Autotask.UpdateAutotaskAccountNumber(drAccount.Item("id"), strAccountCodeToUse) = False Then
                                     MessagePrompt.DoMessage("There was an error updating account " & drAccount.Item("AccountName") & " on Autotask", MessageBoxIcon.Error)
                                 End If
                             End If
