@@ -4,7 +4,7 @@ Imports DraraVik
 Public Class AutotaskTests
     Implements IDisposable
 
-    Private ReadOnly listener As Net.HttpListener
+    Private listener As Net.HttpListener
     Private ReadOnly smtp As Net.Sockets.TcpListener
     Private ReadOnly strDataFile As String = IO.Path.GetTempFileName
     Private ReadOnly strMailFolder As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N"))
@@ -113,6 +113,67 @@ Public Class AutotaskTests
         Assert.NotNull(XDocument.Load(strDataFile).Descendants("row").Single(Function(r) r.Parent.@name = "PurchaseOrder" AndAlso r.@id = "9001").@ExternalPONumber)
     End Sub
 
+    ' Downloads purchase orders from the main window's toolbar, answering frmDownloadATPOs with
+    ' the dates as the user does.
+    Private Shared Sub DownloadPOsFromTheToolbar(form As frmMain, datFrom As Date, datTo As Date)
+        SettingsReportTests.AnswerDialogs(Of frmDownloadATPOs)(Sub(dialog)
+                                                                    If dialog.btnDownload.Visible Then
+                                                                        dialog.cboFromInvoiceDate.Value = datFrom : dialog.cboToInvoiceDate.Value = datTo
+                                                                        dialog.btnDownload.PerformClick()
+                                                                    ElseIf dialog.btnClose.Enabled Then
+                                                                        dialog.btnClose.PerformClick()
+                                                                    End If
+                                                                End Sub, Sub() SettingsReportTests.Click(form, "tbtnDowloadPOs_Click"))
+    End Sub
+
+    <Fact>
+    Public Sub MainWindowShowsDownloadedOrdersOnceWithTheirTotalsAndAnImportAsInvoices()
+        ' Order 9001 gets a later line, added after order 9002's line.
+        Dim data As XDocument = XDocument.Load(strDataFile)
+        data.Descendants("row").Single(Function(r) r.@id = "9103").AddAfterSelf(<row id="9104" OrderID="9001" ProductID="402" Quantity="5" UnitCost="1.5"/>)
+        data.Save(strDataFile)
+        listener.Stop()
+        listener = AutotaskServer.AutotaskServer.Start("http://localhost:18093/", strDataFile)
+        Settings.AutotaskAPI_URL = Settings.AutotaskZoneURL
+        ' Invoices saved as the File menu's XML export writes them, for the import below.
+        Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
+        Dim strInvoices As String = IO.Path.GetTempFileName
+        dtOutput.TableName = "Invoices"
+        dtOutput.WriteXml(strInvoices, XmlWriteMode.WriteSchema)
+        Try
+            Dim form As frmMain = DraraVik.My.MyProject.Forms.frmMain
+            Dim handle As IntPtr = form.Handle
+            DownloadPOsFromTheToolbar(form, #3/1/2026#, #3/31/2026#)
+            Assert.Equal({"9001", "9002"}, form.grdOutput.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("id").Value.ToString))
+            Assert.Equal({"2", "37", FormatCurrency(2 * 120 + 35 * 1.5)}, {form.lblInvoices.Text, form.lblItems.Text, form.lblTurnover.Text})
+            ' A download that finds no orders leaves the grid empty.
+            DownloadPOsFromTheToolbar(form, #1/1/2025#, #1/31/2025#)
+            Assert.Equal(0, form.grdOutput.Rows.Count)
+            ' Invoices imported from the File menu put the window in invoice mode.
+            form.OpenFileDialog1.FilterIndex = 2
+            ImportExportTests.AnswerFileDialog(form.OpenFileDialog1, strInvoices, Sub() SettingsReportTests.Click(form, "mnuFileImport_Click"))
+            Assert.Equal(2, form.grdOutput.Rows.Count)
+            Assert.False(blnPurchaseOrderMode)
+        Finally
+            blnPurchaseOrderMode = False
+            DraraVik.My.MyProject.Forms.frmMain = Nothing
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MarkingInvoicedFromTheToolsMenuLeavesTheUntickedInvoiceAndItsTotals()
+        Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
+        ImportExportTests.WithInvoicesShown(
+            Sub(form, Run)
+                ' Invoice 3002 is unticked and stays.
+                form.grdOutput.CurrentCell = form.grdOutput.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("id").Value.ToString = "3002").Cells("Customer")
+                Run("mnuInvoiceUnSelect_Click")
+                SettingsReportTests.MessageBoxesDuring(Sub() Run("mnuToolsMarkInvoiced_Click"), "Yes")
+                Assert.Equal({"1", FormatCurrency(368)}, {form.lblInvoices.Text, form.lblTurnover.Text})
+            End Sub)
+        Assert.NotNull(XDocument.Load(strDataFile).Descendants("row").Single(Function(r) r.@id = "3001" AndAlso r.Parent.@name = "Invoice").@WebServiceDate)
+    End Sub
+
     <Fact>
     Public Sub EditedInvoiceShowsInTheGrid()
         Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
@@ -160,8 +221,9 @@ Public Class AutotaskTests
                                                                                     dialog.btnOK.PerformClick()
                                                                                 End Sub, Sub() Run("mnuFileSage_Click")))
                 Assert.StartsWith("Invoices have been sent to Sage.", texts(0))
-                ' Sent invoices leave the grid.
+                ' Sent invoices leave the grid and its totals.
                 Assert.Equal(0, form.grdOutput.Rows.Count)
+                Assert.Equal("0", form.lblInvoices.Text)
             End Sub)
         Dim invoices As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "INVOICES.TXT"))
         Assert.Equal({"BRIGHT01", "HARB01"}, invoices.Skip(1).Select(Function(l) l.Split(vbTab)(7)))

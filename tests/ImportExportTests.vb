@@ -96,6 +96,7 @@ Public Class ImportExportTests
         Using form As New frmMain
             Dim handle As IntPtr = form.Handle
             Dim Run = Sub(strName As String) GetType(frmMain).GetMethod(strName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, If(strName.Contains("_"), {Nothing, EventArgs.Empty}, Nothing))
+            Run("CalculateTotals")
             Run("ShowOutputTableInvoices")
             Assert.Equal(2, form.grdOutput.Rows.Count)
             job(form, Run)

@@ -55,6 +55,7 @@ Public Class clsConvertDatatable
         Dim Status As String() = {"Nothing", "New", "Submitted", "Received Partial", "Received Full", "Canceled"}
 
         AddColumns(dtPurchaseOrders, Split(strColumnNames, "/"))
+        dtPurchaseOrders.Columns.Add("Cost").DefaultValue = 0
 
         If dsPurchaseOrders.Tables("PurchaseOrder") Is Nothing Then Return Nothing
         For Each drPOItem As DataRow In dsPurchaseOrders.Tables("PurchaseOrderItem").Rows

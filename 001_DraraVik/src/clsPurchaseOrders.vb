@@ -48,6 +48,8 @@ Public Class clsPurchaseOrders
 
         ' Download Autotask Purchase Orders
         Dim FormDownload As New frmDownloadATPOs
+        ' The previous orders are dropped first, so a download that brings none shows none.
+        dtPurchaseOrders = Nothing
         ' ShowDialog blocks until the download form closes. This class never fills
         ' dtPurchaseOrders itself; the checks below read whatever it holds at that point.
         FormDownload.ShowDialog()
@@ -184,7 +186,7 @@ Public Class clsPurchaseOrders
 
         If dtPurchaseOrders IsNot Nothing Then
             Dim drGrid As DataRow = Nothing
-            For Each dr As DataRow In dtPurchaseOrders.Rows
+            For Each dr As DataRow In dtPurchaseOrders.Select("", dtPurchaseOrders.DefaultView.Sort)
                 Dim sFilter As String
 
                 ' The header fields for a grid row come from the first source line of each id

@@ -506,6 +506,7 @@ Partial Public Class frmMain
             ' rows.
             If OK = True Then
                 LogInfo("Show on screen gridview")
+                blnPurchaseOrderMode = False
                 ShowOutputTableInvoices()
                 CalculateTotals()
                 EnableOrDisableButtons()

@@ -1,7 +1,7 @@
 ' Runs the main window, which lists downloaded invoices or purchase orders in grdOutput, lets
 ' staff tick rows through a ToInclude column, edit them, send them to the accounting package, mark
 ' them as invoiced, sync customers and back up or restore settings. The shared flag
-' blnPurchaseOrderMode is set by the two download buttons. It decides whether sends and edits work
+' blnPurchaseOrderMode is set by the two download buttons and an import. It decides whether sends and edits work
 ' on dtOutput and SageInvoices, or on POs.dtPurchaseOrders and SagePurchaseOrders. A send runs
 ' StartSendToSage, then SendInvoicesToSage or SendPOsToSage. Each commits ticks with
 ' SaveChecksToDatatable, disconnects the other connector, loads dtSageAccounts and sends the rows.
@@ -212,6 +212,7 @@ Partial Public Class frmMain
                     ' view from the trimmed table.
                     grdOutput.DataBindings.Clear()
                     ShowOutputTableInvoices()
+                    CalculateTotals()
                     If blnSilent = False Then
                         EnableOrDisableButtons()
                     End If
@@ -605,6 +606,7 @@ Partial Public Class frmMain
                 dtOutput.AcceptChanges()
                 grdOutput.DataBindings.Clear()
                 ShowOutputTableInvoices()
+                CalculateTotals()
                 EnableOrDisableButtons()
             End If
         End If
