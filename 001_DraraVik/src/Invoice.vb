@@ -104,14 +104,14 @@ Public Class Invoice
                                         If item.Id = thisItem.Id Then
                                             Debugger.Break()
                                         Else
-                                            ' Adds the later line's current Price and Cost, so 10
-                                            ' plus 4 gives 14.
-                                            item.Price = Val(item.Price) + Val(thisItem.Price)
-                                            item.Cost = Val(item.Cost) + Val(thisItem.Cost)
+                                            ' Adds the later line's Price and Cost times its Qty,
+                                            ' so 10 plus 2 at 4 gives 18.
+                                            item.Price = Val(item.Price) + Val(thisItem.Price) * thisItem.Qty
+                                            item.Cost = Val(item.Cost) + Val(thisItem.Cost) * thisItem.Qty
                                         End If
                                         item.Qty = 1
                                         thisItem.Description = "999999"
-                                        lineListToRemove.Add(item)
+                                        lineListToRemove.Add(thisItem)
 
                                     End If
                                 End If
