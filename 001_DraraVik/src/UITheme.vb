@@ -77,19 +77,22 @@ Public Module UITheme
         ' Borderless windows get a one-pixel outline in the Border colour, painted on every Paint
         ' event.
         If frm.FormBorderStyle = FormBorderStyle.None Then
-            AddHandler frm.Paint, Sub(s, e)
-                                      Dim f = DirectCast(s, Form)
-                                      Using p As New Pen(Border)
-                                          ' Width and height are reduced by one so the right and
-                                          ' bottom edges fall inside the client area, e.g. a
-                                          ' 300x200 client draws from (0,0) to (299,199).
-                                          e.Graphics.DrawRectangle(p, 0, 0, f.ClientSize.Width - 1, f.ClientSize.Height - 1)
-                                      End Using
-                                  End Sub
+            RemoveHandler frm.Paint, AddressOf OnBorderlessPaint
+            AddHandler frm.Paint, AddressOf OnBorderlessPaint
             ' Forces a repaint so the outline appears at once rather than at the next natural
             ' paint.
             frm.Invalidate()
         End If
+    End Sub
+
+    Private Sub OnBorderlessPaint(s As Object, e As PaintEventArgs)
+        Dim f = DirectCast(s, Form)
+        Using p As New Pen(Border)
+            ' Width and height are reduced by one so the right and
+            ' bottom edges fall inside the client area, e.g. a
+            ' 300x200 client draws from (0,0) to (299,199).
+            e.Graphics.DrawRectangle(p, 0, 0, f.ClientSize.Width - 1, f.ClientSize.Height - 1)
+        End Using
     End Sub
 
     ''' <summary>
@@ -169,8 +172,10 @@ Public Module UITheme
 
         ' A button that was given its own background colour keeps it and loses its border; hover
         ' and press colours are derived by darkening that colour by 0.05 and 0.15, so a button set
-        ' to Danger stays red but darkens on hover.
-        If Not b.UseVisualStyleBackColor AndAlso b.BackColor <> SystemColors.Control AndAlso b.BackColor <> Color.Transparent Then
+        ' to Danger stays red but darkens on hover. Colours from an earlier pass do not count.
+        If Not b.UseVisualStyleBackColor AndAlso b.BackColor <> SystemColors.Control AndAlso b.BackColor <> Color.Transparent _
+            AndAlso Not (b.BackColor = Surface AndAlso b.FlatAppearance.BorderSize = 1 AndAlso b.FlatAppearance.BorderColor = Border) _
+            AndAlso Not (IsPrimary(b, frm) AndAlso (b.BackColor = Accent OrElse b.BackColor = Disabled)) Then
             Dim baseColor As Color = b.BackColor
             b.FlatAppearance.BorderSize = 0
             b.FlatAppearance.MouseOverBackColor = ControlPaint.Dark(baseColor, 0.05F)
@@ -187,6 +192,7 @@ Public Module UITheme
             SetPrimaryColours(b)
             ' Colours are recomputed whenever Enabled changes, switching between accent and
             ' disabled grey.
+            RemoveHandler b.EnabledChanged, AddressOf OnPrimaryEnabledChanged
             AddHandler b.EnabledChanged, AddressOf OnPrimaryEnabledChanged
         Else
             b.UseVisualStyleBackColor = False
