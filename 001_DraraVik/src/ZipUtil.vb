@@ -83,7 +83,7 @@ Public Class ZipUtil
             ' --------------------------------------------------
 
             'create a stream for the zip file.
-            _inFileStream = New FileStream(sourceFile, FileMode.Open)
+            _inFileStream = New FileStream(sourceFile, FileMode.Open, FileAccess.Read, FileShare.Read)
             'create the gzip file stream object that will be used to un zip
             zipStreamRead = New GZipStream(_inFileStream, CompressionMode.Decompress, True)
 
