@@ -372,7 +372,7 @@ Public Class clsAutotask
     ''' </summary>
     Public Function DownloadEntityTableNames() As String()
         Dim myDataset As New DataSet
-        ConnectToAT(False)
+        If Not ConnectToAT(False) Then Return New String() {}
         ' The array starts with length one and grows by one per entity, so with no entities it
         ' comes back as a single Nothing element.
         Dim strTableNames(0) As String
@@ -387,9 +387,10 @@ Public Class clsAutotask
     End Function
 
     ''' <summary>
-    ''' Uses myATWS without connecting first, so a prior ConnectToAT is required.
+    ''' Returns Nothing for a failed connection.
     ''' </summary>
     Public Function GetUDFFields(strEntity As String) As DataTable
+        If Not ConnectToAT(False) Then Return Nothing
         Dim atFieldInfoRows As DataRow
         Dim datatbl As New DataTable
         Dim atEntityInfo() As atws16.EntityInfo
@@ -582,9 +583,10 @@ Public Class clsAutotask
         ' When DebugXML is set, a modal dialog shows the table name and conditions, and the
         ' download waits until the dialog is closed.
         If Settings.DebugXML Then
-            Dim frmDbugXML As New frmDebugXML
-            frmDbugXML.txtXML.Text = "Table Name: " & strTableName & vbNewLine & vbNewLine & strXMLConditions
-            frmDbugXML.ShowDialog()
+            Using frmDbugXML As New frmDebugXML
+                frmDbugXML.txtXML.Text = "Table Name: " & strTableName & vbNewLine & vbNewLine & strXMLConditions
+                frmDbugXML.ShowDialog()
+            End Using
         End If
 
         datatbl = ReturnBlankDatatable(strTableName, blnSilent)
