@@ -9,22 +9,21 @@ Public Class clsDisplayOrEmailMessage
             MsgBox(strMessage, buttons + icon)
         Else
             Try
-                Dim objSMTPClient As New SmtpClient
-                Dim objmail As New MailMessage
-                If Settings.RequiresAuthentication Then
-                    objSMTPClient.Credentials = New System.Net.NetworkCredential(Settings.SMTPUsername, Settings.SMTPPassword)
-                End If
+                Using objSMTPClient As New SmtpClient, objmail As New MailMessage
+                    If Settings.RequiresAuthentication Then
+                        objSMTPClient.Credentials = New System.Net.NetworkCredential(Settings.SMTPUsername, Settings.SMTPPassword)
+                    End If
 
-                objSMTPClient.Port = Settings.SMTPPort
-                objSMTPClient.Host = Settings.SMTPServer
+                    objSMTPClient.Port = Settings.SMTPPort
+                    objSMTPClient.Host = Settings.SMTPServer
 
 
-                objmail = New MailMessage
-                objmail.From = New MailAddress(Settings.EmailFrom)
-                objmail.To.Add(Settings.EmailTo)
-                objmail.Subject = "DraraVik Message"
-                objmail.Body = strMessage
-                objSMTPClient.Send(objmail)
+                    objmail.From = New MailAddress(Settings.EmailFrom)
+                    objmail.To.Add(Settings.EmailTo)
+                    objmail.Subject = "DraraVik Message"
+                    objmail.Body = strMessage
+                    objSMTPClient.Send(objmail)
+                End Using
             Catch ex As Exception
                 'do nothing
             End Try

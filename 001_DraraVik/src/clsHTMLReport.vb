@@ -183,20 +183,22 @@ Public Class clsHTMLReport
     Private Sub SendHTMLEmail(strBody As String)
         LogInfo("Begin SendHTMLEmail to " & Settings.EmailTo)
         Try
-            Dim objMessage As New MailMessage
-            objMessage.From = New MailAddress(Settings.EmailFrom)
-            objMessage.To.Add(Settings.EmailTo)
-            objMessage.Subject = "DraraVik Report"
+            Using objMessage As New MailMessage
+                objMessage.From = New MailAddress(Settings.EmailFrom)
+                objMessage.To.Add(Settings.EmailTo)
+                objMessage.Subject = "DraraVik Report"
 
 
-            objMessage.Body = strBody
-            objMessage.IsBodyHtml = True
+                objMessage.Body = strBody
+                objMessage.IsBodyHtml = True
 
-            Dim SmtpMail As New SmtpClient(Settings.SMTPServer)
-            SmtpMail.Port = CInt(Settings.SMTPPort)
-            If Settings.RequiresAuthentication Then SmtpMail.Credentials = New System.Net.NetworkCredential(Settings.SMTPUsername, Settings.SMTPPassword)
+                Using SmtpMail As New SmtpClient(Settings.SMTPServer)
+                    SmtpMail.Port = CInt(Settings.SMTPPort)
+                    If Settings.RequiresAuthentication Then SmtpMail.Credentials = New System.Net.NetworkCredential(Settings.SMTPUsername, Settings.SMTPPassword)
 
-            SmtpMail.Send(objMessage)
+                    SmtpMail.Send(objMessage)
+                End Using
+            End Using
         Catch ex As Exception
             MsgBox("There was an error sending the email" & ControlChars.CrLf & ex.Message.ToString)
             LogInfo(ex)
