@@ -109,11 +109,11 @@ Public Class clsSageInv
                             MessagePrompt.DoMessage("Error writing credit to Sage" & vbNewLine & "Invoice ID: " & dr("id").ToString & vbNewLine & oSDO.LastError.ToString, MessageBoxIcon.Error, MessageBoxButtons.OK)
 
                         End If
+                        strInvoiceAutotaskNumber(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
                         oInvoice = oWS.CreateObject("InvoicePost")
                         oInvoice.Type = SageDataObject260.InvoiceType.Invoice_SalesInvoice
                         ' Cleared so a customer default from the previous group is never reused.
                         strDefaultNominalCode = ""
-                        strInvoiceAutotaskNumber(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
                     End If
 
                     oCurrencyRecord = oWS.CreateObject("CurrencyData")
@@ -257,7 +257,7 @@ Public Class clsSageInv
                     strCustomerCode = dr("AccountCode").ToString
 
                     'If we're using a multicurrency account - then set the ForeignCurrencyAmount Column Data:
-                    If Settings.MultiCurrency Then
+                    If Settings.MultiCurrency AndAlso Not IsDBNull(dr("ExchangeRate")) Then
                         ' Adds rate × price to this row's own ForeignCurrencyAmount, using the
                         ' ExchangeRate already held in the row; the converted total grows only for
                         ' a positive rate.
@@ -662,8 +662,8 @@ Public Class clsSageInv
                             dr("ExchangeRate") = 0.0
                         End If
                         dblExchangeRate = dr("ExchangeRate")
-                        strCurrencyDescription = dr("ForeignCurrencyName")
-                        strCurrencySymbol = dr("ForeignCurrencySymbol")
+                        strCurrencyDescription = dr("ForeignCurrencyName").ToString
+                        strCurrencySymbol = dr("ForeignCurrencySymbol").ToString
                         ' Get the Customers default Nominal Code
                         strDefaultNominalCode = oVChart.Fields("DEF_NOM_CODE").Value
 
@@ -786,9 +786,9 @@ Public Class clsSageInv
                     strCustomerName = dr("CompanyName").ToString
                     strCustomerCode = dr("AccountCode").ToString
                     ' The group's rate and currency text follow its latest row.
-                    dblExchangeRate = dr("ExchangeRate")
-                    strCurrencyDescription = dr("ForeignCurrencyName")
-                    strCurrencySymbol = dr("ForeignCurrencySymbol")
+                    dblExchangeRate = If(IsDBNull(dr("ExchangeRate")), 0, CDbl(dr("ExchangeRate")))
+                    strCurrencyDescription = dr("ForeignCurrencyName").ToString
+                    strCurrencySymbol = dr("ForeignCurrencySymbol").ToString
                 End If
 
                 ' Lines are added only for a group whose customer was found.
