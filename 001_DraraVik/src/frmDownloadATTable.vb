@@ -78,7 +78,14 @@ Public Class frmDownloadATTable
         Dim drValue As Object
         Dim strRowData As String = ""
         Dim blnFirstLoop As Boolean = True
-        Dim streamOutput As New System.IO.StreamWriter(strOutputFile)
+        Dim streamOutput As System.IO.StreamWriter
+        Try
+            streamOutput = New System.IO.StreamWriter(strOutputFile)
+        Catch ex As Exception
+            MsgBox("Error exporting datatable to CSV" & vbCrLf & ex.Message)
+            LogInfo(ex)
+            Return
+        End Try
 
 
         '    ' Export headers

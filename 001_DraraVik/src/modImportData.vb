@@ -2356,7 +2356,13 @@ Module modImportData
         Dim strTemp As String = ""
         Dim bHasHeader As Boolean = True
         ' A StreamWriter opened on a path overwrites any existing file and writes UTF-8.
-        Dim sw As New IO.StreamWriter(strOutputFile)
+        Dim sw As IO.StreamWriter
+        Try
+            sw = New IO.StreamWriter(strOutputFile)
+        Catch ex As Exception
+            MessagePrompt.DoMessage("Error exporting to CSV" & vbNewLine & ex.Message, MessageBoxIcon.Exclamation, MessageBoxButtons.OK)
+            Return
+        End Try
         Try
             If blnIncludeHeaders = True Then
                 bHasHeader = True
