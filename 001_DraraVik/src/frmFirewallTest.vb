@@ -17,27 +17,29 @@ Public Class frmFirewallTest
         If cboPingURL.Text.Trim.Length > 0 Then
             Try
                 Dim strTarget As String = cboPingURL.Text.Trim
-                Dim ping As New Net.NetworkInformation.Ping
-                Dim Reply As PingReply
-                Dim hostentry As IPHostEntry = Dns.GetHostEntry(cboPingURL.Text.Trim)
-                ScrollToBottom("Pinging " & strTarget & vbNewLine)
-                ' Only the first address returned by DNS is shown.
-                ScrollToBottom("Resolved " & strTarget & " to " & hostentry.AddressList(0).ToString & vbNewLine)
-                ' The four half-second pauses run on the UI thread, so each run freezes the window
-                ' for at least two seconds.
-                Thread.Sleep(500)
-                Reply = ping.Send(strTarget, 1000)
-                ScrollToBottom("Reply From " & Reply.Address.ToString & ": time=" & Reply.RoundtripTime & " TTL=" & Reply.Options.Ttl & vbNewLine)
-                Thread.Sleep(500)
-                Reply = ping.Send(strTarget, 1000)
-                ScrollToBottom("Reply From " & Reply.Address.ToString & ": time=" & Reply.RoundtripTime & " TTL=" & Reply.Options.Ttl & vbNewLine)
-                Thread.Sleep(500)
-                Reply = ping.Send(strTarget, 1000)
-                ScrollToBottom("Reply From " & Reply.Address.ToString & ": time=" & Reply.RoundtripTime & " TTL=" & Reply.Options.Ttl & vbNewLine)
-                Thread.Sleep(500)
-                Reply = ping.Send(strTarget, 1000)
-                ScrollToBottom("Reply From " & Reply.Address.ToString & ": time=" & Reply.RoundtripTime & " TTL=" & Reply.Options.Ttl & vbNewLine)
-                ScrollToBottom("Ping successful." & vbNewLine)
+                Using ping As New Net.NetworkInformation.Ping
+                    Dim Reply As PingReply
+                    Dim blnAnswered As Boolean = False
+                    Dim hostentry As IPHostEntry = Dns.GetHostEntry(cboPingURL.Text.Trim)
+                    ScrollToBottom("Pinging " & strTarget & vbNewLine)
+                    ' Only the first address returned by DNS is shown.
+                    ScrollToBottom("Resolved " & strTarget & " to " & hostentry.AddressList(0).ToString & vbNewLine)
+                    ' The four half-second pauses run on the UI thread, so each run freezes the window
+                    ' for at least two seconds.
+                    Thread.Sleep(500)
+                    Reply = ping.Send(strTarget, 1000)
+                    If ShowReply(Reply) Then blnAnswered = True
+                    Thread.Sleep(500)
+                    Reply = ping.Send(strTarget, 1000)
+                    If ShowReply(Reply) Then blnAnswered = True
+                    Thread.Sleep(500)
+                    Reply = ping.Send(strTarget, 1000)
+                    If ShowReply(Reply) Then blnAnswered = True
+                    Thread.Sleep(500)
+                    Reply = ping.Send(strTarget, 1000)
+                    If ShowReply(Reply) Then blnAnswered = True
+                    If blnAnswered Then ScrollToBottom("Ping successful." & vbNewLine)
+                End Using
             Catch ex As Exception
                 ' No newline here, so any inner exception message continues on the same line.
                 ScrollToBottom("Ping failed Error: " & ex.Message)
@@ -48,6 +50,17 @@ Public Class frmFirewallTest
             ScrollToBottom(vbNewLine)
         End If
     End Sub
+    ' Writes the reply's line and returns whether the host answered.
+    Private Function ShowReply(ByVal Reply As PingReply) As Boolean
+        If Reply.Status <> IPStatus.Success Then
+            ScrollToBottom("Request failed: " & Reply.Status.ToString & vbNewLine)
+        ElseIf Reply.Options Is Nothing Then
+            ScrollToBottom("Reply From " & Reply.Address.ToString & ": time=" & Reply.RoundtripTime & vbNewLine)
+        Else
+            ScrollToBottom("Reply From " & Reply.Address.ToString & ": time=" & Reply.RoundtripTime & " TTL=" & Reply.Options.Ttl & vbNewLine)
+        End If
+        Return Reply.Status = IPStatus.Success
+    End Function
     Private Sub ScrollToBottom(ByVal txtOutput As String)
         txtPing.Text += txtOutput
         txtPing.SelectionStart = txtPing.Text.Length
