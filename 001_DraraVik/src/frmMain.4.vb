@@ -588,8 +588,8 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Marks ticked invoices without sending them, using dtInvoiceDate, then drops them from
     ''' dtOutput like a successful send. SaveInvoiceNumbersToAutotask is saved, forced to False only
-    ''' around the MarkInvoicesAsInvoiced call, and put back. The call's Boolean result is not
-    ''' checked, so ticked rows are removed either way.
+    ''' around the MarkInvoicesAsInvoiced call, and put back. If the call returns False an error is
+    ''' shown and the ticked rows are kept.
     ''' </summary>
     Private Sub mnuToolsMarkInvoiced_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolsMarkInvoiced.Click
         Dim blnSaveInvoiceNumbersToAutotask As Boolean = Settings.SaveInvoiceNumbersToAutotask
@@ -597,8 +597,12 @@ Partial Public Class frmMain
         If grdOutput.RowCount > 0 Then
             If MsgBox("This will mark all the invoices ticked in the list below as invoiced, do you want me to continue?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = vbYes Then
                 Settings.SaveInvoiceNumbersToAutotask = False
-                Autotask.MarkInvoicesAsInvoiced(dtInvoiceDate.Value, tpbProgress, False)
+                Dim blnMarked As Boolean = Autotask.MarkInvoicesAsInvoiced(dtInvoiceDate.Value, tpbProgress, False)
                 Settings.SaveInvoiceNumbersToAutotask = blnSaveInvoiceNumbersToAutotask
+                If Not blnMarked Then
+                    MessagePrompt.DoMessage("There was an error updating some of the invoices on Autotask", MessageBoxIcon.Error, MessageBoxButtons.OK)
+                    Exit Sub
+                End If
                 ' Remove them from the currently loaded Invoices table
                 For Each dr As DataRow In dtOutput.Select()
                     If dr("ToInclude") = True Then dtOutput.Rows.Remove(dr)
