@@ -27,6 +27,7 @@ Partial Public Class frmOptions
 				' OK button's result, so Windows Forms keeps the dialog open for the user to
 				' correct the value.
 				Me.DialogResult = System.Windows.Forms.DialogResult.None
+				Exit Sub
 			End If
 		End If
 
@@ -34,6 +35,7 @@ Partial Public Class frmOptions
 			If Not IsNumeric(txtDefaultPONominalCode.Text) Then
 				MsgBox("Default PO Nominal Code must be a number", MsgBoxStyle.Exclamation)
 				Me.DialogResult = System.Windows.Forms.DialogResult.None
+				Exit Sub
 			End If
 		End If
 
@@ -43,6 +45,7 @@ Partial Public Class frmOptions
 		If optCustomProductCode.Checked And txtCustomProductCode.Text.Trim.Length = 0 Then
 			MsgBox("Product Code required", MsgBoxStyle.Exclamation)
 			Me.DialogResult = System.Windows.Forms.DialogResult.None
+			Exit Sub
 		End If
 
 		Settings.GroupRecurringServices = chkGroupRecurring.Checked
@@ -300,8 +303,7 @@ Partial Public Class frmOptions
 			End Try
 
 			Try
-				dvPOAllocationCodes = New DataView
-				dvPOAllocationCodes = Settings.AllocationCodes.DefaultView
+				dvPOAllocationCodes = New DataView(Settings.AllocationCodes)
 				dvPOAllocationCodes.Sort = "Name ASC"
 
 				cboPOAllocationCodes.DataSource = dvPOAllocationCodes

@@ -400,17 +400,17 @@ Partial Public Class frmOptions
     ''' code is required and each allocation code may appear only once.
     ''' </summary>
     Private Sub btnAddPONominalCode_Click(sender As Object, e As EventArgs) Handles btnAddPONominalCode.Click
-        If (cboAllocationCodes.Text.Trim <> "") And (txtPONominalCode.Text.Trim <> "") And (IsNumeric(txtPONominalCode.Text) = True) Then
+        If (cboPOAllocationCodes.Text.Trim <> "") And (txtPONominalCode.Text.Trim <> "") And (IsNumeric(txtPONominalCode.Text) = True) Then
             Dim found As Boolean = False
             For Each row As DataRow In Settings.PONominalCodes.Rows
-                If (row.Item("AllocationCodeID").ToString = cboAllocationCodes.SelectedValue) Then found = True
+                If (row.Item("AllocationCodeID").ToString = cboPOAllocationCodes.SelectedValue) Then found = True
             Next
             If found Then
                 MsgBox("Allocation Code already exists in the table", MsgBoxStyle.Exclamation)
             Else
                 Dim row As DataRow = Settings.PONominalCodes.NewRow
-                row("AllocationCodeID") = cboAllocationCodes.SelectedValue
-                row("AllocationCodeName") = cboAllocationCodes.Text
+                row("AllocationCodeID") = cboPOAllocationCodes.SelectedValue
+                row("AllocationCodeName") = cboPOAllocationCodes.Text
                 row("NominalCode") = txtPONominalCode.Text
                 Settings.PONominalCodes.Rows.Add(row)
             End If
