@@ -68,9 +68,9 @@ Partial Public Class frmOptions
         End If
         FolderBrowserDialog1.RootFolder = Environment.SpecialFolder.MyComputer
         FolderBrowserDialog1.Description = "Please select your Sage Data Path (for example C:\ProgramData\Sage\Accounts\2010\Company.000\ACCDATA\)"
-        FolderBrowserDialog1.ShowDialog()
-        ' An empty or missing selection (for example after Cancel) leaves the text box as it was.
-        If (FolderBrowserDialog1.SelectedPath <> "") And (Directory.Exists(FolderBrowserDialog1.SelectedPath)) Then
+        Dim browseResult As DialogResult = FolderBrowserDialog1.ShowDialog()
+        ' Cancel, or an empty or missing selection, leaves the text box as it was.
+        If (browseResult = DialogResult.OK) And (FolderBrowserDialog1.SelectedPath <> "") And (Directory.Exists(FolderBrowserDialog1.SelectedPath)) Then
             txtSageDataPath.Text = FolderBrowserDialog1.SelectedPath
         End If
     End Sub
@@ -176,10 +176,10 @@ Partial Public Class frmOptions
         Settings.AllocationCodes = Autotask.DownloadAllocationCodes
         Settings.AllocationCodes.TableName = "AllocationCodes"
         If Settings.AllocationCodes.Rows.Count > 0 Then
-            ' DefaultView replaces the new DataView at once, so both fields end up holding the
-            ' same view object and the same "Name ASC" sort.
+            ' Each field holds its own view of the table with the same "Name ASC" sort, so the
+            ' two combo boxes keep separate positions.
             dvInvoiceAllocationCodes = New DataView
-            dvInvoiceAllocationCodes = Settings.AllocationCodes.DefaultView
+            dvInvoiceAllocationCodes.Table = Settings.AllocationCodes
             dvInvoiceAllocationCodes.Sort = "Name ASC"
             cboAllocationCodes.DataSource = dvInvoiceAllocationCodes
             ' ValueMember "id" is what SelectedValue returns and what btnAdd_Click stores as
@@ -189,7 +189,7 @@ Partial Public Class frmOptions
             cboAllocationCodes.DisplayMember = "Name"
 
             dvPOAllocationCodes = New DataView
-            dvPOAllocationCodes = Settings.AllocationCodes.DefaultView
+            dvPOAllocationCodes.Table = Settings.AllocationCodes
             dvPOAllocationCodes.Sort = "Name ASC"
             cboPOAllocationCodes.DataSource = dvPOAllocationCodes
             cboPOAllocationCodes.ValueMember = "id"
@@ -241,10 +241,10 @@ Partial Public Class frmOptions
     ''' message is shown.
     ''' </summary>
     Private Sub btnSendTestEmail_Click(sender As Object, e As EventArgs) Handles btnSendTestEmail.Click
+        Dim smtp As New System.Net.Mail.SmtpClient
+        Dim message As New System.Net.Mail.MailMessage
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim smtp As New System.Net.Mail.SmtpClient
-            Dim message As New System.Net.Mail.MailMessage
             ' Credentials are attached only when authentication is ticked; otherwise the client
             ' sends without setting them.
             If chkRequiresAuthentication.Checked = True Then
@@ -254,7 +254,6 @@ Partial Public Class frmOptions
             ' that the Catch below handles.
             smtp.Port = txtSMTPPort.Text
             smtp.Host = txtSMTPServer.Text
-            message = New System.Net.Mail.MailMessage
             message.From = New System.Net.Mail.MailAddress(txtEmailFrom.Text)
             message.To.Add(txtEmailTo.Text)
             message.Subject = "Test Mail"
@@ -265,6 +264,9 @@ Partial Public Class frmOptions
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox("Error sending test email message" & vbCrLf & ex.Message.ToString)
+        Finally
+            message.Dispose()
+            smtp.Dispose()
         End Try
     End Sub
 
@@ -421,14 +423,13 @@ Partial Public Class frmOptions
     End Sub
 
     ''' <summary>
-    ''' Removes only the first selected row. Its grid index is used as the row index in
-    ''' Settings.PONominalCodes, so this relies on the grid listing the table's rows in their stored
-    ''' order.
+    ''' Removes only the first selected row. Its bound data row is looked up in
+    ''' Settings.PONominalCodes, so the matching row is removed whatever order the grid shows.
     ''' </summary>
     Private Sub btnDeletePONominalCode_Click(sender As Object, e As EventArgs) Handles btnDeletePONominalCode.Click
         If (grdPONominalCodes.Rows.Count > 0) Then
             If (grdPONominalCodes.SelectedRows.Count > 0) Then
-                Dim index As Integer = grdPONominalCodes.SelectedRows(0).Index
+                Dim index As Integer = Settings.PONominalCodes.Rows.IndexOf(CType(grdPONominalCodes.SelectedRows(0).DataBoundItem, DataRowView).Row)
                 Settings.PONominalCodes.Rows.RemoveAt(index)
             End If
         End If
