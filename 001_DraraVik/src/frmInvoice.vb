@@ -281,6 +281,7 @@ Public Class frmInvoice
                 ' edit attempt.
                 Me.LoadInvoice()
             End If
+            f.Dispose()
         End If
     End Sub
 

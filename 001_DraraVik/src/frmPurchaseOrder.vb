@@ -264,6 +264,7 @@ Public Class frmPurchaseOrder
             Next
 
         End If
+        EditLineItem.Dispose()
 
     End Sub
 
