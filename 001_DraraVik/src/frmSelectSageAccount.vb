@@ -23,9 +23,9 @@ Public Class frmSelectSageAccount
 
             End If
 
-            SageInvoices.Disconnect()
         Finally
             Me.Cursor = Cursors.Default
+            SageInvoices.Disconnect()
         End Try
     End Sub
 
