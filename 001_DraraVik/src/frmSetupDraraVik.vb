@@ -20,11 +20,13 @@ Public Class frmSetupDraraVik
             FolderBrowserDialog1.SelectedPath = Settings.SageDataPath
         End If
         FolderBrowserDialog1.Description = "Please select your Sage Data Path (for example C:\ProgramData\Sage\Accounts\2010\Company.000\ACCDATA\)"
-        FolderBrowserDialog1.ShowDialog()
+        Dim browseResult As DialogResult = FolderBrowserDialog1.ShowDialog()
         ' The text box changes only when the chosen path is an existing folder. txtSageDataPath is
         ' read-only, so this dialog is how the user picks the path.
-        If (FolderBrowserDialog1.SelectedPath <> "") And Directory.Exists(FolderBrowserDialog1.SelectedPath) Then
+        If (browseResult = DialogResult.OK) And (FolderBrowserDialog1.SelectedPath <> "") And Directory.Exists(FolderBrowserDialog1.SelectedPath) Then
             txtSageDataPath.Text = FolderBrowserDialog1.SelectedPath
+            blnSageSuccessfull = False
+            EnableButtons()
         End If
     End Sub
 
@@ -180,16 +182,19 @@ Public Class frmSetupDraraVik
     End Sub
 
     Private Sub txtAutotaskPassword_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtAutotaskPassword.TextChanged
-        ' This clears the Autotask flag. Only the username handler also calls EnableButtons.
+        ' This clears the Autotask flag and re-evaluates OK.
         blnAutotaskSuccessfull = False
+        EnableButtons()
     End Sub
 
     Private Sub txtSageUsername_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtSageUsername.TextChanged
         ' Editing the Sage username invalidates the Sage test.
         blnSageSuccessfull = False
+        EnableButtons()
     End Sub
     Private Sub txtSagePassword_TextChanged(sender As Object, e As System.EventArgs) Handles txtSagePassword.TextChanged
         blnSageSuccessfull = False
+        EnableButtons()
     End Sub
     Private Sub lblAPIUser_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblAPIUser.LinkClicked
         System.Diagnostics.Process.Start("https://docs.vendor.example/docs/how-to-create-an-api-user")
