@@ -7,6 +7,8 @@ Imports System.Drawing
 Public Class imagedgv
     Inherits DataGridView
     Public Property Img() As Image
+    Private sourceImg As Image
+    Private scaledImg As Image
     Public Sub New()
         SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
     End Sub
@@ -14,7 +16,11 @@ Public Class imagedgv
         MyBase.OnSizeChanged(e)
         ' Needs Img set before the first resize; the new bitmap covers the grid minus its headers,
         ' so 500 by 300 with 41-pixel row headers and 23-pixel column headers gives 459 by 277.
-        Img = New Bitmap(Img, Width - RowHeadersWidth, Height - ColumnHeadersHeight)
+        If Img IsNot scaledImg Then sourceImg = Img
+        Dim oldScaled As Image = scaledImg
+        scaledImg = New Bitmap(sourceImg, Width - RowHeadersWidth, Height - ColumnHeadersHeight)
+        Img = scaledImg
+        If oldScaled IsNot Nothing Then oldScaled.Dispose()
     End Sub
     Protected Overrides Sub PaintBackground(ByVal graphics As Graphics, ByVal clipBounds As Rectangle, ByVal gridBounds As Rectangle)
         MyBase.PaintBackground(graphics, clipBounds, gridBounds)
