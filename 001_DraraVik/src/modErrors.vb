@@ -5,7 +5,11 @@ Imports System.IO
 
 Module modErrors
 
+    ' Stops a failed write from logging its own error; kept per thread, as downloads log in parallel.
+    <ThreadStatic> Private blnSaving As Boolean
+
     Private Sub SaveInfo(ByVal info As Object)
+        If blnSaving Then Exit Sub
         Dim SL_strLogFileName As String
         SL_strLogFileName = System.Windows.Forms.Application.UserAppDataPath.ToString
         Dim strFileName As String
@@ -13,13 +17,14 @@ Module modErrors
         ' into the same file.
         strFileName = SL_strLogFileName & "\log " & Format(Now(), "dd-MM-yyyy").ToString & ".log"
         Dim logDirectory As DirectoryInfo = New DirectoryInfo(SL_strLogFileName)
+        blnSaving = True
         If File.Exists(strFileName) Then
             Try
-                Dim fs As FileStream = New FileStream(strFileName, FileMode.Append, FileAccess.Write)
-                Dim s As StreamWriter = New StreamWriter(fs)
-                s.WriteLine(DateTime.Now & " " & info.ToString())
-                s.Close()
-                fs.Close()
+                Using fs As FileStream = New FileStream(strFileName, FileMode.Append, FileAccess.Write)
+                    Using s As StreamWriter = New StreamWriter(fs)
+                        s.WriteLine(DateTime.Now & " " & info.ToString())
+                    End Using
+                End Using
             Catch ex As DirectoryNotFoundException
                 LogInfo(ex)
             Catch ex As FileNotFoundException
@@ -32,11 +37,11 @@ Module modErrors
                 ' CreateDirectory returns the existing folder if it is already there, so creating
                 ' the day's first file also works on a fresh profile.
                 logDirectory = Directory.CreateDirectory(logDirectory.FullName)
-                Dim fs As FileStream = File.Create(strFileName)
-                Dim s As StreamWriter = New StreamWriter(fs)
-                s.WriteLine(DateTime.Now & " " & info.ToString)
-                s.Close()
-                fs.Close()
+                Using fs As FileStream = File.Create(strFileName)
+                    Using s As StreamWriter = New StreamWriter(fs)
+                        s.WriteLine(DateTime.Now & " " & info.ToString)
+                    End Using
+                End Using
             Catch ex As FileNotFoundException
                 LogInfo(ex)
             Catch ex As DirectoryNotFoundException
@@ -45,6 +50,7 @@ Module modErrors
                 LogInfo(ex)
             End Try
         End If
+        blnSaving = False
     End Sub
 
     Public Sub LogInfo(ByVal ex As Exception)
