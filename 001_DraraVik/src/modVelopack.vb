@@ -403,9 +403,18 @@ Friend Module modVelopack
     'Velopack exe when launching it.
     Private Function CommandLineArguments() As String
 
-        ' Wraps each argument that contains a space in double quotes, then joins with spaces; for
-        ' example, /a and b c become /a "b c". Quotes already in an argument are left as they are.
-        Return String.Join(" ", CommandLineArgumentsArray.Select(Function(a) If(a.Contains(" "), """" & a & """", a)))
+        ' Wraps each argument that contains a space, or is empty, in double quotes, doubling any
+        ' trailing backslashes, then joins with spaces; for example, /a and b c become /a "b c".
+        ' Quotes already in an argument are left as they are.
+        Return String.Join(" ", CommandLineArgumentsArray.Select(AddressOf QuoteArgument))
+
+    End Function
+
+    Private Function QuoteArgument(strArgument As String) As String
+
+        If strArgument.Length > 0 AndAlso Not strArgument.Contains(" ") Then Return strArgument
+        Dim strTrail As String = strArgument.Substring(strArgument.TrimEnd("\"c).Length)
+        Return """" & strArgument & strTrail & """"
 
     End Function
 
