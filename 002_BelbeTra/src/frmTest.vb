@@ -63,16 +63,24 @@ Public Class frmTest
     End Sub
 
     Private Sub btnCompleted_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCompleted.Click
-        Dim img As New OpenFileDialog
-        img.Filter = "Images|*.gif;*.jpg;*.png"
-        If img.ShowDialog() = Windows.Forms.DialogResult.OK Then stat.CompleteImage = Image.FromFile(img.FileName)
+        stat.CompleteImage = ChooseImage(stat.CompleteImage)
     End Sub
 
     Private Sub btnFailed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFailed.Click
-        Dim img As New OpenFileDialog
-        img.Filter = "Images|*.gif;*.jpg;*.png"
-        If img.ShowDialog() = Windows.Forms.DialogResult.OK Then stat.FailedImage = Image.FromFile(img.FileName)
+        stat.FailedImage = ChooseImage(stat.FailedImage)
     End Sub
+
+    ' Copies the chosen file's image, so the file is not held open, and releases the one it replaces.
+    Private Function ChooseImage(ByVal current As Image) As Image
+        Using img As New OpenFileDialog
+            img.Filter = "Images|*.gif;*.jpg;*.png"
+            If img.ShowDialog() <> Windows.Forms.DialogResult.OK Then Return current
+            Using fileImage As Image = Image.FromFile(img.FileName)
+                ChooseImage = New Bitmap(fileImage)
+            End Using
+        End Using
+        If current IsNot Nothing Then current.Dispose()
+    End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Reset()
@@ -85,6 +93,9 @@ Public Class frmTest
         index = 0
         Failed = 0
 
+        If stat.FailedImage IsNot Nothing Then stat.FailedImage.Dispose()
+        If stat.CompleteImage IsNot Nothing Then stat.CompleteImage.Dispose()
+        If stat.WaitingImage IsNot Nothing Then stat.WaitingImage.Dispose()
         ' ImageList positions 0, 1 and 2 hold the failed, tick and waiting images, by the key
         ' names set in the designer.
         stat.FailedImage = img.Images(0)
@@ -103,8 +114,6 @@ Public Class frmTest
 
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim Img As New OpenFileDialog
-        Img.Filter = "Images|*.gif;*.jpg;*.png"
-        If Img.ShowDialog = Windows.Forms.DialogResult.OK Then stat.WaitingImage = Image.FromFile(Img.FileName)
+        stat.WaitingImage = ChooseImage(stat.WaitingImage)
     End Sub
 End Class
