@@ -168,6 +168,12 @@ Public Class AutotaskTests
                 ' Invoice 3002 is unticked and stays.
                 form.grdOutput.CurrentCell = form.grdOutput.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("id").Value.ToString = "3002").Cells("Customer")
                 Run("mnuInvoiceUnSelect_Click")
+                ' While Autotask refuses the log-on nothing is marked, so both invoices stay.
+                Settings.AutotaskPassword = "wrong"
+                SettingsReportTests.MessageBoxesDuring(Sub() Run("mnuToolsMarkInvoiced_Click"), "Yes")
+                Assert.Equal(2, form.grdOutput.Rows.Count)
+                Assert.Contains("There was an error updating some of the invoices on Autotask", Messages())
+                Settings.AutotaskPassword = "Secret-1"
                 SettingsReportTests.MessageBoxesDuring(Sub() Run("mnuToolsMarkInvoiced_Click"), "Yes")
                 Assert.Equal({"1", FormatCurrency(368)}, {form.lblInvoices.Text, form.lblTurnover.Text})
             End Sub)
@@ -240,11 +246,16 @@ Public Class AutotaskTests
             Assert.Equal({"174", "175"}, form.grdOutput.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("id").Value.ToString))
             ' What Save does once its file dialog has a name.
             Dim strFile As String = IO.Path.GetTempFileName
-            GetType(frmDownloadATTable).GetMethod("ExportDatatableToCsv", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {True, strFile})
+            Dim Export = Sub() GetType(frmDownloadATTable).GetMethod("ExportDatatableToCsv", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {True, strFile})
+            Export()
             Dim lines As String() = IO.File.ReadAllLines(strFile)
             ' A header, a line an account, and the blank line that the last WriteLine adds.
             Assert.Equal(4, lines.Length)
             Assert.Contains("""Brightwell Dental""", lines(1))
+            ' A file that another program holds open is reported.
+            Using IO.File.Open(strFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                Assert.StartsWith("Error exporting datatable to CSV", SettingsReportTests.MessageBoxesDuring(Sub() Export()).Single())
+            End Using
         End Using
     End Sub
 
@@ -275,6 +286,22 @@ Public Class AutotaskTests
             Next
             Assert.False(form.IsDisposed)
             Assert.Equal(2, form.cboPOAllocationCodes.Items.Count)
+
+            ' The purchase-order list keeps its own choice, and Add maps that one.
+            Settings.PONominalCodes.Rows.Clear()
+            For intCode As Integer = 0 To 1
+                form.cboPOAllocationCodes.SelectedIndex = intCode
+                form.txtPONominalCode.Text = "500" & intCode
+                SettingsReportTests.MessageBoxesDuring(Sub() form.btnAddPONominalCode.PerformClick())
+            Next
+            Assert.Equal("Hardware", form.cboAllocationCodes.Text)
+            Dim Mapped = Function() Settings.PONominalCodes.Select().Select(Function(r) r("AllocationCodeName").ToString)
+            Assert.Equal({"Hardware", "Remote Support"}, Mapped())
+            ' Delete removes the selected mapping from a sorted grid.
+            form.grdPONominalCodes.Sort(form.grdPONominalCodes.Columns("NominalCode"), ComponentModel.ListSortDirection.Descending)
+            form.grdPONominalCodes.Rows(0).Selected = True
+            form.btnDeletePONominalCode.PerformClick()
+            Assert.Equal({"Hardware"}, Mapped())
         End Using
     End Sub
 
@@ -334,6 +361,9 @@ Public Class AutotaskTests
             form.txtSageDataPath.Text = strData : form.txtSageUsername.Text = "MANAGER"
             Assert.Equal({"Test Connection Successful"}, Click(form.btnTestSage))
             Assert.True(form.btnOK.Enabled)
+            ' An edit after the tests has to be tested again.
+            form.txtSagePassword.Text = "changed"
+            Assert.False(form.btnOK.Enabled)
         End Using
     End Sub
 
@@ -408,6 +438,12 @@ Public Class AutotaskTests
         Settings.AutotaskUsername = "nobody@acme.example"
         Assert.False(Autotask.ConnectToAT())
         Assert.Contains("There was an error identifying your Autotask Zone", Messages())
+
+        ' With no connection ever made, the query form's table list and fields come back empty.
+        Settings.AutotaskPassword = ""
+        Autotask = New clsAutotaskDownloadTables
+        Assert.Empty(Autotask.DownloadEntityTableNames())
+        Assert.Null(Autotask.GetUDFFields("Account"))
     End Sub
 
 End Class

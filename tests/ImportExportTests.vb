@@ -66,6 +66,21 @@ Public Class ImportExportTests
         Assert.Equal(dt.Columns.Count, back.Columns.Count)
         ' Commas inside values are written as periods.
         Assert.Equal({"T300", "Unit 2. 1 High Street", "15"}, {back.Rows(0)("id"), back.Rows(0)("Address1"), back.Rows(0)("Price")})
+        ' A file that another program holds open is reported.
+        Using IO.File.Open(strFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            Assert.StartsWith("Error exporting to CSV", SettingsReportTests.MessageBoxesDuring(Sub() ExportDatasetToCsv(True, strFile, dt)).Single())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GroupsAContractsLinesIntoTheFirstAtTheirTotals()
+        Dim invoice As New Invoice(1)
+        invoice.LineItems.Add(New LineItem(1) With {.ContractID = "7", .Description = "Backup", .Qty = 2, .Price = 5, .Cost = 1})
+        invoice.LineItems.Add(New LineItem(2) With {.ContractID = "7", .Description = "Mailboxes", .Qty = 3, .Price = 4, .Cost = 2})
+        Assert.True(invoice.GroupLineItemsByContract())
+        Dim line As LineItem = invoice.LineItems.Single()
+        Assert.Equal("Backup", line.Description)
+        Assert.Equal({1.0, 22.0, 8.0}, {line.Qty, line.Price, line.Cost})
     End Sub
 
     <Fact>

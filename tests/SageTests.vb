@@ -150,6 +150,21 @@ Public Class SagePostTests
         Dim items As String() = IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "INVOICES_ITEMS.TXT"))
         Assert.Equal(4, items.Length)
         Assert.All(items.Skip(1), Sub(l) Assert.Contains(vbTab & "20.00" & vbTab, l))
+
+        ' A customer whose account code is its Autotask id gets currency values on its first row
+        ' only. Its invoice and its credit note, of two lines each, are posted all the same.
+        Settings.MultiCurrency = True : Settings.CreateCreditNotes = True
+        dtOutput.ImportRow(dtOutput.Rows(0))
+        For Each row As DataRow In dtOutput.Rows
+            row("id") = "103" : row("AccountID") = "174" : row("AccountCode") = "174"
+            For Each strColumn In {"ForeignCurrencySymbol", "ForeignCurrencyName", "ForeignCurrencyAmount", "ExchangeRate"}
+                row(strColumn) = DBNull.Value
+            Next
+        Next
+        dtOutput.Rows(2)("Price") = "-40.00" : dtOutput.Rows(3)("Price") = "-10.00"
+        Assert.True(SageInvoices.SendToSage(dtOutput, bar, Now.Date, New ToolStripStatusLabel, True))
+        Assert.Equal(invoices.Length + 2, IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "INVOICES.TXT")).Length)
+        Assert.Equal(items.Length + 4, IO.File.ReadAllLines(IO.Path.Combine(Settings.SageDataPath, "INVOICES_ITEMS.TXT")).Length)
     End Sub
 
 End Class

@@ -79,6 +79,7 @@ Public Class SettingsReportTests
             form.txtDefaultNominalCode.Text = "40A0"
             Assert.Equal({"Default Invoice Nominal Code must be a number"}, MessageBoxesDuring(Sub() form.btnOK.PerformClick()))
             Assert.Equal(DialogResult.None, form.DialogResult)
+            Assert.Equal("4100", Settings.DefaultNominalCode)
             form.txtDefaultNominalCode.Text = "4200"
             ' The labour line template (ctrlLineItem) is kept with the settings too.
             form.lineLabour.Description = "Support on ticket"

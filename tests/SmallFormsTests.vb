@@ -93,9 +93,16 @@ Public Class SmallFormsTests
         Catch ex As Exception
             LogInfo(ex)
         End Try
-        Dim strLog As String = IO.File.ReadAllText(Application.UserAppDataPath & "\log " & Format(Now(), "dd-MM-yyyy") & ".log")
+        Dim strFile As String = Application.UserAppDataPath & "\log " & Format(Now(), "dd-MM-yyyy") & ".log"
+        Dim strLog As String = IO.File.ReadAllText(strFile)
         Assert.Contains("[info] import " & strStamp, strLog)
         Assert.Contains("    Message: failed " & strStamp, strLog)
+        ' An entry for a log that another program holds open is lost, and the next one is written.
+        Using IO.File.Open(strFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            LogInfo("locked " & strStamp)
+        End Using
+        LogInfo("free " & strStamp)
+        Assert.Contains("[info] free " & strStamp, IO.File.ReadAllText(strFile))
         WriteAppLog("update " & strStamp)
         Assert.Contains(" update " & strStamp, IO.File.ReadAllText(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "DraraVik-velopack.log")))
     End Sub
