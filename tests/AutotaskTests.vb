@@ -181,6 +181,23 @@ Public Class AutotaskTests
     End Sub
 
     <Fact>
+    Public Sub EmptyGridsButtonOpensTheInvoiceDownload()
+        Settings.AutotaskAPI_URL = Settings.AutotaskZoneURL
+        Using form As New frmMain
+            Dim handle As IntPtr = form.Handle
+            GetType(frmMain).GetMethod("SetupModernLayout", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, Nothing)
+            Dim button As Button = form.grdOutput.Controls.OfType(Of Panel).Single().Controls.OfType(Of Button).Single(Function(b) b.Text = "Download invoices")
+            Dim Press = Sub() GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
+            Dim blnOpened As Boolean = False
+            SettingsReportTests.AnswerDialogs(Of frmDownloadATInvoices)(Sub(dialog)
+                                                                            blnOpened = True
+                                                                            dialog.Close()
+                                                                        End Sub, Sub() Assert.Empty(SettingsReportTests.MessageBoxesDuring(Press)))
+            Assert.True(blnOpened)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EditedInvoiceShowsInTheGrid()
         Assert.True(Autotask.DownloadFullInvoices(#3/1/2026#, #3/31/2026#, "", "0", True))
         ImportExportTests.WithInvoicesShown(

@@ -220,7 +220,7 @@ Partial Public Class frmMain
                                              .UseVisualStyleBackColor = True}
         ' The buttons call the existing menu handlers directly, passing themselves as the sender,
         ' so both entry points share one download path.
-        AddHandler bPrimary.Click, Sub() mnuFileSage_Click(bPrimary, EventArgs.Empty)
+        AddHandler bPrimary.Click, Sub() tbtnDownloadInvoices_Click(bPrimary, EventArgs.Empty)
         ' Starts the purchase-order download through the same handler the rest of the UI uses.
         AddHandler bSecondary.Click, Sub() tbtnDowloadPOs_Click(bSecondary, EventArgs.Empty)
 
@@ -650,8 +650,6 @@ Partial Public Class frmMain
         mnuInvoiceEdit.Enabled = _import
 
         tbtnSendToSage.Enabled = _import
-        ' The send command is disabled with an empty grid, but the empty-state button still calls
-        ' its handler directly.
         mnuFileSage.Enabled = _import
         mnuFileExport.Enabled = _import
         SelectToolStripMenuItem1.Enabled = _import
