@@ -123,7 +123,7 @@ Public Class AutotaskTests
                                                                     ElseIf dialog.btnClose.Enabled Then
                                                                         dialog.btnClose.PerformClick()
                                                                     End If
-                                                                End Sub, Sub() SettingsReportTests.Click(form, "tbtnDowloadPOs_Click"))
+                                                                End Sub, Sub() SettingsReportTests.Click(form, "tbtnDownloadPOs_Click"))
     End Sub
 
     <Fact>
@@ -258,7 +258,7 @@ Public Class AutotaskTests
         Using form As New frmDownloadATTable
             form.Show()
             form.cboEntity.Text = "Account"
-            form.Button1.PerformClick()
+            form.btnDownload.PerformClick()
             ' Customer accounts only.
             Assert.Equal({"174", "175"}, form.grdOutput.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("id").Value.ToString))
             ' What Save does once its file dialog has a name.

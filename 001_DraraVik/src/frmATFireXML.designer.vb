@@ -27,9 +27,9 @@ Partial Class frmATFireXML
         Me.btnFire = New System.Windows.Forms.Button()
         Me.txtXML = New System.Windows.Forms.TextBox()
         Me.grdOutput = New System.Windows.Forms.DataGridView()
-        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.cboEntity = New System.Windows.Forms.ComboBox()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnAccountUDFs = New System.Windows.Forms.Button()
         CType(Me.grdOutput, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout
         '
@@ -97,14 +97,14 @@ Partial Class frmATFireXML
         Me.grdOutput.Size = New System.Drawing.Size(662, 247)
         Me.grdOutput.TabIndex = 30
         '
-        'ComboBox1
+        'cboEntity
         '
-        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox1.FormattingEnabled = true
-        Me.ComboBox1.Location = New System.Drawing.Point(55, 216)
-        Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.Size = New System.Drawing.Size(187, 21)
-        Me.ComboBox1.TabIndex = 31
+        Me.cboEntity.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboEntity.FormattingEnabled = true
+        Me.cboEntity.Location = New System.Drawing.Point(55, 216)
+        Me.cboEntity.Name = "cboEntity"
+        Me.cboEntity.Size = New System.Drawing.Size(187, 21)
+        Me.cboEntity.TabIndex = 31
         '
         'Label1
         '
@@ -115,24 +115,24 @@ Partial Class frmATFireXML
         Me.Label1.TabIndex = 32
         Me.Label1.Text = "Table:"
         '
-        'Button1
+        'btnAccountUDFs
         '
-        Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right),System.Windows.Forms.AnchorStyles)
-        Me.Button1.Location = New System.Drawing.Point(482, 209)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 33
-        Me.Button1.Text = "Fire"
-        Me.Button1.UseVisualStyleBackColor = true
+        Me.btnAccountUDFs.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right),System.Windows.Forms.AnchorStyles)
+        Me.btnAccountUDFs.Location = New System.Drawing.Point(482, 209)
+        Me.btnAccountUDFs.Name = "btnAccountUDFs"
+        Me.btnAccountUDFs.Size = New System.Drawing.Size(75, 23)
+        Me.btnAccountUDFs.TabIndex = 33
+        Me.btnAccountUDFs.Text = "Fire"
+        Me.btnAccountUDFs.UseVisualStyleBackColor = true
         '
         'frmATFireXML
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 13!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(664, 487)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnAccountUDFs)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.ComboBox1)
+        Me.Controls.Add(Me.cboEntity)
         Me.Controls.Add(Me.grdOutput)
         Me.Controls.Add(Me.txtXML)
         Me.Controls.Add(Me.btnFire)
@@ -146,7 +146,7 @@ End Sub
     Friend WithEvents btnFire As Button
     Friend WithEvents txtXML As TextBox
     Friend WithEvents grdOutput As DataGridView
-    Friend WithEvents ComboBox1 As ComboBox
+    Friend WithEvents cboEntity As ComboBox
     Friend WithEvents Label1 As Label
-    Friend WithEvents Button1 As Button
+    Friend WithEvents btnAccountUDFs As Button
 End Class

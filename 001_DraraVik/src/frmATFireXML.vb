@@ -6,7 +6,7 @@ Public Class frmATFireXML
         Dim tblXML As New DataTable
         Me.Cursor = Cursors.WaitCursor
 
-        tblXML = Autotask.ReturnXLMQuery(txtXML.Text.Trim, ComboBox1.Text, False)
+        tblXML = Autotask.ReturnXLMQuery(txtXML.Text.Trim, cboEntity.Text, False)
 
         grdOutput.DataBindings.Clear()
         grdOutput.DataSource = tblXML
@@ -20,11 +20,11 @@ Public Class frmATFireXML
 
     Private Sub frmATFireXML_Load(sender As Object, e As EventArgs) Handles Me.Load
 
-        ComboBox1.Items.AddRange(Autotask.DownloadEntityTableNames)
+        cboEntity.Items.AddRange(Autotask.DownloadEntityTableNames)
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnAccountUDFs_Click(sender As Object, e As EventArgs) Handles btnAccountUDFs.Click
 
         grdOutput.DataSource = Autotask.GetUDFFields("Account")
 

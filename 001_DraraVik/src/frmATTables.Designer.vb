@@ -22,42 +22,42 @@ Partial Class frmATTables
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
-        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.grdOutput = New System.Windows.Forms.DataGridView()
+        Me.cboEntity = New System.Windows.Forms.ComboBox()
+        Me.btnLoad = New System.Windows.Forms.Button()
         Me.txtTableNames = New System.Windows.Forms.TextBox()
-        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grdOutput, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'DataGridView1
+        'grdOutput
         '
-        Me.DataGridView1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.grdOutput.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView1.Location = New System.Drawing.Point(215, 43)
-        Me.DataGridView1.MultiSelect = False
-        Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridView1.Size = New System.Drawing.Size(604, 366)
-        Me.DataGridView1.TabIndex = 1
+        Me.grdOutput.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.grdOutput.Location = New System.Drawing.Point(215, 43)
+        Me.grdOutput.MultiSelect = False
+        Me.grdOutput.Name = "grdOutput"
+        Me.grdOutput.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.grdOutput.Size = New System.Drawing.Size(604, 366)
+        Me.grdOutput.TabIndex = 1
         '
-        'ComboBox1
+        'cboEntity
         '
-        Me.ComboBox1.FormattingEnabled = True
-        Me.ComboBox1.Location = New System.Drawing.Point(12, 16)
-        Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.Size = New System.Drawing.Size(170, 21)
-        Me.ComboBox1.TabIndex = 2
+        Me.cboEntity.FormattingEnabled = True
+        Me.cboEntity.Location = New System.Drawing.Point(12, 16)
+        Me.cboEntity.Name = "cboEntity"
+        Me.cboEntity.Size = New System.Drawing.Size(170, 21)
+        Me.cboEntity.TabIndex = 2
         '
-        'Button1
+        'btnLoad
         '
-        Me.Button1.Location = New System.Drawing.Point(190, 13)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 3
-        Me.Button1.Text = "Load"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnLoad.Location = New System.Drawing.Point(190, 13)
+        Me.btnLoad.Name = "btnLoad"
+        Me.btnLoad.Size = New System.Drawing.Size(75, 23)
+        Me.btnLoad.TabIndex = 3
+        Me.btnLoad.Text = "Load"
+        Me.btnLoad.UseVisualStyleBackColor = True
         '
         'txtTableNames
         '
@@ -74,19 +74,19 @@ Partial Class frmATTables
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(831, 421)
         Me.Controls.Add(Me.txtTableNames)
-        Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.ComboBox1)
-        Me.Controls.Add(Me.DataGridView1)
+        Me.Controls.Add(Me.btnLoad)
+        Me.Controls.Add(Me.cboEntity)
+        Me.Controls.Add(Me.grdOutput)
         Me.Name = "frmATTables"
         Me.Text = "Autotask Tables"
-        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grdOutput, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
 
-    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
-    Friend WithEvents ComboBox1 As ComboBox
-    Friend WithEvents Button1 As Button
+    Friend WithEvents grdOutput As System.Windows.Forms.DataGridView
+    Friend WithEvents cboEntity As ComboBox
+    Friend WithEvents btnLoad As Button
     Friend WithEvents txtTableNames As TextBox
 End Class

@@ -3,18 +3,18 @@
 Public Class frmATTables
 
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnLoad_Click(sender As Object, e As EventArgs) Handles btnLoad.Click
         ' Uses the combo's text, so a typed name is sent as well; empty text does nothing.
-        If ComboBox1.Text = "" Then Exit Sub
+        If cboEntity.Text = "" Then Exit Sub
 
-        DataGridView1.DataBindings.Clear()
-        DataGridView1.DataSource = Autotask.DownloadEntityTable(ComboBox1.Text)
+        grdOutput.DataBindings.Clear()
+        grdOutput.DataSource = Autotask.DownloadEntityTable(cboEntity.Text)
 
     End Sub
 
     Private Sub frmTables_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ComboBox1.Items.AddRange(Autotask.DownloadEntityTableNames())
+        cboEntity.Items.AddRange(Autotask.DownloadEntityTableNames())
 
     End Sub
 End Class

@@ -46,7 +46,7 @@ Public NotInheritable Class frmAbout
         Me.Close()
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llblWebsite.LinkClicked
+    Private Sub llblWebsite_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles llblWebsite.LinkClicked
         System.Diagnostics.Process.Start("https://www.vendor.example")
     End Sub
 

@@ -5,7 +5,7 @@
 ' that subfolder into the path box. Only Save sets DialogResult to OK.
 Public Class frmAddSageCompany
 
-    Private Sub btnBrowseDataPath_Click_1(sender As Object, e As EventArgs) Handles btnBrowseDataPath.Click
+    Private Sub btnBrowseDataPath_Click(sender As Object, e As EventArgs) Handles btnBrowseDataPath.Click
         Dim d = New FolderBrowserDialog
         d.Description = "Select data path, this can be found by opening Sage Accounts and going to Help > About > Data Path"
         If d.ShowDialog = DialogResult.OK Then

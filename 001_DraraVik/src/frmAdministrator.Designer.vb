@@ -32,7 +32,7 @@ Partial Class frmAdministrator
         Me.btnFireXML = New System.Windows.Forms.Button()
         Me.chkDebugXML = New System.Windows.Forms.CheckBox()
         Me.Button3 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.btnShowDownload = New System.Windows.Forms.Button()
         Me.pnlHide.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -125,14 +125,14 @@ Partial Class frmAdministrator
         Me.Button3.Text = "New Function Form 2"
         Me.Button3.UseVisualStyleBackColor = True
         '
-        'Button2
+        'btnShowDownload
         '
-        Me.Button2.Location = New System.Drawing.Point(24, 28)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(100, 66)
-        Me.Button2.TabIndex = 13
-        Me.Button2.Text = "Show dsAutotask"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnShowDownload.Location = New System.Drawing.Point(24, 28)
+        Me.btnShowDownload.Name = "btnShowDownload"
+        Me.btnShowDownload.Size = New System.Drawing.Size(100, 66)
+        Me.btnShowDownload.TabIndex = 13
+        Me.btnShowDownload.Text = "Show dsAutotask"
+        Me.btnShowDownload.UseVisualStyleBackColor = True
         '
         'frmAdministrator
         '
@@ -140,7 +140,7 @@ Partial Class frmAdministrator
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(460, 317)
         Me.Controls.Add(Me.pnlHide)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.btnShowDownload)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.txtMsg)
         Me.Controls.Add(Me.btnAutotaskTables)
@@ -168,5 +168,5 @@ End Sub
     Friend WithEvents btnFireXML As Button
     Friend WithEvents chkDebugXML As CheckBox
     Friend WithEvents Button3 As Button
-    Friend WithEvents Button2 As Button
+    Friend WithEvents btnShowDownload As Button
 End Class

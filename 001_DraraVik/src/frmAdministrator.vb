@@ -96,7 +96,7 @@ Public Class frmAdministrator
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub btnShowDownload_Click(sender As Object, e As EventArgs) Handles btnShowDownload.Click
 
         ' Uses the form's default instance, so repeated clicks show the same window while it is
         ' open.

@@ -26,7 +26,7 @@ Partial Class frmDebugOutput
         Me.btnShow = New System.Windows.Forms.Button()
         Me.cboEntity = New System.Windows.Forms.ComboBox()
         Me.grdOutput = New System.Windows.Forms.DataGridView()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnShowOutput = New System.Windows.Forms.Button()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.btnFind = New System.Windows.Forms.Button()
         Me.txtFind = New System.Windows.Forms.TextBox()
@@ -68,21 +68,21 @@ Partial Class frmDebugOutput
         Me.grdOutput.Size = New System.Drawing.Size(889, 404)
         Me.grdOutput.TabIndex = 3
         '
-        'Button1
+        'btnShowOutput
         '
-        Me.Button1.Location = New System.Drawing.Point(237, 10)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(159, 23)
-        Me.Button1.TabIndex = 6
-        Me.Button1.Text = "Show dtOutput"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnShowOutput.Location = New System.Drawing.Point(237, 10)
+        Me.btnShowOutput.Name = "btnShowOutput"
+        Me.btnShowOutput.Size = New System.Drawing.Size(159, 23)
+        Me.btnShowOutput.TabIndex = 6
+        Me.btnShowOutput.Text = "Show dtOutput"
+        Me.btnShowOutput.UseVisualStyleBackColor = True
         '
         'Panel1
         '
         Me.Panel1.Controls.Add(Me.txtFind)
         Me.Panel1.Controls.Add(Me.btnFind)
         Me.Panel1.Controls.Add(Me.cboEntity)
-        Me.Panel1.Controls.Add(Me.Button1)
+        Me.Panel1.Controls.Add(Me.btnShowOutput)
         Me.Panel1.Controls.Add(Me.btnShow)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
@@ -125,7 +125,7 @@ Partial Class frmDebugOutput
     Friend WithEvents btnShow As Button
     Friend WithEvents cboEntity As ComboBox
     Friend WithEvents grdOutput As DataGridView
-    Friend WithEvents Button1 As Button
+    Friend WithEvents btnShowOutput As Button
     Friend WithEvents Panel1 As Panel
     Friend WithEvents txtFind As TextBox
     Friend WithEvents btnFind As Button

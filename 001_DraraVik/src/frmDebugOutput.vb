@@ -31,7 +31,7 @@ Public Class frmDebugOutput
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnShowOutput_Click(sender As Object, e As EventArgs) Handles btnShowOutput.Click
 
         ' Does nothing until dtOutput has been set.
         If Not IsNothing(dtOutput) Then

@@ -39,7 +39,7 @@ Partial Class frmDownloadATInvoices
         Me.chkDownloadInvoiced = New System.Windows.Forms.CheckBox()
         Me.lblLastWeek = New System.Windows.Forms.LinkLabel()
         Me.lblLastMonth = New System.Windows.Forms.LinkLabel()
-        Me.LinkLabel1 = New System.Windows.Forms.LinkLabel()
+        Me.lblLast3Months = New System.Windows.Forms.LinkLabel()
         Me.cboToInvoiceDate = New System.Windows.Forms.DateTimePicker()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.cboFromInvoiceDate = New System.Windows.Forms.DateTimePicker()
@@ -174,7 +174,7 @@ Partial Class frmDownloadATInvoices
         Me.pnlOptions.Controls.Add(Me.chkDownloadInvoiced)
         Me.pnlOptions.Controls.Add(Me.lblLastWeek)
         Me.pnlOptions.Controls.Add(Me.lblLastMonth)
-        Me.pnlOptions.Controls.Add(Me.LinkLabel1)
+        Me.pnlOptions.Controls.Add(Me.lblLast3Months)
         Me.pnlOptions.Controls.Add(Me.cboToInvoiceDate)
         Me.pnlOptions.Controls.Add(Me.Label7)
         Me.pnlOptions.Controls.Add(Me.cboFromInvoiceDate)
@@ -271,15 +271,15 @@ Partial Class frmDownloadATInvoices
         Me.lblLastMonth.TabStop = True
         Me.lblLastMonth.Text = "Last month"
         '
-        'LinkLabel1
+        'lblLast3Months
         '
-        Me.LinkLabel1.AutoSize = True
-        Me.LinkLabel1.Location = New System.Drawing.Point(285, 87)
-        Me.LinkLabel1.Name = "LinkLabel1"
-        Me.LinkLabel1.Size = New System.Drawing.Size(83, 15)
-        Me.LinkLabel1.TabIndex = 7
-        Me.LinkLabel1.TabStop = True
-        Me.LinkLabel1.Text = "Last 3 months"
+        Me.lblLast3Months.AutoSize = True
+        Me.lblLast3Months.Location = New System.Drawing.Point(285, 87)
+        Me.lblLast3Months.Name = "lblLast3Months"
+        Me.lblLast3Months.Size = New System.Drawing.Size(83, 15)
+        Me.lblLast3Months.TabIndex = 7
+        Me.lblLast3Months.TabStop = True
+        Me.lblLast3Months.Text = "Last 3 months"
         '
         'Label15
         '
@@ -395,7 +395,7 @@ Partial Class frmDownloadATInvoices
     Friend WithEvents chkDownloadInvoiced As CheckBox
     Friend WithEvents lblLastWeek As LinkLabel
     Friend WithEvents lblLastMonth As LinkLabel
-    Friend WithEvents LinkLabel1 As LinkLabel
+    Friend WithEvents lblLast3Months As LinkLabel
     Friend WithEvents cboToInvoiceDate As DateTimePicker
     Friend WithEvents Label7 As Label
     Friend WithEvents cboFromInvoiceDate As DateTimePicker

@@ -197,7 +197,7 @@ Public Class frmDownloadATInvoices
         cboToInvoiceDate.Value = Now
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub lblLast3Months_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblLast3Months.LinkClicked
         cboFromInvoiceDate.Value = Now.AddMonths(-3)
         cboToInvoiceDate.Value = Now
     End Sub

@@ -24,8 +24,8 @@ Partial Class frmDownloadATTable
     Private Sub InitializeComponent()
         Me.grdOutput = New System.Windows.Forms.DataGridView()
         Me.cboEntity = New System.Windows.Forms.ComboBox()
-        Me.Button1 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.btnDownload = New System.Windows.Forms.Button()
+        Me.btnSaveAs = New System.Windows.Forms.Button()
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
         Me.cboDateFrom = New System.Windows.Forms.DateTimePicker()
         Me.cboDateTo = New System.Windows.Forms.DateTimePicker()
@@ -60,23 +60,23 @@ Partial Class frmDownloadATTable
         Me.cboEntity.Size = New System.Drawing.Size(121, 21)
         Me.cboEntity.TabIndex = 1
         '
-        'Button1
+        'btnDownload
         '
-        Me.Button1.Location = New System.Drawing.Point(181, 10)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 2
-        Me.Button1.Text = "Download"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnDownload.Location = New System.Drawing.Point(181, 10)
+        Me.btnDownload.Name = "btnDownload"
+        Me.btnDownload.Size = New System.Drawing.Size(75, 23)
+        Me.btnDownload.TabIndex = 2
+        Me.btnDownload.Text = "Download"
+        Me.btnDownload.UseVisualStyleBackColor = True
         '
-        'Button2
+        'btnSaveAs
         '
-        Me.Button2.Location = New System.Drawing.Point(274, 10)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(75, 23)
-        Me.Button2.TabIndex = 3
-        Me.Button2.Text = "Save As"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnSaveAs.Location = New System.Drawing.Point(274, 10)
+        Me.btnSaveAs.Name = "btnSaveAs"
+        Me.btnSaveAs.Size = New System.Drawing.Size(75, 23)
+        Me.btnSaveAs.TabIndex = 3
+        Me.btnSaveAs.Text = "Save As"
+        Me.btnSaveAs.UseVisualStyleBackColor = True
         '
         'cboDateFrom
         '
@@ -129,8 +129,8 @@ Partial Class frmDownloadATTable
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.cboDateTo)
         Me.Controls.Add(Me.cboDateFrom)
-        Me.Controls.Add(Me.Button2)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnSaveAs)
+        Me.Controls.Add(Me.btnDownload)
         Me.Controls.Add(Me.cboEntity)
         Me.Controls.Add(Me.grdOutput)
         Me.Name = "frmDownloadATTable"
@@ -143,8 +143,8 @@ Partial Class frmDownloadATTable
 
     Friend WithEvents grdOutput As DataGridView
     Friend WithEvents cboEntity As ComboBox
-    Friend WithEvents Button1 As Button
-    Friend WithEvents Button2 As Button
+    Friend WithEvents btnDownload As Button
+    Friend WithEvents btnSaveAs As Button
     Friend WithEvents SaveFileDialog1 As SaveFileDialog
     Friend WithEvents cboDateFrom As DateTimePicker
     Friend WithEvents cboDateTo As DateTimePicker

@@ -8,7 +8,7 @@ Public Class frmDownloadATTable
     ''' unchanged, so a later Save As still exports the previous table.
     ''' </summary>
     Dim dt As DataTable
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnDownload_Click(sender As Object, e As EventArgs) Handles btnDownload.Click
 
         Me.grdOutput.DataBindings.Clear()
 
@@ -54,7 +54,7 @@ Public Class frmDownloadATTable
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub btnSaveAs_Click(sender As Object, e As EventArgs) Handles btnSaveAs.Click
 
         ' Skips the dialog when nothing has been downloaded or the table has no rows.
         If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then

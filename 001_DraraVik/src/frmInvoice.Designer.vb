@@ -35,7 +35,7 @@ Partial Class frmInvoice
         Me.pnlHeaderLine = New System.Windows.Forms.Panel()
         Me.pnlFooter = New System.Windows.Forms.Panel()
         Me.pnlFooterLine = New System.Windows.Forms.Panel()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnHelp = New System.Windows.Forms.Button()
         Me.btnCancel = New System.Windows.Forms.Button()
         Me.btnOK = New System.Windows.Forms.Button()
         Me.pnlBody = New System.Windows.Forms.Panel()
@@ -224,7 +224,7 @@ Partial Class frmInvoice
         '
         Me.pnlFooter.Controls.Add(Me.btnOK)
         Me.pnlFooter.Controls.Add(Me.btnCancel)
-        Me.pnlFooter.Controls.Add(Me.Button1)
+        Me.pnlFooter.Controls.Add(Me.btnHelp)
         Me.pnlFooter.Controls.Add(Me.pnlFooterLine)
         Me.pnlFooter.BackColor = System.Drawing.Color.FromArgb(CType(CType(243, Byte), Integer), CType(CType(243, Byte), Integer), CType(CType(243, Byte), Integer))
         Me.pnlFooter.Dock = System.Windows.Forms.DockStyle.Bottom
@@ -240,15 +240,15 @@ Partial Class frmInvoice
         Me.pnlFooterLine.Name = "pnlFooterLine"
         Me.pnlFooterLine.TabIndex = 0
         '
-        'Button1
+        'btnHelp
         '
-        Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.Button1.Location = New System.Drawing.Point(20, 14)
-        Me.Button1.Size = New System.Drawing.Size(90, 32)
-        Me.Button1.Text = "&Help"
-        Me.Button1.UseVisualStyleBackColor = True
-        Me.Button1.Name = "Button1"
-        Me.Button1.TabIndex = 1
+        Me.btnHelp.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btnHelp.Location = New System.Drawing.Point(20, 14)
+        Me.btnHelp.Size = New System.Drawing.Size(90, 32)
+        Me.btnHelp.Text = "&Help"
+        Me.btnHelp.UseVisualStyleBackColor = True
+        Me.btnHelp.Name = "btnHelp"
+        Me.btnHelp.TabIndex = 1
         '
         'btnCancel
         '
@@ -959,7 +959,7 @@ Partial Class frmInvoice
     Friend WithEvents pnlHeaderLine As Panel
     Friend WithEvents pnlFooter As Panel
     Friend WithEvents pnlFooterLine As Panel
-    Friend WithEvents Button1 As Button
+    Friend WithEvents btnHelp As Button
     Friend WithEvents btnCancel As Button
     Friend WithEvents btnOK As Button
     Friend WithEvents pnlBody As Panel

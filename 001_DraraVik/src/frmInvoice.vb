@@ -307,7 +307,7 @@ Public Class frmInvoice
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+    Private Sub btnHelp_Click(sender As System.Object, e As System.EventArgs) Handles btnHelp.Click
         Process.Start("https://www.software-docs.example/docs/edit-invoices")
     End Sub
 

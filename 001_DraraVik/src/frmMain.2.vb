@@ -222,7 +222,7 @@ Partial Public Class frmMain
         ' so both entry points share one download path.
         AddHandler bPrimary.Click, Sub() tbtnDownloadInvoices_Click(bPrimary, EventArgs.Empty)
         ' Starts the purchase-order download through the same handler the rest of the UI uses.
-        AddHandler bSecondary.Click, Sub() tbtnDowloadPOs_Click(bSecondary, EventArgs.Empty)
+        AddHandler bSecondary.Click, Sub() tbtnDownloadPOs_Click(bSecondary, EventArgs.Empty)
 
         pnlEmpty.Controls.AddRange(New Control() {logo, lblEmptyTitle, lblEmptyText,
                                                   bPrimary, bSecondary})

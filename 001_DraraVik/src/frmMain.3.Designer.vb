@@ -12,10 +12,10 @@ Partial Class frmMain
     Friend WithEvents mnuDebug As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents SageInvoiceTemplateToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents tbtnDowloadPOs As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbtnDownloadPOs As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
     Friend WithEvents AutotaskTablesToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents SdfToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AccountsToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents InvoicesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents TicketsToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BillingItemsToolStripMenuItem As ToolStripMenuItem
@@ -46,7 +46,7 @@ Partial Class frmMain
     Friend WithEvents FirewallTestToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents btnCreateAPIUser As Button
     Friend WithEvents tipCreateAPIUser As ToolTip
-    Friend WithEvents Button1 As Button
+    Friend WithEvents btnTestSageConnections As Button
     Friend WithEvents tbtnSendToXero As ToolStripButton
     Friend WithEvents mnuSageCompanies As ToolStripMenuItem
     Friend WithEvents NotifyIcon1 As NotifyIcon

@@ -646,7 +646,7 @@ Partial Public Class frmMain
     ''' Purchase-order mode is set after the download, so sends and edits then use
     ''' POs.dtPurchaseOrders.
     ''' </summary>
-    Private Sub tbtnDowloadPOs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbtnDowloadPOs.Click
+    Private Sub tbtnDownloadPOs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbtnDownloadPOs.Click
         ' Get the Purchase Orders from Autotask
         POs.DownloadPurchaseOrders()
         blnPurchaseOrderMode = True
@@ -656,7 +656,7 @@ Partial Public Class frmMain
         Process.Start("https://www.fabrikam-software.example/docs/additional-features")
     End Sub
 
-    Private Sub SdfToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SdfToolStripMenuItem.Click
+    Private Sub AccountsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AccountsToolStripMenuItem.Click
         ' Debug view: the grid is rebound straight to the raw downloaded Account table with its id
         ' column shown. The next three handlers do the same for Invoice, Ticket and BillingItem,
         ' and the one after that for the PO table. None of them change blnPurchaseOrderMode.
@@ -714,7 +714,7 @@ Partial Public Class frmMain
     Private Sub DownloadPurchaseOrdersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadPurchaseOrdersToolStripMenuItem.Click
         ' Routes through the toolbar button's Click so the download and the mode switch live in
         ' one handler.
-        tbtnDowloadPOs.PerformClick()
+        tbtnDownloadPOs.PerformClick()
     End Sub
 
     Private Sub RemoteSupportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoteSupportToolStripMenuItem.Click

@@ -43,7 +43,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Opens the help page for creating an API user in the default browser.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnCreateAPIUser.Click
+    Private Sub btnCreateAPIUser_Click(sender As Object, e As EventArgs) Handles btnCreateAPIUser.Click
         Dim sURL As String = "https://www.vendor.example/docs/how-to-create-an-api-user"
         Process.Start(sURL)
     End Sub
@@ -61,7 +61,7 @@ Partial Public Class frmMain
     ''' how many attempts worked and a reason line for each one. It runs on the UI thread with a
     ''' 3-second pause after each attempt, so the form stops responding for at least 30 seconds.
     ''' </summary>
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnTestSageConnections_Click(sender As Object, e As EventArgs) Handles btnTestSageConnections.Click
         Dim intCounterSuccess, intCounterErrors As Integer
         Dim strErrorDescription As String = ""
         Dim sDBUSer As String
@@ -306,7 +306,7 @@ Partial Public Class frmMain
 
                     ' While auto sync is on, every manual action and both menus are disabled so
                     ' they cannot run alongside a timed sync.
-                    tbtnDowloadPOs.Enabled = Not tbtnAutoSync.Checked
+                    tbtnDownloadPOs.Enabled = Not tbtnAutoSync.Checked
                     tbtnDownloadInvoices.Enabled = Not tbtnAutoSync.Checked
                     tbtnOptions.Enabled = Not tbtnAutoSync.Checked
                     tbtnSendToSage.Enabled = Not tbtnAutoSync.Checked
@@ -323,7 +323,7 @@ Partial Public Class frmMain
                     Me.WindowState = FormWindowState.Minimized
                 ElseIf tbtnAutoSync.Checked = False Then
 
-                    tbtnDowloadPOs.Enabled = Not tbtnAutoSync.Checked
+                    tbtnDownloadPOs.Enabled = Not tbtnAutoSync.Checked
                     tbtnDownloadInvoices.Enabled = Not tbtnAutoSync.Checked
                     tbtnOptions.Enabled = Not tbtnAutoSync.Checked
                     tbtnSendToSage.Enabled = Not tbtnAutoSync.Checked

@@ -28,7 +28,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ClickDownloadPOs()
-        tbtnDowloadPOs.PerformClick()
+        tbtnDownloadPOs.PerformClick()
     End Sub
 
 End Class

@@ -52,7 +52,7 @@ Partial Class frmMain
         Me.mnuHelpAbout = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDebug = New System.Windows.Forms.ToolStripMenuItem()
         Me.AutotaskTablesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SdfToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AccountsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.InvoicesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TicketsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BillingItemsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -79,7 +79,7 @@ Partial Class frmMain
         Me.EditInvoiceToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.tbtnDownloadInvoices = New System.Windows.Forms.ToolStripButton()
-        Me.tbtnDowloadPOs = New System.Windows.Forms.ToolStripButton()
+        Me.tbtnDownloadPOs = New System.Windows.Forms.ToolStripButton()
         Me.tbtnAutoSync = New System.Windows.Forms.ToolStripButton()
         Me.tbtnSendToSage = New System.Windows.Forms.ToolStripButton()
         Me.tbtnSendToXero = New System.Windows.Forms.ToolStripButton()
@@ -112,7 +112,7 @@ Partial Class frmMain
         Me.Label5 = New System.Windows.Forms.Label()
         Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
         Me.tipCreateAPIUser = New System.Windows.Forms.ToolTip(Me.components)
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnTestSageConnections = New System.Windows.Forms.Button()
         Me.NotifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.tmrAutoSync = New System.Windows.Forms.Timer(Me.components)
         Me.mnuMain.SuspendLayout()
@@ -379,16 +379,16 @@ Partial Class frmMain
         '
         'AutotaskTablesToolStripMenuItem
         '
-        Me.AutotaskTablesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SdfToolStripMenuItem, Me.InvoicesToolStripMenuItem, Me.TicketsToolStripMenuItem, Me.BillingItemsToolStripMenuItem})
+        Me.AutotaskTablesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AccountsToolStripMenuItem, Me.InvoicesToolStripMenuItem, Me.TicketsToolStripMenuItem, Me.BillingItemsToolStripMenuItem})
         Me.AutotaskTablesToolStripMenuItem.Name = "AutotaskTablesToolStripMenuItem"
         Me.AutotaskTablesToolStripMenuItem.Size = New System.Drawing.Size(157, 22)
         Me.AutotaskTablesToolStripMenuItem.Text = "Autotask Tables"
         '
-        'SdfToolStripMenuItem
+        'AccountsToolStripMenuItem
         '
-        Me.SdfToolStripMenuItem.Name = "SdfToolStripMenuItem"
-        Me.SdfToolStripMenuItem.Size = New System.Drawing.Size(136, 22)
-        Me.SdfToolStripMenuItem.Text = "Accounts"
+        Me.AccountsToolStripMenuItem.Name = "AccountsToolStripMenuItem"
+        Me.AccountsToolStripMenuItem.Size = New System.Drawing.Size(136, 22)
+        Me.AccountsToolStripMenuItem.Text = "Accounts"
         '
         'InvoicesToolStripMenuItem
         '
@@ -580,7 +580,7 @@ Partial Class frmMain
         '
         Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.ToolStrip1.ImageScalingSize = New System.Drawing.Size(24, 24)
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbtnDownloadInvoices, Me.tbtnDowloadPOs, Me.tbtnAutoSync, Me.tbtnSendToSage, Me.tbtnSendToXero, Me.ToolStripSeparator2, Me.tbtnOptions, Me.tbtnHelp, Me.tbtnAbout, Me.ToolStripLabel1})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbtnDownloadInvoices, Me.tbtnDownloadPOs, Me.tbtnAutoSync, Me.tbtnSendToSage, Me.tbtnSendToXero, Me.ToolStripSeparator2, Me.tbtnOptions, Me.tbtnHelp, Me.tbtnAbout, Me.ToolStripLabel1})
         Me.ToolStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.HorizontalStackWithOverflow
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 24)
         Me.ToolStrip1.Name = "ToolStrip1"
@@ -601,16 +601,16 @@ Partial Class frmMain
         Me.tbtnDownloadInvoices.Text = "Download Invoices"
         Me.tbtnDownloadInvoices.ToolTipText = "Download your invoices from Autotask"
         '
-        'tbtnDowloadPOs
+        'tbtnDownloadPOs
         '
-        Me.tbtnDowloadPOs.Image = CType(resources.GetObject("tbtnDowloadPOs.Image"), System.Drawing.Image)
-        Me.tbtnDowloadPOs.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.tbtnDowloadPOs.Margin = New System.Windows.Forms.Padding(2)
-        Me.tbtnDowloadPOs.Name = "tbtnDowloadPOs"
-        Me.tbtnDowloadPOs.Padding = New System.Windows.Forms.Padding(4)
-        Me.tbtnDowloadPOs.Size = New System.Drawing.Size(124, 37)
-        Me.tbtnDowloadPOs.Text = "Download POs"
-        Me.tbtnDowloadPOs.ToolTipText = "Download your Purchase Orders from Autotask"
+        Me.tbtnDownloadPOs.Image = CType(resources.GetObject("tbtnDownloadPOs.Image"), System.Drawing.Image)
+        Me.tbtnDownloadPOs.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tbtnDownloadPOs.Margin = New System.Windows.Forms.Padding(2)
+        Me.tbtnDownloadPOs.Name = "tbtnDownloadPOs"
+        Me.tbtnDownloadPOs.Padding = New System.Windows.Forms.Padding(4)
+        Me.tbtnDownloadPOs.Size = New System.Drawing.Size(124, 37)
+        Me.tbtnDownloadPOs.Text = "Download POs"
+        Me.tbtnDownloadPOs.ToolTipText = "Download your Purchase Orders from Autotask"
         '
         'tbtnAutoSync
         '
@@ -970,15 +970,15 @@ Partial Class frmMain
         Me.tipCreateAPIUser.ToolTipIcon = System.Windows.Forms.ToolTipIcon.Warning
         Me.tipCreateAPIUser.ToolTipTitle = "Create API User"
         '
-        'Button1
+        'btnTestSageConnections
         '
-        Me.Button1.Location = New System.Drawing.Point(636, Me.UPDATE_CHECK_HOURS)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 59
-        Me.Button1.Text = "Button1"
-        Me.Button1.UseVisualStyleBackColor = True
-        Me.Button1.Visible = False
+        Me.btnTestSageConnections.Location = New System.Drawing.Point(636, Me.UPDATE_CHECK_HOURS)
+        Me.btnTestSageConnections.Name = "btnTestSageConnections"
+        Me.btnTestSageConnections.Size = New System.Drawing.Size(75, 23)
+        Me.btnTestSageConnections.TabIndex = 59
+        Me.btnTestSageConnections.Text = "Button1"
+        Me.btnTestSageConnections.UseVisualStyleBackColor = True
+        Me.btnTestSageConnections.Visible = False
         '
         'NotifyIcon1
         '
@@ -996,7 +996,7 @@ Partial Class frmMain
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(959, 516)
         Me.MinimumSize = New System.Drawing.Size(900, 520)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnTestSageConnections)
         Me.Controls.Add(Me.grdOutput)
         Me.Controls.Add(Me.pnlValues)
         Me.Controls.Add(Me.StatusStrip1)

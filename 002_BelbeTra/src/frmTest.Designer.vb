@@ -30,10 +30,10 @@ Partial Class frmTest
         Me.btnTitle = New System.Windows.Forms.Button()
         Me.btnCompleted = New System.Windows.Forms.Button()
         Me.btnFailed = New System.Windows.Forms.Button()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnReset = New System.Windows.Forms.Button()
         Me.img = New System.Windows.Forms.ImageList(Me.components)
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.btnWaiting = New System.Windows.Forms.Button()
         Me.stat = New BelbeTra.StatusList()
         Me.StatusItem1 = New BelbeTra.StatusItem(Me.components)
         Me.StatusItem2 = New BelbeTra.StatusItem(Me.components)
@@ -97,15 +97,15 @@ Partial Class frmTest
         Me.btnFailed.Text = "Failed Image"
         Me.btnFailed.UseVisualStyleBackColor = True
         '
-        'Button1
+        'btnReset
         '
-        Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button1.Location = New System.Drawing.Point(301, 236)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(107, 23)
-        Me.Button1.TabIndex = 7
-        Me.Button1.Text = "Reset"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnReset.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnReset.Location = New System.Drawing.Point(301, 236)
+        Me.btnReset.Name = "btnReset"
+        Me.btnReset.Size = New System.Drawing.Size(107, 23)
+        Me.btnReset.TabIndex = 7
+        Me.btnReset.Text = "Reset"
+        Me.btnReset.UseVisualStyleBackColor = True
         '
         'img
         '
@@ -128,15 +128,15 @@ Partial Class frmTest
         Me.Label1.Text = "Status List Demonstration"
         Me.Label1.UseCompatibleTextRendering = True
         '
-        'Button2
+        'btnWaiting
         '
-        Me.Button2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button2.Location = New System.Drawing.Point(301, 290)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(107, 23)
-        Me.Button2.TabIndex = 9
-        Me.Button2.Text = "Waiting Image"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnWaiting.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnWaiting.Location = New System.Drawing.Point(301, 290)
+        Me.btnWaiting.Name = "btnWaiting"
+        Me.btnWaiting.Size = New System.Drawing.Size(107, 23)
+        Me.btnWaiting.TabIndex = 9
+        Me.btnWaiting.Text = "Waiting Image"
+        Me.btnWaiting.UseVisualStyleBackColor = True
         '
         'stat
         '
@@ -218,9 +218,9 @@ Partial Class frmTest
         Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.ClientSize = New System.Drawing.Size(420, 336)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.btnWaiting)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnReset)
         Me.Controls.Add(Me.btnFailed)
         Me.Controls.Add(Me.btnCompleted)
         Me.Controls.Add(Me.btnTitle)
@@ -247,11 +247,11 @@ Partial Class frmTest
     Friend WithEvents btnTitle As System.Windows.Forms.Button
     Friend WithEvents btnCompleted As System.Windows.Forms.Button
     Friend WithEvents btnFailed As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnReset As System.Windows.Forms.Button
     Friend WithEvents img As System.Windows.Forms.ImageList
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents StatusItem5 As BelbeTra.StatusItem
     Friend WithEvents StatusItem6 As BelbeTra.StatusItem
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btnWaiting As System.Windows.Forms.Button
 
 End Class

@@ -82,7 +82,7 @@ Public Class frmTest
         If current IsNot Nothing Then current.Dispose()
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
         Reset()
     End Sub
     Sub Reset()
@@ -113,7 +113,7 @@ Public Class frmTest
     End Sub
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub btnWaiting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWaiting.Click
         stat.WaitingImage = ChooseImage(stat.WaitingImage)
     End Sub
 End Class
