@@ -436,7 +436,7 @@ Public Class AutotaskTests
                                                                strShown = dialog.txtXML.Text
                                                                dialog.chkDebugXML.Checked = False
                                                                dialog.Close()
-                                                           End Sub, Sub() accounts = Autotask.ReturnXLMQuery("<condition><field>City<expression op=""beginswith"">hu</expression></field></condition><condition operator=""OR""><field>AccountType<expression op=""equals"">7</expression></field></condition>", "Account"))
+                                                           End Sub, Sub() accounts = Autotask.ReturnXMLQuery("<condition><field>City<expression op=""beginswith"">hu</expression></field></condition><condition operator=""OR""><field>AccountType<expression op=""equals"">7</expression></field></condition>", "Account"))
         Assert.StartsWith("Table Name: Account" & vbNewLine & vbNewLine & "<condition>", strShown)
         Assert.False(Settings.DebugXML)
         Assert.Equal({"175", "176"}, accounts.Rows.Cast(Of DataRow).Select(Function(r) r("id").ToString))
@@ -445,7 +445,7 @@ Public Class AutotaskTests
 
     <Fact>
     Public Sub QueryErrorsAndWrongLogOnGiveTheirMessages()
-        Assert.Equal(0, Autotask.ReturnXLMQuery("<field>NoSuchField<expression op=""equals"">1</expression></field>", "Account").Rows.Count)
+        Assert.Equal(0, Autotask.ReturnXMLQuery("<field>NoSuchField<expression op=""equals"">1</expression></field>", "Account").Rows.Count)
         Assert.Contains("Problem downloading the Autotask Account table", Messages())
 
         Settings.AutotaskPassword = "wrong"

@@ -36,7 +36,7 @@ Public Class Invoice
     Property Address2 As String = ""
     Property City As String = ""
     Property County As String = ""
-    Property PostCOde As String = ""
+    Property PostCode As String = ""
     Property CountryCode As String = ""
     Property Phone As String = ""
     Property Fax As String = ""
@@ -76,13 +76,13 @@ Public Class Invoice
     Public Function GroupLineItemsByContract() As Boolean
         Dim i As Integer = 0
         Dim intAsterix = 0
-        Dim intDescription As Integer = 0
+        Dim intPosition As Integer = 0
         Dim lineListToRemove As New List(Of LineItem)
         Dim blnMakeAdjustments = False
         If IsNothing(LineItems) Then Return False
         If LineItems.Count = 0 Then Return False
         For Each item In LineItems
-            intDescription = 0
+            intPosition = 0
             ' Only contract lines are touched: Price and Cost become totals and Qty becomes 1, so
             ' Qty 2 at Price 5 becomes Price 10.
             If item.ContractID.Length > 0 Then
@@ -94,10 +94,10 @@ Public Class Invoice
                 ' absorbed.
                 If Not InStr(item.Description, "*") > 0 Then
                     For Each thisItem In LineItems
-                        ' i and intDescription are positions in LineItems, so only lines after the
+                        ' i and intPosition are positions in LineItems, so only lines after the
                         ' current one are compared, and lines already relabelled 999999 are passed
                         ' over.
-                        If Not thisItem.Description = "999999" And i < intDescription Then
+                        If Not thisItem.Description = "999999" And i < intPosition Then
                             If Not InStr(thisItem.Description, "*") > 0 And thisItem.ContractID.Length > 0 Then
                                 If item.ContractID = thisItem.ContractID Then
                                     If item.ItemDate = thisItem.ItemDate Then
@@ -118,7 +118,7 @@ Public Class Invoice
                             End If
                         End If
 
-                        intDescription = intDescription + 1
+                        intPosition = intPosition + 1
                     Next
 
                 End If

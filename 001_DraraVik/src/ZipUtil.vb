@@ -48,8 +48,8 @@ Public Class ZipUtil
             'write the bytes to the zipped file stream
             zipStream.Write(uncompressed, 0, uncompressed.Length)
 
-        Catch MError As ApplicationException
-            MessageBox.Show(MError.Message, "An Error occured during compression", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Catch exApplication As ApplicationException
+            MessageBox.Show(exApplication.Message, "An Error occured during compression", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             '3. Release resources
             '------------------
@@ -112,10 +112,10 @@ Public Class ZipUtil
 
             _outFileStream.Flush()
 
-        Catch MError As ApplicationException
+        Catch exApplication As ApplicationException
             ' Reached only for ApplicationException; IO and invalid-data errors propagate to the
             ' caller after the Finally block has closed the streams.
-            MessageBox.Show(MError.Message, "An Error occured during compression", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(exApplication.Message, "An Error occured during compression", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             '3. release resources
             '----------------------

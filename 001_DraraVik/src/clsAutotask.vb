@@ -355,10 +355,10 @@ Public Class clsAutotask
         Dim datatbl As New DataTable
         Dim blnReturn As Boolean = False
         Dim strXMLQuery As String = ""
-        ' Empty conditions make ReturnXLMQuery fetch every Resource row with an id above 0. Any
+        ' Empty conditions make ReturnXMLQuery fetch every Resource row with an id above 0. Any
         ' returned row counts as a working connection, so an account with no Resource rows reports
         ' False.
-        datatbl = ReturnXLMQuery(strXMLQuery, "Resource", False)
+        datatbl = ReturnXMLQuery(strXMLQuery, "Resource", False)
         If Not IsNothing(datatbl) And datatbl.Rows.Count > 0 Then
             blnReturn = True
         Else
@@ -576,16 +576,16 @@ Public Class clsAutotask
     ''' table is still returned, and errors go through ReportQueryError so that batch runs collect
     ''' them.
     ''' </summary>
-    Public Function ReturnXLMQuery(strXMLConditions As String, strTableName As String, Optional blnSilent As Boolean = False) As DataTable
+    Public Function ReturnXMLQuery(strXMLConditions As String, strTableName As String, Optional blnSilent As Boolean = False) As DataTable
         Dim blnFinishedDownloading As Boolean = False
         Dim strLastID As String = "0"
         Dim datatbl As New DataTable
         ' When DebugXML is set, a modal dialog shows the table name and conditions, and the
         ' download waits until the dialog is closed.
         If Settings.DebugXML Then
-            Using frmDbugXML As New frmDebugXML
-                frmDbugXML.txtXML.Text = "Table Name: " & strTableName & vbNewLine & vbNewLine & strXMLConditions
-                frmDbugXML.ShowDialog()
+            Using frmDebugXMLDialog As New frmDebugXML
+                frmDebugXMLDialog.txtXML.Text = "Table Name: " & strTableName & vbNewLine & vbNewLine & strXMLConditions
+                frmDebugXMLDialog.ShowDialog()
             End Using
         End If
 
@@ -705,7 +705,7 @@ Public Class clsAutotask
 
     ''' <summary>
     ''' Builds an empty table whose column types follow each field's type name, for ReturnRow to
-    ''' fill. If the connection fails, the table has no columns, which ReturnXLMQuery treats as a
+    ''' fill. If the connection fails, the table has no columns, which ReturnXMLQuery treats as a
     ''' reason to retry. If field info throws, it holds only the columns added before the exception.
     ''' </summary>
     Public Function ReturnBlankDatatable(strAutotaskTable As String, Optional blnSilent As Boolean = False) As DataTable

@@ -1,4 +1,4 @@
-' Pulls Autotask records through ReturnXLMQuery into one DataSet, and keeps per-user XML caches of
+' Pulls Autotask records through ReturnXMLQuery into one DataSet, and keeps per-user XML caches of
 ' slow-changing lookup tables and of account icons. A full invoice or purchase-order download runs
 ' in stages. Each stage fetches, in parallel, the tables whose ids were collected in the stage
 ' before, and checks collected query errors afterwards, so a failing stage ends the run. Id
@@ -93,7 +93,7 @@ Public Class clsAutotaskDownloadTables
     ''' </summary>
     Public Event DownloadItemComplete(intItemComplete As Integer)
     ''' <summary>
-    ''' Passed through to every ReturnXLMQuery and ReturnBlankDatatable call made by this class.
+    ''' Passed through to every ReturnXMLQuery and ReturnBlankDatatable call made by this class.
     ''' </summary>
     Public blnSilent As Boolean = False
 
@@ -259,12 +259,12 @@ Public Class clsAutotaskDownloadTables
     Private Function RunChunkedQuery(entity As String, conditionChunks As List(Of String)) As DataTable
         Dim dtDownload As DataTable = Nothing
         If conditionChunks.Count = 1 Then
-            dtDownload = ReturnXLMQuery(conditionChunks(0), entity, blnSilent)
+            dtDownload = ReturnXMLQuery(conditionChunks(0), entity, blnSilent)
         ElseIf conditionChunks.Count > 1 Then
             Dim tasks = (
             From cond In conditionChunks
             Let c = cond
-            Select Task.Run(Function() ReturnXLMQuery(c, entity, blnSilent))
+            Select Task.Run(Function() ReturnXMLQuery(c, entity, blnSilent))
         ).ToArray()
             Try
                 Task.WaitAll(tasks)
@@ -704,7 +704,7 @@ Public Class clsAutotaskDownloadTables
 
             'call the preloading functions in parallel but storing the preloaded tables in memory so all the other functions can use them
             'for more efficient downloading
-            Dim taskPreloadedCostAllocationCodes As Task(Of DataTable) = StartLong(Function() DownloadByIds("InstalledProduct", "id", CollectIds(preloadedBillingItems, "InstalledProductID"), 50))
+            Dim taskPreloadedInstalledProducts As Task(Of DataTable) = StartLong(Function() DownloadByIds("InstalledProduct", "id", CollectIds(preloadedBillingItems, "InstalledProductID"), 50))
             ' Projects, tickets, installed products and time entries are fetched 50 ids per query;
             ' the cost, contract and service lookups use 100. All thirteen lookups key off the
             ' billing items and run at the same time.
@@ -716,20 +716,20 @@ Public Class clsAutotaskDownloadTables
             Dim taskPreloadedContractCosts As Task(Of DataTable) = StartLong(Function() DownloadByIds("ContractCost", "id", CollectIds(preloadedBillingItems, "ContractCostID"), 100))
 
 
-            Dim taskPPreloadedContract As Task(Of DataTable) = StartLong(Function() DownloadByIds("Contract", "id", CollectIds(preloadedBillingItems, "ContractID"), 100))
+            Dim taskPreloadedContract As Task(Of DataTable) = StartLong(Function() DownloadByIds("Contract", "id", CollectIds(preloadedBillingItems, "ContractID"), 100))
             ' Contract services are fetched by contract id, so every service of each billed
             ' contract comes back, not only the billed ones.
             Dim taskPreloadedContractService As Task(Of DataTable) = StartLong(Function() DownloadByIds("ContractService", "ContractID", CollectIds(preloadedBillingItems, "ContractID"), 100))
             ' Service units are matched on the contract plus the item's date; see
             ' DownloadContractServiceUnitsForPairs.
-            Dim taskPPreloadedContractServiceUnits As Task(Of DataTable) = StartLong(Function() DownloadContractServiceUnitsForPairs(ContractServiceUnitPairs(preloadedBillingItems)))
-            Dim taskPPreloadedService As Task(Of DataTable) = StartLong(Function() DownloadByIds("Service", "id", CollectIds(preloadedBillingItems, "ServiceID"), 100))
-            Dim taskPPreloadedServiceBundle As Task(Of DataTable) = StartLong(Function() DownloadByIds("ServiceBundle", "id", CollectIds(preloadedBillingItems, "ServiceBundleID"), 100))
+            Dim taskPreloadedContractServiceUnits As Task(Of DataTable) = StartLong(Function() DownloadContractServiceUnitsForPairs(ContractServiceUnitPairs(preloadedBillingItems)))
+            Dim taskPreloadedService As Task(Of DataTable) = StartLong(Function() DownloadByIds("Service", "id", CollectIds(preloadedBillingItems, "ServiceID"), 100))
+            Dim taskPreloadedServiceBundle As Task(Of DataTable) = StartLong(Function() DownloadByIds("ServiceBundle", "id", CollectIds(preloadedBillingItems, "ServiceBundleID"), 100))
             Dim taskPreloadedTimeEntries As Task(Of DataTable) = StartLong(Function() DownloadByIds("TimeEntry", "id", CollectIds(preloadedBillingItems, "TimeEntryID"), 50))
             ' Allocation codes come from the 24-hour cache unless a billing item refers to a code
             ' that is missing from it.
             Dim taskPreloadedAllocationCode As Task(Of DataTable) = StartLong(Function() GetCachedTable("AllocationCode", AddressOf DownloadAllocationCodes, CollectIds(preloadedBillingItems, "AllocationCodeID")))
-            Dim taskList As Task(Of DataTable)() = {taskPreloadedCostAllocationCodes, taskPreloadedProjects, taskPreloadedTickets, taskPreloadedTicketCosts, taskPreloadedProjectCosts, taskPreloadedContractCosts, taskPPreloadedContract, taskPreloadedContractService, taskPPreloadedContractServiceUnits, taskPPreloadedService, taskPPreloadedServiceBundle, taskPreloadedTimeEntries, taskPreloadedAllocationCode}
+            Dim taskList As Task(Of DataTable)() = {taskPreloadedInstalledProducts, taskPreloadedProjects, taskPreloadedTickets, taskPreloadedTicketCosts, taskPreloadedProjectCosts, taskPreloadedContractCosts, taskPreloadedContract, taskPreloadedContractService, taskPreloadedContractServiceUnits, taskPreloadedService, taskPreloadedServiceBundle, taskPreloadedTimeEntries, taskPreloadedAllocationCode}
             Task.WaitAll(taskList)
 
             'A few extra steps to add the preloaded tables created in the initial setup above
@@ -758,7 +758,7 @@ Public Class clsAutotaskDownloadTables
             ' The four lists can repeat an id across tables. DownloadByIds removes those repeats,
             ' so a product used by both a ticket cost and a contract cost is requested once.
             productIDs.AddRange(CollectIds(taskPreloadedProjectCosts.Result, "ProductID"))
-            productIDs.AddRange(CollectIds(taskPreloadedCostAllocationCodes.Result, "ProductID"))
+            productIDs.AddRange(CollectIds(taskPreloadedInstalledProducts.Result, "ProductID"))
             productIDs.AddRange(CollectIds(taskPreloadedContractCosts.Result, "ProductID"))
             Dim dtProduct As DataTable = DownloadByIds("Product", "id", productIDs, 100)
             dsAutotaskDownload.Tables.Add(dtProduct)
@@ -1029,9 +1029,9 @@ Public Class clsAutotaskDownloadTables
         ' The id greater than -1 condition matches every icon with a non-negative id.
         Const strQueryXML As String = "<queryxml><entity>ClassificationIcon</entity><query><field>id<expression op=""greaterthan"">-1</expression></field></query></queryxml>"
 
-        Dim ee = QueryEntitiesQuiet(strQueryXML)
+        Dim foundEntities = QueryEntitiesQuiet(strQueryXML)
 
-        For Each e In ee
+        For Each e In foundEntities
 
             ' Results that are not ClassificationIcon objects are skipped; null names and URLs
             ' become empty strings.
@@ -1283,7 +1283,7 @@ Public Class clsAutotaskDownloadTables
             strQueryXML &= "</condition>"
         End If
 
-        dtBillingItems = ReturnXLMQuery(strQueryXML, "BillingItem", blnSilent)
+        dtBillingItems = ReturnXMLQuery(strQueryXML, "BillingItem", blnSilent)
         dtBillingItems.TableName = "BillingItem"
 
         Return dtBillingItems
@@ -1343,7 +1343,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dtResources = ReturnXLMQuery(strQueryXML, "Resource", blnSilent)
+        dtResources = ReturnXMLQuery(strQueryXML, "Resource", blnSilent)
 
         Return dtResources
     End Function
@@ -1359,7 +1359,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dtDivision = ReturnXLMQuery(strQueryXML, "BusinessDivision", blnSilent)
+        dtDivision = ReturnXMLQuery(strQueryXML, "BusinessDivision", blnSilent)
 
         Return dtDivision
     End Function
@@ -1431,7 +1431,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dtDivision = ReturnXLMQuery(strQueryXML, "BusinessSubdivision", blnSilent)
+        dtDivision = ReturnXMLQuery(strQueryXML, "BusinessSubdivision", blnSilent)
 
         Return dtDivision
     End Function
@@ -1447,7 +1447,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dtDivision = ReturnXLMQuery(strQueryXML, "BusinessDivisionSubdivision", blnSilent)
+        dtDivision = ReturnXMLQuery(strQueryXML, "BusinessDivisionSubdivision", blnSilent)
 
         Return dtDivision
     End Function
@@ -1471,7 +1471,7 @@ Public Class clsAutotaskDownloadTables
         strQueryXML &= "<field>UserName<expression op=""Equals"">" & System.Security.SecurityElement.Escape(strUsername) & "</expression></field>"
         strQueryXML &= "</condition>"
 
-        dtResources = ReturnXLMQuery(strQueryXML, "Resource", blnSilent)
+        dtResources = ReturnXMLQuery(strQueryXML, "Resource", blnSilent)
 
         'Check to see if user is actually an API user
         Dim intAPIType As Integer = 0
@@ -1496,7 +1496,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dtTerms = ReturnXLMQuery(strQueryXML, "PaymentTerm", blnSilent)
+        dtTerms = ReturnXMLQuery(strQueryXML, "PaymentTerm", blnSilent)
 
         Return dtTerms
 
@@ -1513,7 +1513,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dtProducts = ReturnXLMQuery(strQueryXML, "Product", blnSilent)
+        dtProducts = ReturnXMLQuery(strQueryXML, "Product", blnSilent)
 
         Return dtProducts
 
@@ -1529,7 +1529,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dt = ReturnXLMQuery(strQueryXML, "Service", blnSilent)
+        dt = ReturnXMLQuery(strQueryXML, "Service", blnSilent)
 
         Return dt
 
@@ -1545,7 +1545,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dt = ReturnXLMQuery(strQueryXML, "ServiceBundle", blnSilent)
+        dt = ReturnXMLQuery(strQueryXML, "ServiceBundle", blnSilent)
 
         Return dt
 
@@ -1561,7 +1561,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dt = ReturnXLMQuery(strQueryXML, "Contract", blnSilent)
+        dt = ReturnXMLQuery(strQueryXML, "Contract", blnSilent)
 
         Return dt
 
@@ -1619,7 +1619,7 @@ Public Class clsAutotaskDownloadTables
             strQueryXML &= "</condition>"
         End If
 
-        dtInvoices = ReturnXLMQuery(strQueryXML, "Invoice", blnSilent)
+        dtInvoices = ReturnXMLQuery(strQueryXML, "Invoice", blnSilent)
 
         Return dtInvoices
 
@@ -1681,7 +1681,7 @@ Public Class clsAutotaskDownloadTables
             strQueryXML &= "</condition>"
         End If
 
-        dtPurchaseOrders = ReturnXLMQuery(strQueryXML, "PurchaseOrder", blnSilent)
+        dtPurchaseOrders = ReturnXMLQuery(strQueryXML, "PurchaseOrder", blnSilent)
 
         Return dtPurchaseOrders
 
@@ -1703,7 +1703,7 @@ Public Class clsAutotaskDownloadTables
         strQueryXML &= "<field>AccountType<expression op=""equals"">" & TypeOfAccounts & "</expression></field>"
         strQueryXML &= "</condition>"
 
-        dtAccounts = ReturnXLMQuery(strQueryXML, "Account", blnSilent)
+        dtAccounts = ReturnXMLQuery(strQueryXML, "Account", blnSilent)
 
         Return dtAccounts
 
@@ -1751,7 +1751,7 @@ Public Class clsAutotaskDownloadTables
         strQueryXML &= "<field>id<expression op=""equals"">" & System.Security.SecurityElement.Escape(strAccountID) & "</expression></field>"
         strQueryXML &= "</condition>"
 
-        dtAccount = ReturnXLMQuery(strQueryXML, "Account", blnSilent)
+        dtAccount = ReturnXMLQuery(strQueryXML, "Account", blnSilent)
 
         Return dtAccount
 
@@ -1770,7 +1770,7 @@ Public Class clsAutotaskDownloadTables
 
         strQueryXML = ""
 
-        dtAllocationCodes = ReturnXLMQuery(strQueryXML, "AllocationCode", blnSilent)
+        dtAllocationCodes = ReturnXMLQuery(strQueryXML, "AllocationCode", blnSilent)
 
         'Add in the code so we invo throwing up errors if a General Led Id is deleted
         Dim aqcRows() As DataRow = dtAllocationCodes.Select("GeneralLedgerCode IS NOT NULL ")

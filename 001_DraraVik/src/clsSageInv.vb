@@ -41,14 +41,12 @@ Public Class clsSageInv
 
         ' Parallel arrays indexed by lngLastInvoiceId: the source id of each started group, and a
         ' slot for the Sage number read back for it.
-        Dim strLastInvoiceNumbers() As String
-        Dim strInvoiceAutotaskNumber() As String
+        Dim strSourceIds() As String
+        Dim strSageNumbers() As String
         ' Starts at -1 so the first started group gets index 0.
         Dim lngLastInvoiceId As Integer = -1
         Dim intNumDetailLines As Integer = 0
-        ' Accumulates row quantities, not prices, and is passed to the report in the ex-VAT
-        ' position.
-        Dim dblTotalExVat As Double = 0
+        Dim dblTotalQuantity As Double = 0
         ' Signed sum of price × quantity for the current group, so credit totals stay negative in
         ' the report.
         Dim dblTotalValue As Double = 0
@@ -62,14 +60,14 @@ Public Class clsSageInv
 
         Dim oInvoice As SageDataObject260.IInvoicePost
         Dim oItem As SageDataObject260.IInvoiceItem
-        Dim oVChart As SageDataObject260.ISalesRecord
+        Dim oSalesRecord As SageDataObject260.ISalesRecord
         Dim oStockRecord As SageDataObject260.IStockRecord
         Dim oCurrencyRecord As SageDataObject260.ICurrencyData
         Dim dv As DataView
 
         ' Each array starts with one slot so ReDim Preserve can grow it once per group.
-        ReDim strLastInvoiceNumbers(0)
-        ReDim strInvoiceAutotaskNumber(0)
+        ReDim strSourceIds(0)
+        ReDim strSageNumbers(0)
 
         pbProgressBar.Value = 0
 
@@ -101,7 +99,7 @@ Public Class clsSageInv
                         If oInvoice.Update Then
 
 
-                            htmlReport.AddInvoice(oInvoice.Header("INVOICE_NUMBER").Value, strCustomerName, strCustomerCode, intNumDetailLines, dblTotalExVat, dblTotalValue, strCurrencySymbolTotal, strCurrencyDescriptionTotal, dblTotalGBPValue)
+                            htmlReport.AddInvoice(oInvoice.Header("INVOICE_NUMBER").Value, strCustomerName, strCustomerCode, intNumDetailLines, dblTotalQuantity, dblTotalValue, strCurrencySymbolTotal, strCurrencyDescriptionTotal, dblTotalGBPValue)
 
                         Else
                             ' The message names the id of the row that is starting the next group,
@@ -109,7 +107,7 @@ Public Class clsSageInv
                             MessagePrompt.DoMessage("Error writing credit to Sage" & vbNewLine & "Invoice ID: " & dr("id").ToString & vbNewLine & oSDO.LastError.ToString, MessageBoxIcon.Error, MessageBoxButtons.OK)
 
                         End If
-                        strInvoiceAutotaskNumber(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
+                        strSageNumbers(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
                         oInvoice = oWS.CreateObject("InvoicePost")
                         oInvoice.Type = SageDataObject260.InvoiceType.Invoice_SalesInvoice
                         ' Cleared so a customer default from the previous group is never reused.
@@ -117,21 +115,21 @@ Public Class clsSageInv
                     End If
 
                     oCurrencyRecord = oWS.CreateObject("CurrencyData")
-                    oVChart = oWS.CreateObject("SalesRecord")
+                    oSalesRecord = oWS.CreateObject("SalesRecord")
                     ' The account code is padded to 8 characters with spaces for the Find,
                     ' matching the 8-character cut made in SendToSage; "ABC01" is looked up as
                     ' "ABC01   ".
-                    oVChart.Fields("ACCOUNT_REF").Value = dr("AccountCode").ToString.PadRight(8, " ")
-                    If oVChart.Find = True Then
+                    oSalesRecord.Fields("ACCOUNT_REF").Value = dr("AccountCode").ToString.PadRight(8, " ")
+                    If oSalesRecord.Find = True Then
                         'Sage is ok with our account number
-                        oCurrencyRecord.Read(Convert.ToByte(oVChart.Fields("CURRENCY").Value) + 1)
+                        oCurrencyRecord.Read(Convert.ToByte(oSalesRecord.Fields("CURRENCY").Value) + 1)
                         If Settings.MultiCurrency Then
                             ' The header gets the record's rate and the customer's currency, and
                             ' the row gets symbol, name, rate and rate × price for the credit-note
                             ' summary.
                             oInvoice.Header("FOREIGN_RATE").Value = CType(oCurrencyRecord.Fields("EXCHANGE_RATE").Value, Double)
-                            oInvoice.Header("CURRENCY").Value = oVChart.Fields("CURRENCY").Value
-                            oInvoice.Header("CURRENCY_USED").Value = oVChart.Fields("CURRENCY").Value
+                            oInvoice.Header("CURRENCY").Value = oSalesRecord.Fields("CURRENCY").Value
+                            oInvoice.Header("CURRENCY_USED").Value = oSalesRecord.Fields("CURRENCY").Value
                             dr("ForeignCurrencySymbol") = oCurrencyRecord.Fields("SYMBOL").Value.ToString
 
                             'Set the varibales we need for the credit note summary
@@ -141,7 +139,7 @@ Public Class clsSageInv
                             ' Report currency text and converted value are set only when the
                             ' customer's CURRENCY is above 1; otherwise they keep whatever an
                             ' earlier group set.
-                            If oVChart.Fields("CURRENCY").Value > 1 Then
+                            If oSalesRecord.Fields("CURRENCY").Value > 1 Then
                                 dblTotalGBPValue = CDbl(oCurrencyRecord.Fields("EXCHANGE_RATE").Value) * dr("Price")
                                 strCurrencyDescriptionTotal = oCurrencyRecord.Fields("NAME").Value
                                 strCurrencySymbolTotal = oCurrencyRecord.Fields("SYMBOL").Value.ToString
@@ -152,18 +150,18 @@ Public Class clsSageInv
                         ' add to them in the Else branch below.
                         blnCreateInvoice = True
                         dblTotalValue = dr("Price") * dr("Quantity")
-                        dblTotalExVat = dr("Quantity")
+                        dblTotalQuantity = dr("Quantity")
                         intNumDetailLines = 1
                         strCustomerName = dr("CompanyName").ToString
                         strCustomerCode = dr("AccountCode").ToString
                         ' Get the Customers default Nominal Code
-                        strDefaultNominalCode = oVChart.Fields("DEF_NOM_CODE").Value
+                        strDefaultNominalCode = oSalesRecord.Fields("DEF_NOM_CODE").Value
 
                         ' Indexes rise by one per started group, not per posted one.
                         lngLastInvoiceId = lngLastInvoiceId + 1
-                        ReDim Preserve strInvoiceAutotaskNumber(lngLastInvoiceId)
-                        ReDim Preserve strLastInvoiceNumbers(lngLastInvoiceId)
-                        strLastInvoiceNumbers(lngLastInvoiceId) = dr("id")
+                        ReDim Preserve strSageNumbers(lngLastInvoiceId)
+                        ReDim Preserve strSourceIds(lngLastInvoiceId)
+                        strSourceIds(lngLastInvoiceId) = dr("id")
                         ' If this credit note is for previous invoices, set the invoice date to store date of these invoices,
                         ' otherwise use the DraraVik runng date
                         If Settings.UseAutotaskInvoiceDate And dr("InvoiceDate").ToString.Trim <> "" Then
@@ -199,13 +197,13 @@ Public Class clsSageInv
 
                             End Try
                         Else
-                            oInvoice.Header("ADDRESS_1").Value = oVChart.Fields("ADDRESS_1").Value
-                            oInvoice.Header("ADDRESS_2").Value = oVChart.Fields("ADDRESS_2").Value
-                            oInvoice.Header("ADDRESS_3").Value = oVChart.Fields("ADDRESS_3").Value
-                            oInvoice.Header("ADDRESS_4").Value = oVChart.Fields("ADDRESS_4").Value
-                            oInvoice.Header("ADDRESS_5").Value = oVChart.Fields("ADDRESS_5").Value
+                            oInvoice.Header("ADDRESS_1").Value = oSalesRecord.Fields("ADDRESS_1").Value
+                            oInvoice.Header("ADDRESS_2").Value = oSalesRecord.Fields("ADDRESS_2").Value
+                            oInvoice.Header("ADDRESS_3").Value = oSalesRecord.Fields("ADDRESS_3").Value
+                            oInvoice.Header("ADDRESS_4").Value = oSalesRecord.Fields("ADDRESS_4").Value
+                            oInvoice.Header("ADDRESS_5").Value = oSalesRecord.Fields("ADDRESS_5").Value
                             Try
-                                oInvoice.Header("COUNTRY_CODE").Value = oVChart.Fields("COUNTRY_CODE").Value
+                                oInvoice.Header("COUNTRY_CODE").Value = oSalesRecord.Fields("COUNTRY_CODE").Value
                             Catch ex As Exception
 
                             End Try
@@ -251,7 +249,7 @@ Public Class clsSageInv
                     dblTotalValue = dblTotalValue + (dr("Price") * dr("Quantity"))
                     ' A later row of the same id adds its quantity, line count and customer text
                     ' to the group totals.
-                    dblTotalExVat = dblTotalExVat + dr("Quantity")
+                    dblTotalQuantity = dblTotalQuantity + dr("Quantity")
                     intNumDetailLines = intNumDetailLines + 1
                     strCustomerName = dr("CompanyName").ToString
                     strCustomerCode = dr("AccountCode").ToString
@@ -371,19 +369,19 @@ Public Class clsSageInv
             If oInvoice.Update = True Then
 
 
-                htmlReport.AddInvoice(oInvoice.Header("INVOICE_NUMBER").Value, strCustomerName, strCustomerCode, intNumDetailLines, dblTotalExVat, dblTotalValue, strCurrencySymbolTotal, strCurrencyDescriptionTotal, dblTotalGBPValue)
+                htmlReport.AddInvoice(oInvoice.Header("INVOICE_NUMBER").Value, strCustomerName, strCustomerCode, intNumDetailLines, dblTotalQuantity, dblTotalValue, strCurrencySymbolTotal, strCurrencyDescriptionTotal, dblTotalGBPValue)
 
             Else
                 MessagePrompt.DoMessage("Error writing credit note" & vbNewLine & oSDO.LastError.ToString, MessageBoxIcon.Error, MessageBoxButtons.OK)
 
             End If
             ' Stores the posted document's number in the last group's slot.
-            strInvoiceAutotaskNumber(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
+            strSageNumbers(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
         End If
         ' Drops the SDO object references before returning.
         oInvoice = Nothing
         oItem = Nothing
-        oVChart = Nothing
+        oSalesRecord = Nothing
         oStockRecord = Nothing
 
         ' Returns True even if an Update failed, because those failures were only shown as
@@ -404,11 +402,11 @@ Public Class clsSageInv
         Dim lngInvoiceTypeCode As String = 2
         Dim blnFirstRowProcessed As Boolean = False
 
-        Dim strLastInvoiceNumbers() As String
-        Dim strInvoiceAutotaskNumber() As String
+        Dim strSourceIds() As String
+        Dim strSageNumbers() As String
         Dim lngLastInvoiceId As Integer = -1
         Dim intNumDetailLines As Integer = 0
-        Dim dblTotalExVat As Double = 0
+        Dim dblTotalQuantity As Double = 0
         Dim dblTotalValue As Double = 0
         Dim strCurrencySymbol As String = ""
         Dim strCurrencyDescription As String = ""
@@ -419,8 +417,8 @@ Public Class clsSageInv
         ' Exchange rate from the rows of the current group; the report total is converted only
         ' when this is above 0.
         Dim dblExchangeRate As Double = 0
-        ReDim strLastInvoiceNumbers(0)
-        ReDim strInvoiceAutotaskNumber(0)
+        ReDim strSourceIds(0)
+        ReDim strSageNumbers(0)
 
         ' New report for this run; CreateAnyCreditNotes adds to this same object, so it must run
         ' after this line.
@@ -552,7 +550,7 @@ Public Class clsSageInv
         pbProgressBar.Value = 0
         Dim oInvoice As SageDataObject260.IInvoicePost
         Dim oItem As SageDataObject260.IInvoiceItem
-        Dim oVChart As SageDataObject260.ISalesRecord
+        Dim oSalesRecord As SageDataObject260.ISalesRecord
         Dim oStockRecord As SageDataObject260.IStockRecord
         Dim dv As DataView
         Dim oCurrencyRecord As SageDataObject260.ICurrencyData
@@ -609,9 +607,9 @@ Public Class clsSageInv
                                 dblTotalGBPValue = 0
                             End If
 
-                            htmlReport.AddInvoice(oInvoice.Header("INVOICE_NUMBER").Value, strCustomerName, strCustomerCode, intNumDetailLines, dblTotalExVat, dblTotalValue, strCurrencySymbol, strCurrencyDescription, dblTotalGBPValue)
+                            htmlReport.AddInvoice(oInvoice.Header("INVOICE_NUMBER").Value, strCustomerName, strCustomerCode, intNumDetailLines, dblTotalQuantity, dblTotalValue, strCurrencySymbol, strCurrencyDescription, dblTotalGBPValue)
 
-                            strInvoiceAutotaskNumber(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
+                            strSageNumbers(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
                         Else
                             ' The message shows the id of the row starting the next group and the
                             ' SDO last error; posting continues with a new object.
@@ -625,25 +623,25 @@ Public Class clsSageInv
                     End If
 
                     oCurrencyRecord = oWS.CreateObject("CurrencyData")
-                    oVChart = oWS.CreateObject("SalesRecord")
-                    oVChart.Fields("ACCOUNT_REF").Value = dr("AccountCode").ToString.PadRight(8, " ")
-                    If oVChart.Find = True Then
+                    oSalesRecord = oWS.CreateObject("SalesRecord")
+                    oSalesRecord.Fields("ACCOUNT_REF").Value = dr("AccountCode").ToString.PadRight(8, " ")
+                    If oSalesRecord.Find = True Then
                         'Sage is ok with our account number
                         If Settings.MultiCurrency Then
                             ' Reads the currency record as CURRENCY + 1. The header gets a foreign
                             ' rate only for a customer whose CURRENCY is above 0, and a
                             ' non-numeric rate is replaced by 0.00 before the conversion to
                             ' Double.
-                            oCurrencyRecord.Read(Convert.ToByte(oVChart.Fields("CURRENCY").Value) + 1)
-                            If oVChart.Fields("CURRENCY").Value > 0 Then
+                            oCurrencyRecord.Read(Convert.ToByte(oSalesRecord.Fields("CURRENCY").Value) + 1)
+                            If oSalesRecord.Fields("CURRENCY").Value > 0 Then
                                 ' Have a blank exchange rate in the data written to CSV -
                                 ' If you assign a currency number to a customer then you need to check/assign an exchange rate
                                 If Not IsNumeric(oCurrencyRecord.Fields("EXCHANGE_RATE").Value) Then
                                     oCurrencyRecord.Fields("EXCHANGE_RATE").Value = "0.00"
                                 End If
                                 oInvoice.Header("FOREIGN_RATE").Value = CType(oCurrencyRecord.Fields("EXCHANGE_RATE").Value, Double)
-                                oInvoice.Header("CURRENCY").Value = oVChart.Fields("CURRENCY").Value
-                                oInvoice.Header("CURRENCY_USED").Value = oVChart.Fields("CURRENCY").Value
+                                oInvoice.Header("CURRENCY").Value = oSalesRecord.Fields("CURRENCY").Value
+                                oInvoice.Header("CURRENCY_USED").Value = oSalesRecord.Fields("CURRENCY").Value
                             End If
 
                         End If
@@ -652,7 +650,7 @@ Public Class clsSageInv
                         blnCreateInvoice = True
                         ' Totals and currency text restart from this first row.
                         dblTotalValue = dr("Price") * dr("Quantity")
-                        dblTotalExVat = dr("Quantity")
+                        dblTotalQuantity = dr("Quantity")
                         intNumDetailLines = 1
                         strCustomerName = dr("CompanyName").ToString
                         strCustomerCode = dr("AccountCode").ToString
@@ -665,7 +663,7 @@ Public Class clsSageInv
                         strCurrencyDescription = dr("ForeignCurrencyName").ToString
                         strCurrencySymbol = dr("ForeignCurrencySymbol").ToString
                         ' Get the Customers default Nominal Code
-                        strDefaultNominalCode = oVChart.Fields("DEF_NOM_CODE").Value
+                        strDefaultNominalCode = oSalesRecord.Fields("DEF_NOM_CODE").Value
 
                         ' With own numbering and a non-empty cleaned number, that number is set as
                         ' the header's INVOICE_NUMBER; otherwise the header number is left unset
@@ -677,9 +675,9 @@ Public Class clsSageInv
                         ' Grows both arrays by one slot and records this group's source id for the
                         ' write-back.
                         lngLastInvoiceId = lngLastInvoiceId + 1
-                        ReDim Preserve strInvoiceAutotaskNumber(lngLastInvoiceId)
-                        ReDim Preserve strLastInvoiceNumbers(lngLastInvoiceId)
-                        strLastInvoiceNumbers(lngLastInvoiceId) = dr("id")
+                        ReDim Preserve strSageNumbers(lngLastInvoiceId)
+                        ReDim Preserve strSourceIds(lngLastInvoiceId)
+                        strSourceIds(lngLastInvoiceId) = dr("id")
                         ' If this invoice is for previous work, set the invoice date to store date of work,
                         ' otherwise use the DraraVik runng date
                         If Settings.UseAutotaskInvoiceDate And dr("InvoiceDate").ToString.Trim <> "" Then
@@ -711,14 +709,14 @@ Public Class clsSageInv
 
                             End Try
                         Else
-                            oInvoice.Header("NAME").Value = oVChart.Fields("NAME").Value
-                            oInvoice.Header("ADDRESS_1").Value = oVChart.Fields("ADDRESS_1").Value
-                            oInvoice.Header("ADDRESS_2").Value = oVChart.Fields("ADDRESS_2").Value
-                            oInvoice.Header("ADDRESS_3").Value = oVChart.Fields("ADDRESS_3").Value
-                            oInvoice.Header("ADDRESS_4").Value = oVChart.Fields("ADDRESS_4").Value
-                            oInvoice.Header("ADDRESS_5").Value = oVChart.Fields("ADDRESS_5").Value
+                            oInvoice.Header("NAME").Value = oSalesRecord.Fields("NAME").Value
+                            oInvoice.Header("ADDRESS_1").Value = oSalesRecord.Fields("ADDRESS_1").Value
+                            oInvoice.Header("ADDRESS_2").Value = oSalesRecord.Fields("ADDRESS_2").Value
+                            oInvoice.Header("ADDRESS_3").Value = oSalesRecord.Fields("ADDRESS_3").Value
+                            oInvoice.Header("ADDRESS_4").Value = oSalesRecord.Fields("ADDRESS_4").Value
+                            oInvoice.Header("ADDRESS_5").Value = oSalesRecord.Fields("ADDRESS_5").Value
                             Try
-                                oInvoice.Header("COUNTRY_CODE").Value = oVChart.Fields("COUNTRY_CODE").Value
+                                oInvoice.Header("COUNTRY_CODE").Value = oSalesRecord.Fields("COUNTRY_CODE").Value
                             Catch ex As Exception
 
                             End Try
@@ -781,7 +779,7 @@ Public Class clsSageInv
                     dblTotalValue = dblTotalValue + (dr("Price") * dr("Quantity"))
                     ' A later row of the same id adds its quantity, line count and customer text
                     ' to the group totals.
-                    dblTotalExVat = dblTotalExVat + dr("Quantity")
+                    dblTotalQuantity = dblTotalQuantity + dr("Quantity")
                     intNumDetailLines = intNumDetailLines + 1
                     strCustomerName = dr("CompanyName").ToString
                     strCustomerCode = dr("AccountCode").ToString
@@ -917,7 +915,7 @@ Public Class clsSageInv
                         strCurrencySymbol = ""
                         dblTotalGBPValue = 0
                     End If
-                    htmlReport.AddInvoice(oInvoice.Header("INVOICE_NUMBER").Value, strCustomerName, strCustomerCode, intNumDetailLines, dblTotalExVat, dblTotalValue, strCurrencySymbol, strCurrencyDescription, dblTotalGBPValue)
+                    htmlReport.AddInvoice(oInvoice.Header("INVOICE_NUMBER").Value, strCustomerName, strCustomerCode, intNumDetailLines, dblTotalQuantity, dblTotalValue, strCurrencySymbol, strCurrencyDescription, dblTotalGBPValue)
 
                 Else
                     MessagePrompt.DoMessage("Error writing credit note" & vbNewLine & oSDO.LastError.ToString, MessageBoxIcon.Error, MessageBoxButtons.OK)
@@ -929,7 +927,7 @@ Public Class clsSageInv
             End Try
 
             ' Retrieve the Sage Invoice Number so that we can write this back to Autotask
-            strInvoiceAutotaskNumber(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
+            strSageNumbers(lngLastInvoiceId) = oInvoice.Header("INVOICE_NUMBER").Value
             'This next bit writes allocated Sage invoice numbers back to the main data grid once successfully sent
             If Settings.SaveInvoiceNumbersToAutotask Then
                 ' Copies each group's Sage number onto every dtOutput row with the same source id,
@@ -937,8 +935,8 @@ Public Class clsSageInv
                 ' posted.
                 For intLoop = 0 To lngLastInvoiceId
                     For intInnerLoop = 0 To dtOutput.Rows.Count - 1 Step 1
-                        If strLastInvoiceNumbers(intLoop) = dtOutput.Rows(intInnerLoop).Item("id") Then
-                            dtOutput.Rows(intInnerLoop).Item("SageInvoiceNumber") = strInvoiceAutotaskNumber(intLoop)
+                        If strSourceIds(intLoop) = dtOutput.Rows(intInnerLoop).Item("id") Then
+                            dtOutput.Rows(intInnerLoop).Item("SageInvoiceNumber") = strSageNumbers(intLoop)
                         End If
                     Next
                 Next

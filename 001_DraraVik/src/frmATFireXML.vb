@@ -6,7 +6,7 @@ Public Class frmATFireXML
         Dim tblXML As New DataTable
         Me.Cursor = Cursors.WaitCursor
 
-        tblXML = Autotask.ReturnXLMQuery(txtXML.Text.Trim, cboEntity.Text, False)
+        tblXML = Autotask.ReturnXMLQuery(txtXML.Text.Trim, cboEntity.Text, False)
 
         grdOutput.DataBindings.Clear()
         grdOutput.DataSource = tblXML

@@ -124,7 +124,7 @@ Partial Public Class frmMain
     ''' when silent.
     ''' </summary>
     Private Sub SendInvoicesToSage(Optional blnSilent As Boolean = False, Optional ByVal blnSaveInvoiceNumbersBack As Boolean = True)
-        Dim frmSendLog As New clsHTMLReport
+        Dim sendReport As New clsHTMLReport
 
         ' With nothing loaded, the send controls are disabled and control falls through to hiding
         ' the progress bar, with no message.
@@ -192,10 +192,10 @@ Partial Public Class frmMain
                     End If
                     If Not blnSilent Then
                         ' Display the report
-                        frmSendLog.DisplayReportIfNeeded()
+                        sendReport.DisplayReportIfNeeded()
                         ' Emailing, like displaying, happens only on a non-silent run; the report
                         ' object was created when the method started.
-                        frmSendLog.EmailReportIfNeeded()
+                        sendReport.EmailReportIfNeeded()
                     End If
                     ' Remove them from the currently loaded Invoices table
                     For Each dr As DataRow In dtOutput.Select()

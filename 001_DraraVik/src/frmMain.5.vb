@@ -64,12 +64,12 @@ Partial Public Class frmMain
     Private Sub btnTestSageConnections_Click(sender As Object, e As EventArgs) Handles btnTestSageConnections.Click
         Dim intCounterSuccess, intCounterErrors As Integer
         Dim strErrorDescription As String = ""
-        Dim sDBUSer As String
+        Dim sDBUser As String
         Dim sDBUserPassword As String
         Dim sSageDataLocation As String
         Dim sLoginUser As String
 
-        sDBUSer = Settings.SageUsername
+        sDBUser = Settings.SageUsername
         sDBUserPassword = Settings.SagePassword
         sSageDataLocation = Settings.SageDataPath
         sLoginUser = SystemInformation.ComputerName
@@ -87,7 +87,7 @@ Partial Public Class frmMain
 
                 ' A successful connection is closed at once, because only the ability to connect
                 ' is being counted.
-                If Workspace.Connect(sSageDataLocation, sDBUSer, sDBUserPassword, sLoginUser) Then
+                If Workspace.Connect(sSageDataLocation, sDBUser, sDBUserPassword, sLoginUser) Then
                     strErrorDescription += iCounter & " - connection successful!" & vbNewLine
                     intCounterSuccess += 1
                     Workspace.Disconnect()

@@ -24,7 +24,7 @@ Public Class frmPurchaseOrder
         ' zero currency value.
         Dim TotVal As Double = 0
         Dim TotQty As Double = 0
-        Dim Tolines As Double = 0
+        Dim TotLines As Double = 0
 
         If PurchaseOrderID = "" Then
         Else
@@ -109,7 +109,7 @@ Public Class frmPurchaseOrder
                     Dim LineValue As Double = row("Quantity") * row("Price")
                     If row("Price") < 0 Then LineValue = LineValue * -1
                     grdItems.Rows(GridIndex).Cells("Total").Value = LineValue
-                    Tolines += 1
+                    TotLines += 1
                     ' TotQty is a Double, so fractional quantities show in lblItems as, for
                     ' example, 2.5.
                     TotQty += row("Quantity")
@@ -122,7 +122,7 @@ Public Class frmPurchaseOrder
 
         End If
 
-        lblLines.Text = Tolines.ToString
+        lblLines.Text = TotLines.ToString
         lblItems.Text = TotQty.ToString
 
         ' FormatCurrency uses the current culture's currency format, and a negative total is also

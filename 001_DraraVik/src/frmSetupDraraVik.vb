@@ -117,7 +117,7 @@ Public Class frmSetupDraraVik
         Else
             ' Try adding "\Accdata" to the Sage Data path
             If Directory.Exists(Settings.SageDataPath & "\Accdata") Then
-                Dim strSageDataPasthOriginal As String = Settings.SageDataPath
+                Dim strSageDataPathOriginal As String = Settings.SageDataPath
                 Settings.SageDataPath = Settings.SageDataPath & "\Accdata"
                 If CBool(SageInvoices.Connect(True, False)) Then
                     txtSageDataPath.Text = Settings.SageDataPath
@@ -125,7 +125,7 @@ Public Class frmSetupDraraVik
                     blnSageSuccessfull = True
                     SageInvoices.Disconnect()
                 Else
-                    Settings.SageDataPath = strSageDataPasthOriginal
+                    Settings.SageDataPath = strSageDataPathOriginal
                     MsgBox("Connection Failed", MsgBoxStyle.Critical)
                     blnSageSuccessfull = False
                 End If

@@ -10,13 +10,13 @@ Module modErrors
 
     Private Sub SaveInfo(ByVal info As Object)
         If blnSaving Then Exit Sub
-        Dim SL_strLogFileName As String
-        SL_strLogFileName = System.Windows.Forms.Application.UserAppDataPath.ToString
+        Dim strLogFolder As String
+        strLogFolder = System.Windows.Forms.Application.UserAppDataPath.ToString
         Dim strFileName As String
         ' One file per day, named like log dd-MM-yyyy.log, so every entry from the same day goes
         ' into the same file.
-        strFileName = SL_strLogFileName & "\log " & Format(Now(), "dd-MM-yyyy").ToString & ".log"
-        Dim logDirectory As DirectoryInfo = New DirectoryInfo(SL_strLogFileName)
+        strFileName = strLogFolder & "\log " & Format(Now(), "dd-MM-yyyy").ToString & ".log"
+        Dim logDirectory As DirectoryInfo = New DirectoryInfo(strLogFolder)
         blnSaving = True
         If File.Exists(strFileName) Then
             Try
@@ -69,7 +69,7 @@ Module modErrors
             HeaderInfo = HeaderInfo & "    Method: " & MethodName & vbNewLine
             HeaderInfo = HeaderInfo & "    Line: " & LineNo & vbNewLine
             SaveInfo(HeaderInfo)
-        Catch wtf As Exception
+        Catch exLogging As Exception
             ' Fallback when the trace or header can't be built: logs just the bare message, with
             ' no header.
             SaveInfo(ex.Message)
@@ -79,8 +79,8 @@ Module modErrors
     Public Sub LogInfo(ByVal message As String)
         Try
             SaveInfo("[info] " & message)
-        Catch wtf As Exception
-            SaveInfo(wtf.Message)
+        Catch exLogging As Exception
+            SaveInfo(exLogging.Message)
         End Try
     End Sub
 

@@ -202,14 +202,14 @@ Module modImportData
             ' after it, which is exactly the text to be replaced.
             Dim strfieldcode As String = Mid(strInput, InStr(strInput, "[Field:"))
             strfieldcode = Mid(strfieldcode, 1, InStr(strfieldcode, "]"))
-            Dim ss() As String = Split(strfieldcode, ":")
+            Dim strCodeParts() As String = Split(strfieldcode, ":")
             ' Fewer than three colon-separated parts means the object or field name is missing, so
             ' the tag is left in the text untouched.
-            If ss.Count < 3 Then
+            If strCodeParts.Count < 3 Then
                 'invalid code
             Else
-                Dim strObject As String = ss(1)
-                Dim strField As String = Replace(ss(2), "]", "")
+                Dim strObject As String = strCodeParts(1)
+                Dim strField As String = Replace(strCodeParts(2), "]", "")
                 Select Case strObject.ToLower
                     Case "account"
                         ' The where clause is plain text built from the row's AccountID; other
@@ -554,11 +554,11 @@ Module modImportData
         ' the first IFEMPTY is handled, a block without a comma stays in place, and only the first
         ' two comma-separated parts are used. Example: 'IFEMPTY{[TicketNumber],N/A}' whose ticket
         ' number expanded to nothing is now 'IFEMPTY{,N/A}'; the block starts at 1 and '}' is at
-        ' 13, so the 13 characters taken are the whole block, g becomes ',N/A', ARR(0) is blank
+        ' 13, so the 13 characters taken are the whole block, g becomes ',N/A', strChoices(0) is blank
         ' and the result is 'N/A'.
         If InStr(strInput, "IFEMPTY{") Then
             Dim g As String
-            Dim ARR() As String
+            Dim strChoices() As String
             Dim strCodeValue As String = ""
             Dim i As Integer = 0, z As Integer = 0
             If InStr(strInput, "}") > 0 Then
@@ -568,11 +568,11 @@ Module modImportData
                 g = Replace(strCodeValue, "IFEMPTY{", "")
                 g = Mid(g, 1, g.Length - 1)
                 If InStr(g, ",") > 0 Then
-                    ARR = Split(g, ",")
-                    If ARR(0).Trim.Length > 0 Then
-                        strInput = Replace(strInput, strCodeValue, ARR(0))
+                    strChoices = Split(g, ",")
+                    If strChoices(0).Trim.Length > 0 Then
+                        strInput = Replace(strInput, strCodeValue, strChoices(0))
                     Else
-                        strInput = Replace(strInput, strCodeValue, ARR(1))
+                        strInput = Replace(strInput, strCodeValue, strChoices(1))
                     End If
                 End If
             End If
@@ -754,7 +754,7 @@ Module modImportData
                 newInvoice.Address2 = Autotask.ReturnDatatableValue("Account", strWhere, "Address2")
                 newInvoice.City = Autotask.ReturnDatatableValue("Account", strWhere, "City")
                 newInvoice.County = Autotask.ReturnDatatableValue("Account", strWhere, "State")
-                newInvoice.PostCOde = Autotask.ReturnDatatableValue("Account", strWhere, "PostalCode")
+                newInvoice.PostCode = Autotask.ReturnDatatableValue("Account", strWhere, "PostalCode")
                 newInvoice.CountryCode = Autotask.ReturnDatatableValue("Account", strWhere, "Country")
                 ' Two spellings of the United Kingdom are normalised to the two-letter code GB;
                 ' other countries pass through as named.
@@ -2354,7 +2354,7 @@ Module modImportData
         'Generic function to export datasets to CSV file
         'used as secondary export option, invoices already cancelled or recurring billing that has been skipped/void
         Dim strTemp As String = ""
-        Dim bHasHeader As Boolean = True
+        Dim blnFirstField As Boolean = True
         ' A StreamWriter opened on a path overwrites any existing file and writes UTF-8.
         Dim sw As IO.StreamWriter
         Try
@@ -2365,25 +2365,25 @@ Module modImportData
         End Try
         Try
             If blnIncludeHeaders = True Then
-                bHasHeader = True
+                blnFirstField = True
                 For Each column As DataColumn In dt.Columns
-                    ' bHasHeader acts as a first-field flag: it is true before the first value of
+                    ' blnFirstField is true before the first value of
                     ' each line, so no leading comma is written.
-                    If bHasHeader = False Then strTemp &= ","
+                    If blnFirstField = False Then strTemp &= ","
                     ' Header text uses each column's Caption, which is the column name unless a
                     ' caption was set.
                     strTemp &= """" & column.Caption.ToString & """"
-                    bHasHeader = False
+                    blnFirstField = False
                 Next
                 strTemp &= Environment.NewLine 'add a new line to the output
             End If
             For Each row As DataRow In dt.Rows
-                bHasHeader = True
+                blnFirstField = True
                 For Each item In row.ItemArray
-                    If bHasHeader = False Then strTemp &= ","
+                    If blnFirstField = False Then strTemp &= ","
                     ' Example: the value Cable, "Cat6" is written as "Cable. 'Cat6'".
                     strTemp &= """" & Replace(Replace(item.ToString, ",", "."), """", "'") & """"
-                    bHasHeader = False
+                    blnFirstField = False
                 Next
                 strTemp &= Environment.NewLine
             Next
