@@ -71,7 +71,7 @@ Public Class clsPurchaseOrders
                 Next
 
                 ' Sort the data
-                dtPurchaseOrders = AlphabeticSort(dtPurchaseOrders, 0, "id", 0, "")
+                dtPurchaseOrders = AlphabeticSort(dtPurchaseOrders, ComponentModel.ListSortDirection.Ascending, "id")
 
                 ' Setup the dataview, with the initial sort order being the Invoice ID
                 dvPurchaseOrders = New DataView
@@ -163,7 +163,7 @@ Public Class clsPurchaseOrders
         Dim sIDOld As String = ""
 
         ' Sort the data
-        dtPurchaseOrders = AlphabeticSort(dtPurchaseOrders, 0, "id", 0, "")
+        dtPurchaseOrders = AlphabeticSort(dtPurchaseOrders, ComponentModel.ListSortDirection.Ascending, "id")
 
         ' Clear out the datagrid
         frmMain.grdOutput.Columns.Clear()

@@ -236,15 +236,15 @@ Public Class frmInvoice
                         f.txtNominalCode.Text = dtOutput.Rows(x)("NominalCode").ToString
                         f.txtPrice.Text = dtOutput.Rows(x)("Price").ToString
                         f.txtQty.Text = dtOutput.Rows(x)("Quantity").ToString
-                        ' ItemType 0, 1 and 2 map to stock, non-stock and service; any other
-                        ' number leaves the editor's combo text as the editor set it.
+                        ' An ItemType other than stock, non-stock or service
+                        ' leaves the editor's combo text as the editor set it.
                         lineTypeNum = CInt(dtOutput.Rows(x)("ItemType"))
                         Select Case lineTypeNum
-                            Case 0
+                            Case clsSage50.StockItemType.StockItem
                                 f.cboItemType.Text = "Stock Item"
-                            Case 1
+                            Case clsSage50.StockItemType.NonStockItem
                                 f.cboItemType.Text = "Non-Stock Item"
-                            Case 2
+                            Case clsSage50.StockItemType.ServiceItem
                                 f.cboItemType.Text = "Service Item"
                         End Select
 
@@ -264,11 +264,11 @@ Public Class frmInvoice
                             ' the item type it had when the editor opened.
                             Select Case f.cboItemType.Text.ToLower
                                 Case "non-stock item"
-                                    lineTypeNum = 1
+                                    lineTypeNum = clsSage50.StockItemType.NonStockItem
                                 Case "stock item"
-                                    lineTypeNum = 0
+                                    lineTypeNum = clsSage50.StockItemType.StockItem
                                 Case "service item"
-                                    lineTypeNum = 2
+                                    lineTypeNum = clsSage50.StockItemType.ServiceItem
                             End Select
                             dtOutput.Rows(x)("ItemType") = lineTypeNum
                             Me.LoadInvoice()

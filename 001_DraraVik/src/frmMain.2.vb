@@ -456,7 +456,7 @@ Partial Public Class frmMain
                             dtOutput.Rows.Remove(dtOutput.Rows(myint))
                         End If
                     Next
-                    dtOutput = AlphabeticSort(dtOutput, 0, "id", 0, "")
+                    dtOutput = AlphabeticSort(dtOutput, ComponentModel.ListSortDirection.Ascending, "id")
                     dvOutput = New DataView
                     ' The DataView created on the line above is replaced by the table's
                     ' DefaultView at once, so the sort lands on the view that grid binding uses.
@@ -493,7 +493,7 @@ Partial Public Class frmMain
                     MsgBox("Error importing file" & vbCrLf & ex.Message, vbCritical)
                 End Try
                 If dtOutput.Rows.Count > 0 Then
-                    dtOutput = AlphabeticSort(dtOutput, 0, "id", 0, "")
+                    dtOutput = AlphabeticSort(dtOutput, ComponentModel.ListSortDirection.Ascending, "id")
                     dvOutput = New DataView
                     dvOutput = dtOutput.DefaultView
                     dvOutput.Sort = "id ASC"

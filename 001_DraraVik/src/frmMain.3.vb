@@ -429,7 +429,7 @@ Partial Public Class frmMain
         Dim row As DataRow
         Dim lastid As String = ""
 
-        dtOutput = AlphabeticSort(dtOutput, 0, "id", 0, "")
+        dtOutput = AlphabeticSort(dtOutput, ComponentModel.ListSortDirection.Ascending, "id")
 
 
         'prepare the grid view

@@ -1691,7 +1691,7 @@ Module modImportData
         Next
         ' The table returned by AlphabeticSort replaces dtOutput, and the view over it is sorted
         ' by id.
-        dtOutput = AlphabeticSort(dtOutput, 0, "id", 0, "TicketNumber")
+        dtOutput = AlphabeticSort(dtOutput, ComponentModel.ListSortDirection.Ascending, "id", ComponentModel.ListSortDirection.Ascending, "TicketNumber")
         dvOutput = New DataView
         dvOutput = dtOutput.DefaultView
         dvOutput.Sort = "id ASC"
@@ -2047,7 +2047,7 @@ Module modImportData
             Next
         End If
         ' Sorted by id, the first column, with no secondary sort column given.
-        dtOutput = AlphabeticSort(dtOutput, 0, "id", 0, "")
+        dtOutput = AlphabeticSort(dtOutput, ComponentModel.ListSortDirection.Ascending, "id")
         dvOutput = New DataView
         dvOutput = dtOutput.DefaultView
         dvOutput.Sort = "id ASC"
@@ -2184,7 +2184,7 @@ Module modImportData
             For Each row In ds.Tables("BillingItem").Rows
                 lineCounter = 0
                 'lookup rows in invoices with same Id
-                If (IsDBNull(row("Description")) = False AndAlso Not InStr(row("Description"), "*") > 0) And (row("Type").ToString = 7 Or row("Type").ToString = 8) Then
+                If (IsDBNull(row("Description")) = False AndAlso Not InStr(row("Description"), "*") > 0) And (row("Type").ToString = BillingItemType.RecurringService Or row("Type").ToString = BillingItemType.RecurringServiceAdjustment) Then
                     row("Quantity") = 1
                     ' Rate is set to the full total, matching the single unit.
                     row("Rate") = row("TotalAmount")
@@ -2192,7 +2192,7 @@ Module modImportData
                         ' The index test limits the scan to rows after the current one, and a row
                         ' already absorbed is not used as a target.
                         If row("id") <> "999999" And lineNumber < lineCounter Then
-                            If (IsDBNull(row2("Description")) = False AndAlso Not InStr(row2("Description"), "*") > 0) And (row2("Type").ToString = 7 Or row2("Type").ToString = 8) Then
+                            If (IsDBNull(row2("Description")) = False AndAlso Not InStr(row2("Description"), "*") > 0) And (row2("Type").ToString = BillingItemType.RecurringService Or row2("Type").ToString = BillingItemType.RecurringServiceAdjustment) Then
                                 ' Matching needs equal AccountID, equal ItemDate and equal
                                 ' contract names, so two contracts sharing a name on the same
                                 ' account and date are merged together; the names are looked up
@@ -2261,10 +2261,10 @@ Module modImportData
         If Settings.GroupLabourItems = True Then
             For Each row In ds.Tables("BillingItem").Rows
                 lineCounter = 0
-                If row("Type").ToString = 1 Then
+                If row("Type").ToString = BillingItemType.Labour Then
                     For Each row2 In ds.Tables("BillingItem").Rows
                         If row("id") <> "999999" And lineNumber < lineCounter Then
-                            If row2("Type").ToString = 1 Then
+                            If row2("Type").ToString = BillingItemType.Labour Then
                                 ' TicketID and PurchaseOrderNumber are compared as text, so two
                                 ' blank values match and labour without a ticket on the same
                                 ' account and item name is merged too.
