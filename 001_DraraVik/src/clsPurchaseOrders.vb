@@ -74,8 +74,6 @@ Public Class clsPurchaseOrders
                 dtPurchaseOrders = AlphabeticSort(dtPurchaseOrders, ComponentModel.ListSortDirection.Ascending, "id")
 
                 ' Setup the dataview, with the initial sort order being the Invoice ID
-                dvPurchaseOrders = New DataView
-                ' This replaces the DataView created just above with the table's own default view.
                 dvPurchaseOrders = dtPurchaseOrders.DefaultView
                 ' Sorting by id puts all lines of one order next to each other, which the invoice
                 ' count in CalculateTotals relies on.

@@ -74,7 +74,6 @@ Public Class clsSageInv
         ' Sorting the table's default view by id puts all rows of one id next to each other, which
         ' the group-change test relies on; the sort stays on dt.DefaultView after the method
         ' returns.
-        dv = New DataView
         dv = dt.DefaultView
         dv.Sort = "id ASC"
 
@@ -555,7 +554,6 @@ Public Class clsSageInv
         Dim dv As DataView
         Dim oCurrencyRecord As SageDataObject260.ICurrencyData
 
-        dv = New DataView
         dv = dtInvoices.DefaultView
         ' Uses the same id sort as CreateAnyCreditNotes; rows unmarked above are still visited but
         ' fail the ToInclude test.

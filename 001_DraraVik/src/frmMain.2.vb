@@ -457,9 +457,6 @@ Partial Public Class frmMain
                         End If
                     Next
                     dtOutput = AlphabeticSort(dtOutput, ComponentModel.ListSortDirection.Ascending, "id")
-                    dvOutput = New DataView
-                    ' The DataView created on the line above is replaced by the table's
-                    ' DefaultView at once, so the sort lands on the view that grid binding uses.
                     dvOutput = dtOutput.DefaultView
                     dvOutput.Sort = "id ASC"
                     OK = True
@@ -494,7 +491,6 @@ Partial Public Class frmMain
                 End Try
                 If dtOutput.Rows.Count > 0 Then
                     dtOutput = AlphabeticSort(dtOutput, ComponentModel.ListSortDirection.Ascending, "id")
-                    dvOutput = New DataView
                     dvOutput = dtOutput.DefaultView
                     dvOutput.Sort = "id ASC"
                 End If

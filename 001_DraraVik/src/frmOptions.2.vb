@@ -289,7 +289,6 @@ Partial Public Class frmOptions
 		' caught and ignored, leaving that combo unbound.
 		If Settings.AllocationCodes.Rows.Count > 0 Then
 			Try
-				dvInvoiceAllocationCodes = New DataView
 				dvInvoiceAllocationCodes = Settings.AllocationCodes.DefaultView
 				' Sorting on "Name" and binding with "id" and "Name" require the allocation-code
 				' table to have columns with those names.

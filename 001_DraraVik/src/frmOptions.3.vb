@@ -178,8 +178,7 @@ Partial Public Class frmOptions
         If Settings.AllocationCodes.Rows.Count > 0 Then
             ' Each field holds its own view of the table with the same "Name ASC" sort, so the
             ' two combo boxes keep separate positions.
-            dvInvoiceAllocationCodes = New DataView
-            dvInvoiceAllocationCodes.Table = Settings.AllocationCodes
+            dvInvoiceAllocationCodes = New DataView(Settings.AllocationCodes)
             dvInvoiceAllocationCodes.Sort = "Name ASC"
             cboAllocationCodes.DataSource = dvInvoiceAllocationCodes
             ' ValueMember "id" is what SelectedValue returns and what btnAdd_Click stores as
@@ -188,8 +187,7 @@ Partial Public Class frmOptions
             cboAllocationCodes.ValueMember = "id"
             cboAllocationCodes.DisplayMember = "Name"
 
-            dvPOAllocationCodes = New DataView
-            dvPOAllocationCodes.Table = Settings.AllocationCodes
+            dvPOAllocationCodes = New DataView(Settings.AllocationCodes)
             dvPOAllocationCodes.Sort = "Name ASC"
             cboPOAllocationCodes.DataSource = dvPOAllocationCodes
             cboPOAllocationCodes.ValueMember = "id"

@@ -1692,7 +1692,6 @@ Module modImportData
         ' The table returned by AlphabeticSort replaces dtOutput, and the view over it is sorted
         ' by id.
         dtOutput = AlphabeticSort(dtOutput, ComponentModel.ListSortDirection.Ascending, "id", ComponentModel.ListSortDirection.Ascending, "TicketNumber")
-        dvOutput = New DataView
         dvOutput = dtOutput.DefaultView
         dvOutput.Sort = "id ASC"
     End Sub
@@ -2048,7 +2047,6 @@ Module modImportData
         End If
         ' Sorted by id, the first column, with no secondary sort column given.
         dtOutput = AlphabeticSort(dtOutput, ComponentModel.ListSortDirection.Ascending, "id")
-        dvOutput = New DataView
         dvOutput = dtOutput.DefaultView
         dvOutput.Sort = "id ASC"
         LogInfo("Exit ConvertCSVDataset()")
