@@ -23,7 +23,7 @@ Public Class SmartRegisterTests
             Assert.Equal(clsRegistration2.RegistrationType.NotRegistered, reg.ActivateSerial("ABCD-1234"))
             Assert.Equal(clsRegistration2.RegistrationType.NotRegistered, reg.CreateTrial)
             Assert.Equal(clsRegistration2.RegistrationType.NotRegistered, reg.CheckIfRegistered)
-            ' frmMain.3.vb turns an expiry date before today into YearExpired and ends.
+            ' frmMain turns an expiry date before today into YearExpired and ends.
             Assert.True(reg.GetExpiryDate < Now.Date)
         Finally
             listener.Stop()
