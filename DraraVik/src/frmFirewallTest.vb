@@ -26,18 +26,12 @@ Public Class frmFirewallTest
                     ScrollToBottom("Resolved " & strTarget & " to " & hostentry.AddressList(0).ToString & vbNewLine)
                     ' The four half-second pauses run on the UI thread, so each run freezes the window
                     ' for at least two seconds.
-                    Thread.Sleep(500)
-                    Reply = ping.Send(strTarget, 1000)
-                    If ShowReply(Reply) Then blnAnswered = True
-                    Thread.Sleep(500)
-                    Reply = ping.Send(strTarget, 1000)
-                    If ShowReply(Reply) Then blnAnswered = True
-                    Thread.Sleep(500)
-                    Reply = ping.Send(strTarget, 1000)
-                    If ShowReply(Reply) Then blnAnswered = True
-                    Thread.Sleep(500)
-                    Reply = ping.Send(strTarget, 1000)
-                    If ShowReply(Reply) Then blnAnswered = True
+                    For intAttempt As Integer = 1 To 4
+                        Thread.Sleep(500)
+                        Reply = ping.Send(strTarget, 1000)
+                        ShowReply(Reply)
+                        If Reply.Status = IPStatus.Success Then blnAnswered = True
+                    Next
                     If blnAnswered Then ScrollToBottom("Ping successful." & vbNewLine)
                 End Using
             Catch ex As Exception
@@ -50,8 +44,7 @@ Public Class frmFirewallTest
             ScrollToBottom(vbNewLine)
         End If
     End Sub
-    ' Writes the reply's line and returns whether the host answered.
-    Private Function ShowReply(ByVal Reply As PingReply) As Boolean
+    Private Sub ShowReply(ByVal Reply As PingReply)
         If Reply.Status <> IPStatus.Success Then
             ScrollToBottom("Request failed: " & Reply.Status.ToString & vbNewLine)
         ElseIf Reply.Options Is Nothing Then
@@ -59,8 +52,7 @@ Public Class frmFirewallTest
         Else
             ScrollToBottom("Reply From " & Reply.Address.ToString & ": time=" & Reply.RoundtripTime & " TTL=" & Reply.Options.Ttl & vbNewLine)
         End If
-        Return Reply.Status = IPStatus.Success
-    End Function
+    End Sub
     Private Sub ScrollToBottom(ByVal txtOutput As String)
         txtPing.Text += txtOutput
         txtPing.SelectionStart = txtPing.Text.Length

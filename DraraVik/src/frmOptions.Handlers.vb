@@ -427,8 +427,7 @@ Partial Public Class frmOptions
     Private Sub btnDeletePONominalCode_Click(sender As Object, e As EventArgs) Handles btnDeletePONominalCode.Click
         If (grdPONominalCodes.Rows.Count > 0) Then
             If (grdPONominalCodes.SelectedRows.Count > 0) Then
-                Dim index As Integer = Settings.PONominalCodes.Rows.IndexOf(CType(grdPONominalCodes.SelectedRows(0).DataBoundItem, DataRowView).Row)
-                Settings.PONominalCodes.Rows.RemoveAt(index)
+                Settings.PONominalCodes.Rows.Remove(CType(grdPONominalCodes.SelectedRows(0).DataBoundItem, DataRowView).Row)
             End If
         End If
     End Sub
